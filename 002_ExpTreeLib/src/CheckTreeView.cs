@@ -1,0 +1,202 @@
+#region
+
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.Diagnostics;
+using System.IO;
+using System.Windows.Forms;
+
+#endregion
+
+namespace ExpTreeLib
+{
+    public class CheckTreeView : TreeView
+    {
+        private static ArrayList __ENCList = new ArrayList();
+
+        [DebuggerNonUserCode]
+        public CheckTreeView()
+        {
+            lock (__ENCList)
+                __ENCList.Add(new WeakReference(this));
+        }
+
+        private void InitializeComponent()
+        {
+            SuspendLayout();
+            CheckBoxes = true;
+            ResumeLayout(false);
+        }
+
+        protected override void OnBeforeCheck(TreeViewCancelEventArgs e)
+        {
+            CShItem csh = (CShItem)e.Node.Tag;
+            string strPath = csh.Path;
+            // The root node is the Desktop, whose shell path is not a file system folder, so the
+            // Desktop directory is recorded instead.
+            if (e.Node == e.Node.TreeView.Nodes[0])
+                strPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory);
+
+            // Shell namespace paths contain "::" and have no file system path, so they cannot be
+            // checked; My Computer is the exception and stands for all drives.
+            if (strPath.Contains("::") & csh.GetFileName() != CShItem.strMyComputer)
+                e.Cancel = true;
+            base.OnBeforeCheck(e);
+            Application.DoEvents();
+        }
+
+        protected override void OnAfterCheck(TreeViewEventArgs e)
+        {
+            Application.DoEvents();
+            base.OnAfterCheck(e);
+            CShItem csh = (CShItem)e.Node.Tag;
+            string strPath = csh.Path;
+            if (e.Node == e.Node.TreeView.Nodes[0])
+                strPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory);
+
+            CheckedExpTree tmpCheckedTree = (CheckedExpTree)e.Node.TreeView.Parent;
+            if (e.Node.Checked)
+
+            {
+                // Checking My Computer records every drive root rather than its own shell path.
+                if (csh.GetFileName() == CShItem.strMyComputer)
+                {
+                    foreach (DriveInfo di in DriveInfo.GetDrives())
+                    {
+                        if (!tmpCheckedTree.CheckedDirectories.Contains(di.RootDirectory.FullName))
+                            tmpCheckedTree.CheckedDirectories.Add(di.RootDirectory.FullName);
+                        tmpCheckedTree.ExplicitNotCheckedSubDirectories.Remove(di.RootDirectory.FullName);
+                    }
+                }
+                else
+                {
+                    if (!tmpCheckedTree.CheckedDirectories.Contains(strPath))
+                        tmpCheckedTree.CheckedDirectories.Add(strPath);
+
+                    tmpCheckedTree.ExplicitNotCheckedSubDirectories.Remove(strPath);
+                }
+
+                // The bound is computed once, but items are removed inside the loop; the check
+                // below stops the walk once the list has shrunk below i.
+                for (int i = 0, loopTo = tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1; i <= loopTo; i++)
+                {
+                    if (i > tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1)
+                        break;
+                    // When My Computer is checked, every unchecked entry except UNC paths
+                    // (starting with \\) is cleared, since all drives are now checked. Otherwise
+                    // only entries under strPath are cleared, by plain prefix, so checking C:\A
+                    // also clears C:\AB.
+                    if (tmpCheckedTree.ExplicitNotCheckedSubDirectories[i].StartsWith(strPath) | csh.GetFileName() == CShItem.strMyComputer & !tmpCheckedTree.ExplicitNotCheckedSubDirectories[i].StartsWith(@"\\"))
+                    {
+                        tmpCheckedTree.ExplicitNotCheckedSubDirectories.RemoveAt(i);
+                        // Step back after RemoveAt so the item that slid into slot i is not
+                        // skipped.
+                        i -= 1;
+                    }
+                }
+
+                CheckChildNodes(e.Node);
+            }
+            else
+            {
+                tmpCheckedTree.CheckedDirectories.Remove(strPath);
+
+                // An unchecked folder is remembered as an exception only when subfolders inherit
+                // checks and its parent is still checked; otherwise removing it from
+                // CheckedDirectories is enough.
+                if (tmpCheckedTree.CheckSubDirectories & e.Node.Parent != null && e.Node.Parent.Checked)
+                    tmpCheckedTree.ExplicitNotCheckedSubDirectories.Add(strPath);
+            }
+        }
+
+        protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
+        {
+            base.OnBeforeExpand(e);
+            CheckedExpTree tmpCheckedTree = (CheckedExpTree)e.Node.TreeView.Parent;
+            // Children of a checked node are checked as they are shown, unless the user unchecked
+            // them before or they are shell-only items.
+            if (tmpCheckedTree.CheckSubDirectories & e.Node.Checked)
+            {
+                for (int i = 0, loopTo = e.Node.Nodes.Count - 1; i <= loopTo; i++)
+                {
+                    var tmpCShItem = (CShItem)e.Node.Nodes[i].Tag;
+                    string strPath = tmpCShItem.Path;
+                    if (!tmpCheckedTree.ExplicitNotCheckedSubDirectories.Contains(strPath))
+                        if (!strPath.Contains("::") | tmpCShItem.GetFileName() == CShItem.strMyComputer)
+                            e.Node.Nodes[i].Checked = true;
+                }
+            }
+        }
+
+        /// <summary>
+        /// Called for each node as it is added; restores the initial selection by a
+        /// case-insensitive path match, keeps CheckedDirectories free of a duplicate entry and
+        /// drops any matching unchecked exception.
+        /// </summary>
+        public void AfterAddNode(TreeNode no)
+        {
+            bool IsInitial = default;
+            CheckedExpTree tmpCheckedTree = CheckedExpTree.Instance;
+            if (no is object)
+            {
+                var tmpCShItem = (CShItem)no.Tag;
+                string strPath = tmpCShItem.Path;
+                string strLowerPath = strPath.ToLower();
+                for (int i = 0, loopTo = tmpCheckedTree.InitialCheckedDirectories.Count - 1; i <= loopTo; i++)
+                {
+                    if (string.Compare(tmpCheckedTree.InitialCheckedDirectories[i].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
+                        IsInitial = true;
+                }
+
+                if (IsInitial)
+                {
+                    no.Checked = true;
+                    // IsInitial is reused here to mean the path is already in CheckedDirectories.
+                    IsInitial = false;
+                    for (int j = 0, loopTo1 = tmpCheckedTree.CheckedDirectories.Count - 1; j <= loopTo1; j++)
+                    {
+                        if (string.Compare(tmpCheckedTree.CheckedDirectories[j].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
+                            IsInitial = true;
+                    }
+
+                    if (!IsInitial)
+                        tmpCheckedTree.CheckedDirectories.Add(strPath);
+                    for (int k = 0, loopTo2 = tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1; k <= loopTo2; k++)
+                    {
+                        // Guards against the list shrinking below k after RemoveAt.
+                        if (k > tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1)
+                            break;
+                        if (string.Compare(tmpCheckedTree.ExplicitNotCheckedSubDirectories[k].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
+                        {
+                            tmpCheckedTree.ExplicitNotCheckedSubDirectories.RemoveAt(k);
+                            k -= 1;
+                        }
+                    }
+                }
+            }
+        }
+
+        /// <summary>
+        /// Only expanded nodes are walked, since collapsed children are handled by OnBeforeExpand
+        /// when they open.
+        /// </summary>
+        private void CheckChildNodes(TreeNode no)
+        {
+            if (no.IsExpanded)
+            {
+                for (int i = 0, loopTo = no.Nodes.Count - 1; i <= loopTo; i++)
+                {
+                    var tmpCShItem = (CShItem)no.Nodes[i].Tag;
+                    string strPath = tmpCShItem.Path;
+                    if (!strPath.Contains("::") | tmpCShItem.GetFileName() == CShItem.strMyComputer)
+                    {
+                        no.Nodes[i].Checked = true;
+                        if (no.Nodes[i].IsExpanded)
+                            CheckChildNodes(no.Nodes[i]);
+                    }
+                }
+            }
+        }
+    }
+}
