@@ -20,6 +20,7 @@ namespace ExpTreeLib
         {
             lock (__ENCList)
                 __ENCList.Add(new WeakReference(this));
+            InitializeComponent();
         }
 
         private void InitializeComponent()
