@@ -27,9 +27,9 @@ internal unsafe partial class Module1
 	[FixedAddressValueType]
 	internal static ulong __exit_list_size_app_domain;
 	[FixedAddressValueType]
-	internal static delegate*<void>* __onexitbegin_app_domain;
+	internal static void* __onexitbegin_app_domain;
 	[FixedAddressValueType]
-	internal static delegate*<void>* __onexitend_app_domain;
+	internal static void* __onexitend_app_domain;
 	[FixedAddressValueType]
 	internal static int lockRefCount;
 	[FixedAddressValueType]
@@ -48,58 +48,58 @@ internal unsafe partial class Module1
 	public static extern void* EncodePointer(void* Ptr);
 #pragma warning restore 649
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringAssign(ATL.g* p0, char* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.IAtlStringMgr* AfxGetStringManager();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.ag* SimpleStringConstruct(ATL.ag* p0, ATL.IAtlStringMgr* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void SimpleStringDestruct(ATL.ag* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void CStringDestruct(ATL.g* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringAssign(ATL.g* p0, ATL.g* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern char* SimpleStringGetString(ATL.ag* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static extern bool SimpleStringIsEmpty(ATL.ag* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void DeleteArray(void* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void delete(void* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern AFX_MODULE_STATE* AfxGetModuleState();
@@ -108,212 +108,213 @@ internal unsafe partial class Module1
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern HINSTANCE__* GetModuleInstance();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int CStringCompare(ATL.g* p0, char* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int CStringFind(ATL.g* p0, char* p1, int p2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringMid(ATL.g* p0, ATL.g* p1, int p2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringRight(ATL.g* p0, ATL.g* p1, int p2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int CStringLoadString(ATL.g* p0, HINSTANCE__* p1, uint p2, ushort p3);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1, ATL.IAtlStringMgr* p2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void* NewArray(ulong p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	[return: MarshalAs(UnmanagedType.U2)]
 	internal static extern char SimpleStringGetAt(ATL.ag* p0, int p1);
 
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void _com_issue_error(int p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void SimpleStringReleaseBuffer(ATL.ag* p0, int p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int FindClose(void* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void* FindFirstFileW(char* A_0, _WIN32_FIND_DATAW* A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int PathIsUNCW(char* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1, int p2, ATL.IAtlStringMgr* p3);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int ReleaseDC(HWND__* A_0, HDC__* A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int GetDeviceCaps(HDC__* A_0, int A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern HDC__* GetDC(HWND__* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int DeleteFileW(char* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int PathMatchSpecW(char* A_0, char* A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int PathRemoveFileSpecW(char* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.aw* CStringGetData(ATL.g* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringConstruct(ATL.g* p0, ATL.IAtlStringMgr* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void SimpleStringTruncate(ATL.ag* p0, int p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ulong wcsnlen(char* A_0, ulong A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringAppend(ATL.g* p0, char* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int CStringFind(ATL.g* p0, [MarshalAs(UnmanagedType.U2)] char p1, int p2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int CStringReplace(ATL.g* p0, [MarshalAs(UnmanagedType.U2)] char p1, [MarshalAs(UnmanagedType.U2)] char p2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int InternetSetOptionW(void* A_0, uint A_1, void* A_2, uint A_3);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringConstruct(ATL.g* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ushort AfxGetLangId();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void AfxThrowInvalidArgException();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void SimpleStringEmpty(ATL.ag* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int SimpleStringGetLength(ATL.ag* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern char* SimpleStringGetBuffer(ATL.ag* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern char* SimpleStringGetBufferSetLength(ATL.ag* p0, int p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void AfxThrowMemoryException();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void AfxThrowOleException(int A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int memcpy_s(void* A_0, ulong A_1, void* A_2, ulong A_3);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringConstruct(ATL.g* p0, ATL.g* p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void* @new(ulong A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern ATL.g* CStringAssign(ATL.g* p0, sbyte* p1);
@@ -334,77 +335,77 @@ internal unsafe partial class Module1
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void AtlComModuleTerm(ATL.CAtlComModule* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern std.locale.id* LocaleIdConstruct(std.locale.id* p0, ulong p1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void* LocalFree(void* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int __CxxQueryExceptionSize();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int __CxxDetectRethrow(void* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void _CxxThrowException(void* A_0, _s__ThrowInfo* A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void __CxxUnregisterExceptionObject(void* A_0, int A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int __CxxExceptionFilter(void* A_0, void* A_1, int A_2, void* A_3);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int __CxxRegisterExceptionObject(void* A_0, void* A_1);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void free(void* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void* memmove(void* A_0, void* A_1, ulong A_2);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void NativeStringRelease(sbyte* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void NativeStringFree(sbyte* p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void NativeCleanup();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern sbyte* GetErrorMessage(int p0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern sbyte* GetRuntimeErrorMessage(int p0);
@@ -413,7 +414,7 @@ internal unsafe partial class Module1
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void* _getFiberPtrId();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void _amsg_exit(int A_0);
@@ -422,22 +423,22 @@ internal unsafe partial class Module1
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void __security_init_cookie();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void Sleep(uint A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void _cexit();
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern int __FrameUnwindFilter(_EXCEPTION_POINTERS* A_0);
 
-	[DllImport(null, CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
+	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern void terminate();
