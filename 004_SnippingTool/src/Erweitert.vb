@@ -99,6 +99,8 @@ Public Class erweitert
     gr.CopyFromScreen(ort, New Point(), groesse)
     gr.Dispose()
     If rb_fenster.Checked Then
+      ' As in rechteck and freihand, the editor lays itself out on the screen of the capture.
+      snipptool.scrn = Screen.FromRectangle(New Rectangle(ort, groesse)).Bounds
       snipptool.pb_1.Image = bm
       snipptool.imda = True
       snipptool.Show()
@@ -127,6 +129,8 @@ Public Class erweitert
         picscaY = snipptool.pnl_pic.Height / 2 - groesse.Height / 2
       End If
       snipptool.pb_1.Location = New Point(CInt(picscaX), CInt(picscaY))
+      ' As for every capture, newImage resets zoom, undo steps and first picture to this image.
+      snipptool.newImage(bm)
       SetForegroundWindow(snipptool.Handle)
     Else
       Try
@@ -155,7 +159,7 @@ Public Class erweitert
         Do Until Not File.Exists(txt_folder.Text & "\" & txt_filename.Text & Format(nummer, "000") & ext)
           nummer += 1
         Loop
-        bm.Save(txt_folder.Text & "\" & txt_filename.Text & Format(nummer, "000") & ext, f)
+        bm.Save(Path.Combine(txt_folder.Text, txt_filename.Text & Format(nummer, "000") & ext), f)
       Catch ex As Exception
         MsgBox("Fehler beim erstellen der Datei:" & vbNewLine & ex.Message)
       End Try

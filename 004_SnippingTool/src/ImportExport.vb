@@ -94,13 +94,14 @@ Public Class ImportExport
                         Dim ctrl_nud As New System.Windows.Forms.NumericUpDown
                         ctrl_nud.Name = "ctrl_" & key
                         ctrl_nud.Location = New System.Drawing.Point(206, y)
-                        ctrl_nud.Value = sv.PropertyValue
                         If SettingNames.ii.ContainsKey(key) Then
                             If SettingNames.ii.Item(key)(1).GetType.Equals(GetType(Integer)) Then
                                 ctrl_nud.Minimum = SettingNames.ii.Item(key)(0)
                                 ctrl_nud.Maximum = SettingNames.ii.Item(key)(1)
                             End If
                         End If
+                        ' Set after the range: outside the default 0 to 100 (waittime up to 1000) it would throw.
+                        ctrl_nud.Value = sv.PropertyValue
 
 
                         tab_export.Controls.Add(ctrl_nud)

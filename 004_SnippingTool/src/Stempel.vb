@@ -77,11 +77,11 @@ Public Class Stempel
     End Sub
 
     ''' <summary>
-    ''' Copies into new bitmaps and disposes the loaded one, which releases the file lock from
-    ''' FromFile. The two copies let resizing stampimg leave originalimg intact.
+    ''' Copies into new bitmaps and disposes the loaded one. The file is read through a stream, which
+    ''' takes backslash paths under Mono too. The two copies let resizing stampimg leave originalimg intact.
     ''' </summary>
     Sub savenewimg(ByVal bpth As String)
-        Dim cp As Bitmap = Bitmap.FromFile(bpth)
+        Dim cp As Bitmap = Bitmap.FromStream(New MemoryStream(File.ReadAllBytes(bpth)))
         snipptool.stampimg = New Bitmap(cp)
         snipptool.originalimg = New Bitmap(cp)
         cp.Dispose()
@@ -153,14 +153,14 @@ Public Class Stempel
         ComboBox1.Items.Clear()
         ComboBox1.Items.AddRange(New Object() {"Benutzerdefiniert", "Stern (gefüllt)", "Stern (leer)", "Logo", "Copyright (200px)", "Copyright (25px)"})
         For Each s As String In Directory.GetFiles(pth, "*.png")
-            ' Preset name is the file name between the last backslash and the last dot.
-            ComboBox1.Items.Add(s.Substring(s.LastIndexOf("\") + 1, s.LastIndexOf(".") - s.LastIndexOf("\") - 1))
+            ' Preset name is the file name without its extension.
+            ComboBox1.Items.Add(Path.GetFileNameWithoutExtension(s))
         Next
         ' The second directory is scanned, then the next changepath switches back to the first.
         changepath()
 
         For Each s As String In Directory.GetFiles(pth, "*.png")
-            ComboBox1.Items.Add(s.Substring(s.LastIndexOf("\") + 1, s.LastIndexOf(".") - s.LastIndexOf("\") - 1))
+            ComboBox1.Items.Add(Path.GetFileNameWithoutExtension(s))
         Next
         changepath()
         ComboBox1.SelectedIndex = snipptool.stampsi
@@ -292,7 +292,9 @@ Public Class Stempel
                 End If
             End While
 
-            snipptool.stampimg.Save(pth + "\" + ctname + ".png", Imaging.ImageFormat.Png)
+            Using fs As FileStream = File.Create(pth + "\" + ctname + ".png")
+                snipptool.stampimg.Save(fs, Imaging.ImageFormat.Png)
+            End Using
             refreshcb()
         Catch ex As Exception
             MsgBox("Das Bild konnte nicht gespeichert werden:" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Fehler!")

@@ -375,6 +375,9 @@ Public Class auswählen
         ' This must be set before Me.Close. Otherwise FormClosing treats the close as a user close
         ' and may only hide the toolbar to the tray.
         schließen = True
+        ' After a hidden start the toolbar was never shown, so its FormClosing does not run: the
+        ' tray icon is hidden here, or it would linger after exit.
+        auswählenni.Visible = False
         freihand.Close()
         rechteck.Close()
         optionen.Close()

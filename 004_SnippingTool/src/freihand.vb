@@ -169,6 +169,7 @@ Public Class freihand
         Else
             myPath.AddCurve(pts)
             myPath.AddLine(pts(pts.Length - 1), pts(0))
+            myPath.CloseFigure() ' Mono's GDI+ makes an empty region of an open figure.
         End If
         Dim myRegion As New Region(myPath)
 
@@ -210,10 +211,45 @@ Public Class freihand
     End Sub
     Sub repaint()
         If painting = True Then Exit Sub
+        ' rect covers the last drawing and the path's new extent.
+        Dim r As Rectangle = pathRect()
+        If rect.Width <> 0 And r.Width <> 0 Then rect = Rectangle.Union(rect, r)
         If rect.Width <> 0 Then
             Me.Invalidate(rect)
         Else
             Me.Invalidate()
+        End If
+        rect = r
+        painting = True
+        tm.Start()
+    End Sub
+    ''' <summary>
+    ''' The path's points in form coordinates.
+    ''' </summary>
+    Private Function formPoints() As Point()
+        Return path.ConvertAll(Function(p) New Point(p.X - auswählen.upperleft.X, p.Y - auswählen.upperleft.Y)).ToArray
+    End Function
+    ''' <summary>
+    ''' The bounding box in form coordinates widened by rand, as pb1_MouseUp captures it (Empty for no path).
+    ''' </summary>
+    Private Function pathRect() As Rectangle
+        If path.Count = 0 Then Return Rectangle.Empty
+        Dim pts() As Point = formPoints()
+        Dim x1 As Integer = pts.Min(Function(p) p.X), y1 As Integer = pts.Min(Function(p) p.Y)
+        Return New Rectangle(x1 - rand, y1 - rand, pts.Max(Function(p) p.X) - x1 + 2 * rand + 1, pts.Max(Function(p) p.Y) - y1 + 2 * rand + 1)
+    End Function
+    Private Sub freihand_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        e.Graphics.Clear(BackColor)
+        If path.Count < 2 Then Exit Sub
+        Dim pts() As Point = formPoints()
+        ' The enclosed area in the TransparencyKey colour shows the screen clear.
+        If vorschau Then e.Graphics.FillPolygon(Brushes.DarkGray, pts)
+        e.Graphics.DrawLines(Pens.Red, pts)
+        If showrand Then
+            Dim r As Rectangle = pathRect()
+            Using pn As New Pen(Color.Black) With {.DashStyle = Drawing2D.DashStyle.Dash}
+                e.Graphics.DrawRectangle(pn, r.X, r.Y, r.Width - 1, r.Height - 1)
+            End Using
         End If
     End Sub
     Protected Overrides Sub OnClosing(e As System.ComponentModel.CancelEventArgs)

@@ -17,7 +17,7 @@ Module hotkey
         Dim time As UInteger
         Dim dwExtraInfo As UInteger
         Sub New(key As Keys, scancod As UInteger, flagss As UInteger, zeit As UInteger, extra As UInteger)
-            vkCode = Keys.A
+            vkCode = key
             scanCode = scancod
             flags = flagss
             time = zeit

@@ -130,6 +130,16 @@ Public Class snipptool
     Public Sub New()
         InitializeComponent()
         AddHandler pb_1.MouseDown, AddressOf PictureBox1_MouseDown
+        ' No line is started yet; the arrow head starts at the size Farbewählen shows as 4.
+        linestart = New Point(1000000, 1000000)
+        arrsize = 2
+        ' MouseUp reads handpoints.Count in every pen mode.
+        handpoints = New List(Of Point)
+        ' The wheel steps by 2 % until a key sets zoomdelta.
+        zoomdelta = 2
+        ' Until Stempel picks one, the stamp is the 2 x 2 placeholder that means no image.
+        stampimg = New Bitmap(2, 2)
+        originalimg = New Bitmap(2, 2)
     End Sub
 
 #Region "* * * JPEG Bildqualität * * * "
@@ -223,6 +233,8 @@ Public Class snipptool
             MinimumSize = New Size(Math.Max(pnl_1.Width, pnl_2.Width) + chk_edit.Width + 32 + Width - pnl_size.Width, minsize.Height)
             setview(False)
         End If
+        ' Windows widens the window to a larger MinimumSize; Mono keeps it, and the bars would be cut.
+        If Width < MinimumSize.Width Then Width = MinimumSize.Width
 
         'Email Item Click Events
         For Each tsi In cm_email.Items
@@ -347,6 +359,9 @@ Public Class snipptool
                     If Not IO.Directory.Exists(autofile.Substring(0, autofile.LastIndexOf("\"))) Then
                         IO.Directory.CreateDirectory(autofile.Substring(0, autofile.LastIndexOf("\")))
                     End If
+                    ' Image.Save hands the path to GDI+ as it is, so the backslashes become the
+                    ' system's separator (no change on Windows).
+                    autofile = autofile.Replace("\", IO.Path.DirectorySeparatorChar)
                     ' The format follows the extension after the last dot of autofile, not the
                     ' dialog filter.
                     Select Case ext
@@ -421,6 +436,9 @@ Public Class snipptool
         zoom = 100
         lbl_zoom.Text = "100%"
         Text = auswählen.Text
+        ' Under Mono a new Bitmap has 0 dpi, which SetResolution refuses when the edits copy it;
+        ' Windows gives it the screen's 96.
+        If b.HorizontalResolution = 0 Then b.SetResolution(96, 96)
         pb_1.Image = b
         imda = True
         ' If the form is hidden, Show raises VisibleChanged, which reruns snipptool_Load. If
@@ -610,6 +628,37 @@ Public Class snipptool
     End Sub
 
     ''' <summary>
+    ''' Speichert einen Bearbeitungsschritt oder macht den letzten rückgängig
+    ''' </summary>
+    ''' <param name="save">True: Schritt nach einer Bearbeitung merken, False: Rückgängig</param>
+    ''' <remarks></remarks>
+    Sub saverestore(ByVal save As Boolean)
+        Dim res As Bitmap
+        If save Then
+            ' laststep is the image after the last edit, beforestep the one after the edit
+            ' before it, that is, the image before the last edit.
+            beforestep.Dispose()
+            beforestep = laststep
+            laststep = New Bitmap(pb_1.Image)
+            laststep.SetResolution(pb_1.Image.HorizontalResolution, pb_1.Image.VerticalResolution)
+        Else
+            ' With no step left, undo goes back to firstpic. A 1x1 bitmap means no step.
+            res = IIf(beforestep.Width = 1, firstpic, beforestep)
+            Dim back As New Bitmap(res)
+            back.SetResolution(res.HorizontalResolution, res.VerticalResolution)
+            pb_1.Image = back
+            laststep.Dispose()
+            laststep = IIf(beforestep.Width = 1, New Bitmap(1, 1), beforestep)
+            beforestep = New Bitmap(1, 1)
+            pb_1.Refresh()
+        End If
+        ' The previews of the next edit repaint the image as it is now.
+        If Not IsNothing(tempImg) Then tempImg.Dispose()
+        tempImg = New Bitmap(pb_1.Image)
+        tempImg.SetResolution(pb_1.Image.HorizontalResolution, pb_1.Image.VerticalResolution)
+    End Sub
+
+    ''' <summary>
     ''' Sendet Image als Email
     ''' </summary>
     ''' <param name="filformat">Index des Bildformats</param>
@@ -709,6 +758,47 @@ Public Class snipptool
 #End Region
 
 #Region "* * * Bild: Neu Laden * * * "
+
+    ''' <summary>
+    ''' Beginnt jede Bearbeitung: merkt sich den Startpunkt in Bildpixeln für MouseMove und MouseUp
+    ''' </summary>
+    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' Nothing starts outside edit mode or while a date corner is awaited.
+        If Not pnl_2.Visible Or posdate Then Exit Sub
+        ' The click is turned into image pixels as in MouseMove and MouseUp.
+        Dim hit As Point = New Point(e.X / (zoom / 100), e.Y / (zoom / 100))
+        firstpos = hit
+
+        Dim clean As Boolean = True
+        Select Case True
+            Case rubber
+                lastrubber = hit
+                clean = False
+            Case pixelate, cut, (drpen And border)
+                pixelstart = hit
+            Case drpen And line
+                ' After a short click the start point stays, so the next click ends the line;
+                ' the preview drawn since then must stay out of tempImg.
+                If linestart = New Point(1000000, 1000000) Then
+                    linestart = hit
+                Else
+                    clean = False
+                End If
+                lineend = New Point(1000000, 1000000)
+            Case drpen And hand
+                lastpos = hit
+                handpoints = New List(Of Point)
+                handpoints.Add(hit)
+            Case Else
+                ' The previews of stamp and text already lie on the image; tempImg stays clean.
+                clean = False
+        End Select
+        If clean Then
+            ' The previews repaint this clean copy before each move.
+            tempImg = New Bitmap(pb_1.Image)
+            tempImg.SetResolution(pb_1.Image.HorizontalResolution, pb_1.Image.VerticalResolution)
+        End If
+    End Sub
 
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseUp
         Dim donotunwork As Boolean = True
@@ -1010,6 +1100,7 @@ Public Class snipptool
                     pktab = IIf(pb_1.Image.Width < 201 Or pb_1.Image.Height < 201, 2, 5)
                     If abstx > pktab Or absty > pktab Then
                         handpoints.Add(coord)
+                        lastpos = coord
                         ' The right button is passed to drawhand only when prevmode is 2.
                         drawhand(IIf(My.Settings.prevmode = 2, e.Button = Windows.Forms.MouseButtons.Right, False), False)
                     End If
@@ -1018,6 +1109,69 @@ Public Class snipptool
                 End If
 
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' Der Zeichenstift aus den Einstellungen: Farbe pencol mit Transparenz transp, Breite penthi
+    ''' </summary>
+    Function drawpen() As Pen
+        Dim tmpdrwCol As Color = My.Settings.pencol
+        Dim drwCol As Color = Color.FromArgb(255.0F - My.Settings.transp * 2.55F, tmpdrwCol.R, tmpdrwCol.G, tmpdrwCol.B)
+        Dim pen As New Pen(drwCol, My.Settings.penthi)
+        pen.StartCap = LineCap.Round
+        pen.EndCap = LineCap.Round
+        pen.LineJoin = LineJoin.Round
+        Return pen
+    End Function
+
+    ''' <summary>
+    ''' Zeichnet eine Linie bzw. einen Pfeil von linestart aus
+    ''' </summary>
+    ''' <param name="preview">True: Vorschau bis (x, y), False: endgültig bis lineend</param>
+    ''' <remarks></remarks>
+    Sub lineonimage(ByVal preview As Boolean, ByVal x As Integer, ByVal y As Integer)
+        Dim edgr As Graphics = Graphics.FromImage(pb_1.Image)
+        ' The clean tempImg is painted first, so only the newest line shows.
+        If Not IsNothing(tempImg) Then edgr.DrawImage(tempImg, 0, 0)
+        edgr.SmoothingMode = SmoothingMode.HighQuality
+        Dim pen As Pen = drawpen()
+        ' linemode 0 ends in a filled arrow head, 1 in an open one, 2 in none. arrsize is the
+        ' head's width and length in pen widths.
+        If linemode < 2 Then pen.CustomEndCap = New AdjustableArrowCap(arrsize, arrsize, linemode = 0)
+        edgr.DrawLine(pen, linestart, If(preview, New Point(x, y), lineend))
+        edgr.Dispose()
+        pb_1.Refresh()
+        If Not preview Then linestart = New Point(1000000, 1000000)
+    End Sub
+
+    ''' <summary>
+    ''' Zeichnet die Freihandlinie durch handpoints
+    ''' </summary>
+    ''' <param name="rightButton">Rechte Maustaste: geschlossene Kurve</param>
+    ''' <param name="final">True: endgültig ins Bild, False: Vorschau</param>
+    ''' <remarks></remarks>
+    Sub drawhand(ByVal rightButton As Boolean, ByVal final As Boolean)
+        Dim edgr As Graphics = Graphics.FromImage(pb_1.Image)
+        If Not IsNothing(tempImg) Then edgr.DrawImage(tempImg, 0, 0)
+        edgr.SmoothingMode = SmoothingMode.HighQuality
+        Dim pts() As Point = handpoints.ToArray()
+        ' malglatt 0 to 100 is the tension of the curve: 0 draws straight pieces.
+        Dim glatt As Single = My.Settings.malglatt / 100
+        ' The preview follows prevmode (0 straight pieces, 1 smoothed); the final stroke is
+        ' always smoothed. A closed curve needs three points.
+        If rightButton And pts.Length > 2 Then
+            edgr.DrawClosedCurve(drawpen(), pts, glatt, FillMode.Alternate)
+        ElseIf final Or My.Settings.prevmode > 0 Then
+            edgr.DrawCurve(drawpen(), pts, glatt)
+        Else
+            edgr.DrawLines(drawpen(), pts)
+        End If
+        edgr.Dispose()
+        pb_1.Refresh()
+        If final Then
+            lastpos = New Point(1000000, 1000000)
+            saverestore(True)
+        End If
     End Sub
 
     ''' <summary>
@@ -1044,7 +1198,8 @@ Public Class snipptool
         ImgAttributes.SetColorMatrix(clrMatrix)
         ' Declare a new Bitmap
         Dim bmp As New Bitmap(img.Width, img.Height, Imaging.PixelFormat.Format32bppArgb)
-        bmp.SetResolution(img.HorizontalResolution, img.VerticalResolution)
+        ' A new Bitmap under Mono has 0 dpi, which SetResolution refuses.
+        If img.HorizontalResolution > 0 Then bmp.SetResolution(img.HorizontalResolution, img.VerticalResolution)
 
         ' Set the bitmap as a Graphics-location
         Dim g As Graphics = Graphics.FromImage(bmp)
@@ -1153,6 +1308,12 @@ Public Class snipptool
                 e.HasMorePages = True
             End If
         End If
+    End Sub
+
+    Private Sub print_document_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles print_document.BeginPrint
+        ' The preview and its print button run PrintPage too, so every run starts at the first tile.
+        printsite = 1
+        printrow = 1
     End Sub
 
 #End Region
@@ -1546,6 +1707,8 @@ Public Class snipptool
             beforestep.SetResolution(hres, vres)
             firstpic.SetResolution(hres, vres)
         End If
+        ' The previews repaint tempImg, so it takes the new size too.
+        tempImg = New Bitmap(bpn)
         ' With notonlysize False, newImage does not call clearback, so the firstpic and undo
         ' steps built above are kept.
         newImage(bpn, True, False)

@@ -107,8 +107,9 @@ Public Class start
                 ' keeps failing and the file is imported on every start.
                 If Not File.GetLastWriteTimeUtc(plusSettingsFilePath).ToString = My.Settings.loadedSettingFile.ToString Then
                     Dim content As String = File.ReadAllText(plusSettingsFilePath)
-                    ' Index 2 is the third line after splitting on CR.
-                    Dim firstLine As String = content.Split(vbCr)(2)
+                    ' Index 2 is the third line after splitting on LF (a file written here ends its lines
+                    ' with LF alone, one written on Windows with CR LF).
+                    Dim firstLine As String = content.Split(vbLf)(2)
                     If firstLine.Contains("autoLoad=""True""") Then
                         importSettings(content, False)
                         If firstLine.Contains("deleteFileAfter=""True""") Then
@@ -122,6 +123,8 @@ Public Class start
             Else : My.Settings.loadedSettingFile = New Date(2011, 1, 1)
             End If
         Catch
+            ' A file that cannot be read (fewer than three lines) must not leave the splash steps stopped.
+            If Not TimerShowStart.Enabled Then startstoptimer()
         End Try
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowStart.Tick
