@@ -1337,8 +1337,8 @@ Public Class snipptool
             Return
         End If
         ' A user close only hides the form and cancels the close, so it stays loaded for the
-        ' next capture.
-        ShowInTaskbar = False
+        ' next capture. A hidden form has no taskbar entry; changing ShowInTaskbar here would make
+        ' the window anew (under Mono shown again, with its image already disposed).
         About.Close()
         Farbewählen.Close()
         Me.Hide()
