@@ -20,16 +20,12 @@ Namespace SendFileTo
         ''' Opens the mail program's dialog with the message; returns 0 on success, else the MAPI error number.
         ''' </summary>
         Public Function SendMailPopup(ByVal strSubject As String, ByVal strBody As String) As Integer
-            Return SendMail(strSubject, strBody, MAPI_LOGON_UI Or MAPI_DIALOG)
-        End Function
-
-        Private Function SendMail(ByVal strSubject As String, ByVal strBody As String, ByVal how As Integer) As Integer
             Dim msg As New MapiMessage()
             msg.subject = strSubject
             msg.noteText = strBody
             msg.files = GetAttachments(msg.fileCount)
             Try
-                Return MAPISendMail(IntPtr.Zero, IntPtr.Zero, msg, how, 0)
+                Return MAPISendMail(IntPtr.Zero, IntPtr.Zero, msg, MAPI_LOGON_UI Or MAPI_DIALOG, 0)
             Finally
                 FreeAttachments(msg)
             End Try
@@ -59,8 +55,6 @@ Namespace SendFileTo
                 Marshal.DestroyStructure(IntPtr.Add(msg.files, i * size), GetType(MapiFileDesc))
             Next
             Marshal.FreeHGlobal(msg.files)
-            msg.files = IntPtr.Zero
-            msg.fileCount = 0
         End Sub
     End Class
 
