@@ -77,7 +77,6 @@ Public Class erweitert
     läuft = True
     auswählen.notifiycontext1.Items(2).Text = "Erweitert (Noch " & verbleibend & " Foto" & IIf(verbleibend = 1, "", "s") & ")"
     Me.Hide()
-    ShowInTaskBar = False
   End Sub
   Private Sub tm_Tick(sender As System.Object, e As System.EventArgs) Handles tm.Tick
     verbleibend -= 1
@@ -244,7 +243,6 @@ Public Class erweitert
 
   Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_hide.Click
     Me.Hide()
-    ShowInTaskBar = False
   End Sub
 
   Private Sub btn_abort_Click(sender As Object, e As EventArgs) Handles btn_abort.Click

@@ -87,8 +87,8 @@ Public Class auswählen
                 start.TimerHide.Start()
             End If
         Else
-            ' A hidden toolbar is removed from the taskbar, leaving only the tray icon.
-            ShowInTaskbar = False
+            ' A hidden toolbar leaves only the tray icon. A hidden form has no taskbar entry; changing
+            ' ShowInTaskbar here would make the window anew (under Mono shown again).
         End If
     End Sub
     Private Sub auswählen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -123,8 +123,6 @@ Public Class start
             Else : My.Settings.loadedSettingFile = New Date(2011, 1, 1)
             End If
         Catch
-            ' A file that cannot be read (fewer than three lines) must not leave the splash steps stopped.
-            If Not TimerShowStart.Enabled Then startstoptimer()
         End Try
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowStart.Tick

@@ -46,10 +46,6 @@ Public Class Server
             End Try
         End While
     End Sub
-
-    Public Sub [Stop]()
-        listener.Close()
-    End Sub
 End Class
 
 Module Program

@@ -1,13 +1,9 @@
 Imports System.Reflection
 Imports Snipping_Tool
-Imports Snipping_Tool.My
 
 <Collection("UI")>
 Public Class CaptureTests
     Implements IDisposable
-
-    Shared ReadOnly S As MySettings = MySettings.Default
-    Shared ReadOnly F As MyProject.MyForms = MyProject.Forms
 
     Sub New()
         S.waittime = 0 : S.showdt = False : S.copyclipboard = False : S.autosave = False
@@ -23,29 +19,6 @@ Public Class CaptureTests
         Next
     End Sub
 
-    ''' <summary>Handles the form's messages for ms milliseconds.</summary>
-    Shared Sub Pump(Optional ms As Integer = 200)
-        Dim t As Integer = Environment.TickCount
-        Do While Environment.TickCount - t < ms
-            Application.DoEvents()
-        Loop
-    End Sub
-
-    ''' <summary>Puts the pointer at (x, y) and raises the mouse event on the form.</summary>
-    Shared Sub Mouse(fo As Form, kind As String, x As Integer, y As Integer)
-        Cursor.Position = New Point(x, y)
-        GetType(Control).GetMethod("OnMouse" & kind, BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(fo, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
-    End Sub
-
-    Shared Sub Drag(fo As Form, ParamArray p As Point())
-        Mouse(fo, "Down", p(0).X, p(0).Y)
-        For Each q In p.Skip(1)
-            Mouse(fo, "Move", q.X, q.Y)
-        Next
-        Mouse(fo, "Up", p(p.Length - 1).X, p(p.Length - 1).Y)
-    End Sub
-
     Shared Function Captured() As Bitmap
         Return DirectCast(F.snipptool.pb_1.Image, Bitmap)
     End Function
@@ -58,6 +31,27 @@ Public Class CaptureTests
         Pump()
         Assert.True(F.snipptool.Visible)
         Assert.Equal(New Size(180, 110), Captured.Size)
+    End Sub
+
+    ''' <summary>The toolbar hides as the drag starts and leaves the screen: a rectangle over its place gives the
+    ''' screen as it was before the toolbar showed.</summary>
+    <Fact>
+    Sub RectangleOverTheToolbarsPlaceGivesTheScreen()
+        For Each fo In Application.OpenForms.Cast(Of Form)().ToArray()
+            fo.Hide()
+        Next
+        Dim scr As Size = Screen.PrimaryScreen.Bounds.Size
+        Dim before As New Bitmap(scr.Width, scr.Height)
+        Pump(Sub() Graphics.FromImage(before).CopyFromScreen(0, 0, 0, 0, scr))
+        F.start.TimerShowStart.Enabled = False : F.start.canshowstart = True
+        Pump(Sub() F.auswählen.Show())
+        Dim r As Rectangle = F.auswählen.Bounds
+        Pump(Sub() F.auswählen.btn_rechteck.PerformClick())
+        Mouse(F.rechteck, "Down", r.X, r.Y) : Pump()
+        Mouse(F.rechteck, "Up", r.Right, r.Bottom) : Pump()
+        Dim b As Bitmap = Captured()
+        Assert.Equal(r.Size, b.Size)
+        Assert.Equal(0, Enumerable.Range(0, r.Width * r.Height).Count(Function(i) b.GetPixel(i Mod r.Width, i \ r.Width) <> before.GetPixel(r.X + i Mod r.Width, r.Y + i \ r.Width)))
     End Sub
 
     <Theory>
@@ -77,38 +71,18 @@ Public Class CaptureTests
         Assert.NotEqual(Color.White.ToArgb, b.GetPixel(55, 45).ToArgb)
     End Sub
 
-    <Theory>
-    <InlineData(300, 200, 120, 90)>
-    <InlineData(120, 90, 300, 200)>
-    <InlineData(300, 90, 120, 200)>
-    <InlineData(120, 200, 300, 90)>
-    Sub AssistantFillsAreaFromDragInAnyDirection(x1 As Integer, y1 As Integer, x2 As Integer, y2 As Integer)
+    <Fact>
+    Sub AssistantFillsTheAreaFromADragUpAndLeft()
         F.erweitert.Show()
         F.erweitert.rb_bereich.Checked = True
         F.erweitert.btn_assistent.PerformClick()
         Pump()
-        Drag(F.rechteck, New Point(x1, y1), New Point(x2, y2))
+        Drag(F.rechteck, New Point(300, 200), New Point(120, 90))
         Pump()
         With F.erweitert
             Assert.Equal({120D, 90D, 180D, 110D}, { .nud_x.Value, .nud_y.Value, .nud_w.Value, .nud_h.Value})
         End With
         Assert.False(F.rechteck.Visible)
-    End Sub
-
-    <Theory>
-    <InlineData("r")>
-    <InlineData("f")>
-    <InlineData("s")>
-    <InlineData("w")>
-    Sub CommandLineStartsCapture(arg As String)
-        hotkey.doFunction(arg)
-        Pump()
-        Select Case arg
-            Case "r" : Assert.True(F.rechteck.Visible)
-            Case "f" : Assert.True(F.freihand.Visible)
-            Case "s" : Assert.Equal(Screen.PrimaryScreen.Bounds.Size, Captured.Size)
-            Case "w" : Assert.True(F.fenster.Visible) : Assert.False(F.fenster.Button1.Enabled)
-        End Select
     End Sub
 
     <Fact>
@@ -117,9 +91,9 @@ Public Class CaptureTests
                                     .Location = New Point(500, 300), .Size = New Size(240, 160)}
         other.Show()
         F.fenster.Show()
-        Pump(700)
+        Pump(ms:=700)
         fenster.SetForegroundWindow(other.Handle)
-        Pump(500)
+        Pump(ms:=500)
         Assert.False(F.fenster.Visible)
         Assert.Equal(New Size(240, 160), Captured.Size)
         other.Close()

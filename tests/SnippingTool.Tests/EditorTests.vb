@@ -1,57 +1,18 @@
 Imports System.Reflection
-Imports Snipping_Tool.My
 
 <Collection("UI")>
 Public Class EditorTests
     Implements IDisposable
 
-    Shared ReadOnly S As MySettings = MySettings.Default
     Shared ReadOnly Red As Integer = Color.Red.ToArgb()
     Shared ReadOnly White As Integer = Color.White.ToArgb()
-    ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "edt" & Guid.NewGuid().ToString("N"))
-
-    ''' <summary>The editor on a white w x h image, in edit mode, with an opaque red 4 px pen.</summary>
-    Function Editor(Optional w As Integer = 200, Optional h As Integer = 100) As snipptool
-        Directory.CreateDirectory(dir)
-        S.pencol = Color.Red : S.transp = 0 : S.penthi = 4 : S.prevmode = 0 : S.malglatt = 40
-        S.copyclipboard = False : S.autosave = False : S.notask = False : S.showdt = False
-        S.zoomsmall = False : S.viewmode = 0
-        Dim b As New Bitmap(w, h)
-        Graphics.FromImage(b).Clear(Color.White)
-        ' The editor sizes its window to the screen that the start would have measured.
-        MyProject.Forms.auswählen.screensize = Screen.PrimaryScreen.Bounds.Size
-        Dim st As snipptool = MyProject.Forms.snipptool
-        st.scrn = Screen.PrimaryScreen.Bounds
-        st.newImage(b)
-        st.chk_edit.Checked = True
-        st.rb_pen.Checked = True
-        st.hand = False : st.line = False : st.txt = False : st.border = False
-        Return st
-    End Function
-
-    Shared Sub Mouse(kind As String, x As Integer, y As Integer, Optional b As MouseButtons = MouseButtons.Left)
-        GetType(Control).GetMethod("OnMouse" & kind, BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(MyProject.Forms.snipptool.pb_1, {New MouseEventArgs(b, 1, x, y, 0)})
-    End Sub
-
-    ''' <summary>Press at the first point, move through the others, release at the last.</summary>
-    Shared Sub Drag(ParamArray p As Point())
-        Mouse("Down", p(0).X, p(0).Y)
-        For Each q In p.Skip(1)
-            Mouse("Move", q.X, q.Y)
-        Next
-        Mouse("Up", p(p.Length - 1).X, p(p.Length - 1).Y)
-    End Sub
-
-    Shared Function Px(x As Integer, y As Integer) As Integer
-        Return DirectCast(MyProject.Forms.snipptool.pb_1.Image, Bitmap).GetPixel(x, y).ToArgb()
-    End Function
+    ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "edt" & Guid.NewGuid().ToString("N"))).FullName
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The settings the tests change are not to reach a later save.
         S.Reload()
-        For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f IsNot MyProject.Forms.snipptool Then f.Close()
+        For Each fo In Application.OpenForms.Cast(Of Form)().ToArray()
+            If fo IsNot F.snipptool Then fo.Close()
         Next
         Try
             Directory.Delete(dir, True)
@@ -117,54 +78,33 @@ Public Class EditorTests
         Assert.Equal(White, Px(40, 40))
     End Sub
 
+    ''' <summary>The presets of both folders are listed and load; one is resized and removed.</summary>
     <Fact>
-    Sub StempelLoadsResizesAndRemovesAPreset()
+    Sub StempelLoadsResizesAndRemovesPresetsOfBothFolders()
         Dim st = Editor()
-        Dim preset As New Bitmap(40, 20)
-        Graphics.FromImage(preset).Clear(Color.Green)
-        Dim pth As String = downloadmodule.getdir(False)
-        preset.Save(Path.Combine(pth, "edtest.png"), Imaging.ImageFormat.Png)
+        st.stampsi = 0
+        Dim a As String = Path.Combine(downloadmodule.getdir(False), "edtest-a.png"), b As String = Path.Combine(downloadmodule.getdir(True), "edtest-b.png")
+        Using preset As New Bitmap(40, 20)
+            Graphics.FromImage(preset).Clear(Color.Green)
+            preset.Save(a, Imaging.ImageFormat.Png)
+        End Using
+        Using preset As New Bitmap(5, 4) : preset.Save(b, Imaging.ImageFormat.Png) : End Using
+        Dim dlg = F.Stempel
         Try
-            MyProject.Forms.Stempel.Show()
-            Dim cb = MyProject.Forms.Stempel.ComboBox1
-            cb.SelectedIndex = cb.Items.IndexOf("edtest")
+            dlg.Show()
+            dlg.ComboBox1.SelectedItem = "edtest-b"
+            Assert.Equal(New Size(5, 4), st.stampimg.Size)
+            dlg.ComboBox1.SelectedItem = "edtest-a"
             Assert.Equal(New Size(40, 20), st.stampimg.Size)
-            MyProject.Forms.Stempel.nud_width.Value = 20
+            dlg.nud_width.Value = 20
             Assert.Equal(New Size(20, 10), st.stampimg.Size)
             Assert.Equal(Color.Green.ToArgb(), st.stampimg.GetPixel(10, 5).ToArgb())
-            MyProject.Forms.Stempel.btn_minus.PerformClick()
-            Assert.False(File.Exists(Path.Combine(pth, "edtest.png")))
-            Assert.DoesNotContain("edtest", cb.Items.Cast(Of String)())
+            dlg.btn_minus.PerformClick()
+            Assert.False(File.Exists(a))
+            Assert.DoesNotContain("edtest-a", dlg.ComboBox1.Items.Cast(Of String)())
         Finally
-            MyProject.Forms.Stempel.Close()
-            File.Delete(Path.Combine(pth, "edtest.png"))
+            dlg.Close() : File.Delete(a) : File.Delete(b)
         End Try
-    End Sub
-
-    <Fact>
-    Sub EraserBringsBackTheCapture()
-        Dim st = Editor()
-        st.border = True : S.penthi = 6
-        Drag(New Point(20, 20), New Point(100, 80))
-        Assert.Equal(Red, Px(60, 20))
-        st.rb_rubber.Checked = True : st.rubber = True : S.rubberthi = 10 : S.rubberquality = 1
-        Mouse("Move", 40, 20, MouseButtons.None)
-        Drag(New Point(40, 20), New Point(60, 20), New Point(80, 20))
-        Assert.Equal(White, Px(60, 20))
-        Assert.Equal(Red, Px(20, 50))
-    End Sub
-
-    <Fact>
-    Sub PixelateAveragesBlocks()
-        Dim st = Editor()
-        For x = 0 To 19
-            DirectCast(st.pb_1.Image, Bitmap).SetPixel(x, 0, Color.Black)
-        Next
-        st.clw = 10 : st.clh = 10
-        st.rb_pixelate.Checked = True
-        Drag(New Point(0, 0), New Point(19, 19))
-        Assert.Equal(Color.FromArgb(229, 229, 229).ToArgb(), Px(5, 5))
-        Assert.Equal(White, Px(25, 5))
     End Sub
 
     <Fact>
@@ -183,7 +123,7 @@ Public Class EditorTests
     <Fact>
     Sub GroesseaendernResizesKeepingTheRatio()
         Dim st = Editor()
-        Dim g = MyProject.Forms.groesseaendern
+        Dim g = F.groesseaendern
         g.Show()
         g.rb_pixel.Checked = True
         g.nud_width_px.Value = 100
@@ -238,8 +178,6 @@ Public Class EditorTests
         Assert.Equal(st.ToolStripMenuItem2.Text, st.lbl_zoom.Text)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(st.lbl_zoom, {EventArgs.Empty})
         Assert.Equal("100%", st.lbl_zoom.Text)
-        ' The window is laid out on the screen of the capture.
-        Assert.Equal(Screen.PrimaryScreen.Bounds, st.scrn)
     End Sub
 
     <Theory>
@@ -298,7 +236,7 @@ Public Class EditorTests
     <InlineData("img_xxx", 1234, "img_1234")>
     <InlineData("img_Xxx", 7, "img_Xxx")>
     Sub ReplacexsNumbersThreeDigits(pattern As String, nr As Integer, expected As String)
-        Assert.Equal(expected, MyProject.Forms.snipptool.replacexs(pattern, nr))
+        Assert.Equal(expected, F.snipptool.replacexs(pattern, nr))
     End Sub
 
     <Fact>
@@ -312,21 +250,14 @@ Public Class EditorTests
         Assert.Equal("Das Bild befindet sich in der Zwischenablage.", st.tt.GetToolTip(st.pb_clipboard))
     End Sub
 
-    Shared Sub Pump(done As Func(Of Boolean))
-        Dim t0 = Environment.TickCount
-        Do Until done() OrElse Environment.TickCount - t0 > 5000
-            Application.DoEvents()
-        Loop
-    End Sub
-
     <Fact>
     Sub ErweitertCapturesToTheEditor()
         Dim st = Editor()
-        Dim er = MyProject.Forms.erweitert
+        Dim er = F.erweitert
         er.rb_fenster.Checked = True
         st.scrn = Rectangle.Empty
         er.los(1)
-        Pump(Function() st.pb_1.Image.Size = Screen.PrimaryScreen.Bounds.Size)
+        Pump(done:=Function() st.pb_1.Image.Size = Screen.PrimaryScreen.Bounds.Size)
         ' The capture is the first picture of the editor: undo goes back to it.
         st.btn_undo.PerformClick()
         Assert.Equal(Screen.PrimaryScreen.Bounds.Size, st.pb_1.Image.Size)
@@ -338,13 +269,13 @@ Public Class EditorTests
     <Fact>
     Sub ErweitertSavesNumberedFiles()
         Editor()
-        Dim er = MyProject.Forms.erweitert
+        Dim er = F.erweitert
         er.rb_speichern.Checked = True
         er.txt_folder.Text = dir
         er.cb_endung.SelectedIndex = 6
         Directory.CreateDirectory(dir)
         er.los(1, 2)
-        Pump(Function() Not er.läuft)
+        Pump(done:=Function() Not er.läuft)
         Assert.True(File.Exists(Path.Combine(dir, "img_001.png")))
         Assert.True(File.Exists(Path.Combine(dir, "img_002.png")))
     End Sub

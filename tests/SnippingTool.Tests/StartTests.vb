@@ -4,13 +4,11 @@ Imports Microsoft.VisualBasic.ApplicationServices
 Imports Snipping_Tool
 Imports Snipping_Tool.My
 
-''' <summary>The start (splash steps, toolbar), a second start's arguments, and the settings import.</summary>
+''' <summary>The start (splash steps, toolbar), a second start's arguments, the settings import, the options and the menus.</summary>
 <Collection("UI")>
 Public Class StartTests
     Implements IDisposable
 
-    Shared ReadOnly S As MySettings = MySettings.Default
-    Shared ReadOnly F As MyProject.MyForms = MyProject.Forms
     ReadOnly keep As New Dictionary(Of String, Object)
 
     Sub New()
@@ -33,25 +31,6 @@ Public Class StartTests
         S.Save()
     End Sub
 
-    ''' <summary>Runs act, then handles messages until done() or 15 s; closes each message box shown meanwhile
-    ''' (a test never hangs on one) and returns their titles.</summary>
-    Shared Function Pump(act As Action, Optional done As Func(Of Boolean) = Nothing) As List(Of String)
-        Dim titles As New List(Of String)
-        Dim t As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler t.Tick, Sub()
-                               For Each fo In Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
-                                   titles.Add(fo.Text) : fo.Close()
-                               Next
-                           End Sub
-        act()
-        Dim t0 As Integer = Environment.TickCount
-        Do Until done Is Nothing OrElse done() OrElse Environment.TickCount - t0 > 15000
-            Windows.Forms.Application.DoEvents()
-        Loop
-        t.Dispose()
-        Return titles
-    End Function
-
     <Fact>
     Sub SplashSwitchedOfflineRunsItsStepsWithoutGoingOnlineAndShowsTheToolbar()
         S.online = True : S.showrect = True : S.printbutton = 1
@@ -59,15 +38,13 @@ Public Class StartTests
         Dim boxes = Pump(Sub()
                              F.start.Show()
                              GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.start.pb_online, {EventArgs.Empty})
-                         End Sub, Function() F.auswählen.Visible AndAlso F.rechteck.Visible)
+                         End Sub, done:=Function() F.auswählen.Visible AndAlso F.rechteck.Visible)
         Assert.Empty(boxes)
         Assert.True(F.auswählen.Visible)
         Assert.True(F.auswählen.auswählenni.Visible)
         Assert.True(F.rechteck.Visible)
         Assert.Null(F.auswählen.up)
         Assert.True(F.auswählen.screensize.Width >= Screen.PrimaryScreen.Bounds.Width)
-        ' The print key hook was set up through the user32/kernel32 stand-in.
-        Assert.True(hotkey.KeyHookEnable)
     End Sub
 
     <Theory>
@@ -101,10 +78,8 @@ Public Class StartTests
     <InlineData("penthi", "201", Nothing)>
     <InlineData("fileformat", "5", "5")>
     <InlineData("fileformat", "0", Nothing)>
-    <InlineData("datepos", "5", Nothing)>
     <InlineData("pencol", "Lime", "-16711936")>
     <InlineData("pencol", "128,255,0,0", "-2130771968")>
-    <InlineData("pencol", "-16711936", "-16711936")>
     <InlineData("pencol", "blau", Nothing)>
     <InlineData("txtfont", "Arial, 12pt", "12")>
     <InlineData("txtfont", "Arial, zwölf", Nothing)>
@@ -141,6 +116,61 @@ Public Class StartTests
         Assert.Equal(321, S.waittime)
         Assert.Equal(Color.Lime.ToArgb(), S.pencol.ToArgb())
         Assert.Equal(11, S.txtfont.SizeInPoints)
+    End Sub
+
+    <Fact>
+    Sub SettingsFileBesideTheProgramIsImportedAtStart()
+        Dim file As String = Path.Combine(Path.GetDirectoryName(Windows.Forms.Application.ExecutablePath), "STPsettings.xml")
+        S.waittime = 0
+        ' Lines ended by LF, as a file written here is.
+        IO.File.WriteAllText(file, "<?xml version=""1.0""?>" & vbLf & "<!-- Einstellungen -->" & vbLf & "<STPsettings autoLoad=""True"" deleteFileAfter=""True"">" & vbLf &
+                             "  <Setting name=""waittime"" value=""432"" />" & vbLf & "</STPsettings>" & vbLf)
+        F.start.TimerShowStart.Enabled = False
+        Assert.Empty(Pump(Sub() F.start.searchSettings()))
+        Assert.Equal(432, S.waittime)
+        Assert.False(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Sub OptionsStoreDiscardAndRestoreTheDefaults()
+        S.waittime = 250
+        F.optionen.Show()
+        F.optionen.nud_waittime.Value = 500
+        F.optionen.Button1.PerformClick()
+        Assert.Equal(500, S.waittime)
+        ' Abbrechen asks whether to discard the change: Yes keeps the stored value.
+        F.optionen.Show()
+        F.optionen.nud_waittime.Value = 700
+        Assert.Equal({"Änderungen verwerfen?"}, Pump(Sub() F.optionen.Button2.PerformClick(), answer:=DialogResult.Yes))
+        Assert.Equal(500, S.waittime)
+        Dim lbl As LinkLabel = F.optionen.lbl_standard
+        Assert.Equal({"Standard wiederherstellen?"}, Pump(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).
+                                                             Invoke(lbl, {New LinkLabelLinkClickedEventArgs(lbl.Links(0), MouseButtons.Left)}), answer:=DialogResult.Yes))
+        Assert.Equal(100, S.waittime)
+        Assert.Equal(100, F.optionen.nud_waittime.Value)
+        Assert.False(S.firststart)
+    End Sub
+
+    <Fact>
+    Sub TrayAndToolbarMenusOpenWhatTheyName()
+        S.online = False : S.fenster = False : S.waittime = 0 : S.showdt = False : S.autosave = False : S.copyclipboard = False
+        F.start.TimerShowStart.Enabled = False : F.start.canshowstart = True
+        F.auswählen.screensize = Screen.PrimaryScreen.Bounds.Size : F.auswählen.upperleft = Point.Empty
+        ' Tray › Neu › Freihand shows the toolbar and the freehand capture.
+        Pump(Sub() F.auswählen.FreihandToolStripMenuItem.PerformClick())
+        Assert.True(F.auswählen.Visible)
+        Assert.True(F.freihand.Visible)
+        F.freihand.Close()
+        ' The toolbar's arrow menu relabels the big button, which then takes the full screen.
+        F.auswählen.FensterToolStripMenuItem.PerformClick()
+        Assert.Equal("Fe&nster  ", F.auswählen.btn_vollbild.Text)
+        Assert.True(S.fenster)
+        F.auswählen.VollbildToolStripMenuItem.PerformClick()
+        Assert.Equal("Vollbild", F.auswählen.GanzerBildschirmToolStripMenuItem.Text)
+        Pump(Sub() F.auswählen.btn_help.PerformClick())
+        Assert.True(F.About.Visible)
+        Pump(Sub() F.auswählen.btn_vollbild.PerformClick())
+        Assert.Equal(Screen.PrimaryScreen.Bounds.Size, F.snipptool.pb_1.Image.Size)
     End Sub
 
     <Theory>

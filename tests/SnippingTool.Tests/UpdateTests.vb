@@ -99,22 +99,4 @@ Public Class UpdateTests
             downloadmodule.helpfile = old
         End Try
     End Sub
-
-    <Fact>
-    Sub StempelListsAndLoadsPresetsOfBothFolders()
-        Dim a As String = Path.Combine(getdir(False), "stp-test-a.png"), b As String = Path.Combine(getdir(True), "stp-test-b.png")
-        Using bmp As New Bitmap(7, 3) : bmp.Save(a) : End Using
-        Using bmp As New Bitmap(5, 4) : bmp.Save(b) : End Using
-        Dim st As Snipping_Tool.snipptool = MyProject.Forms.snipptool
-        st.stampimg = New Bitmap(2, 2) : st.originalimg = New Bitmap(2, 2) : st.stampsi = 0
-        Dim f As New Stempel
-        Try
-            f.Show()
-            f.ComboBox1.SelectedItem = "stp-test-b"
-            Assert.Equal(New Size(5, 4), st.originalimg.Size)
-            Assert.Contains("stp-test-a", f.ComboBox1.Items.Cast(Of String))
-        Finally
-            f.Dispose() : File.Delete(a) : File.Delete(b)
-        End Try
-    End Sub
 End Class
