@@ -10,8 +10,9 @@ namespace ExpTreeLib
 {
     /// <summary>
     /// An item of the shell's namespace, built from the file system: the Desktop at the root,
-    /// "My Computer" (a shell-only item) whose children are the drives, and folders whose
-    /// children are their subfolders. Shell-only items have "::" paths.
+    /// "My Computer" (a shell-only item) whose children are the drives, the "Recycle Bin" (a
+    /// shell-only item without children), and folders whose children are their subfolders.
+    /// Shell-only items have "::" paths.
     /// </summary>
     public class CShItem
     {
@@ -41,8 +42,9 @@ namespace ExpTreeLib
         /// <summary>The Desktop, whose path is not a folder.</summary>
         public static CShItem GetDeskTop() => new CShItem("Desktop", DesktopPath);
 
-        /// <summary>The folders under this item: My Computer and the Desktop's folders under the
-        /// Desktop, the drives under My Computer, the subfolders under a folder.</summary>
+        /// <summary>The folders under this item: My Computer, the Recycle Bin and the Desktop's
+        /// folders under the Desktop, the drives under My Computer, the subfolders under a
+        /// folder.</summary>
         public List<CShItem> GetDirectories()
         {
             var list = new List<CShItem>();
@@ -57,6 +59,7 @@ namespace ExpTreeLib
             if (m_Path == DesktopPath)
             {
                 list.Add(new CShItem(strMyComputer, MyComputerPath));
+                list.Add(new CShItem("Recycle Bin", "::{645FF040-5081-101B-9F08-00AA002F954E}"));
                 dir = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory);
             }
 

@@ -75,12 +75,10 @@ public class CheckedExpTreeTests : IDisposable
     [Fact]
     public void ShellOnlyItemRefusesTheCheckButTheDesktopRecordsItsFolder()
     {
-        TreeNode alpha = Show("Alpha");
-        var shellOnly = new TreeNode("Network") { Tag = new CShItem("::{F02C1A0D-BE21-4350-88B0-7367FC96EF3C}") };
-        alpha.Parent.Nodes.Add(shellOnly);
-        shellOnly.Checked = true;
-        alpha.Parent.Checked = true;
-        Assert.False(shellOnly.Checked);
+        TreeNode recycleBin = Show("Recycle Bin");
+        recycleBin.Checked = true;
+        recycleBin.Parent.Checked = true;
+        Assert.False(recycleBin.Checked);
         Assert.Contains(desk, tree.CheckedDirectories);
         Assert.DoesNotContain(tree.CheckedDirectories, d => d.Contains("::"));
     }
