@@ -23,9 +23,7 @@ void *new(uint64_t size)
 		AfxThrowMemoryException();
 	return p;
 }
-void *NewArray(uint64_t size) { return new(size); }
 void delete(void *p) { free(p); }
-void DeleteArray(void *p) { free(p); }
 
 /* The native C runtime's exit and the native half's own clean-up: nothing native to end here. */
 void _cexit(void) { }

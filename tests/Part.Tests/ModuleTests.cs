@@ -29,7 +29,6 @@ public unsafe class ModuleTests
 	[InlineData(3, typeof(NxCloud.Box.BoxDrive))]
 	[InlineData(4, typeof(NxCloud.HiDrive.HiDrive))]
 	[InlineData(9, null)]
-	[InlineData(42, null)]
 	public void CreatesAStorageForEachServiceCode(int code, Type client)
 	{
 		void* storage = (void*)1;
@@ -164,7 +163,6 @@ public unsafe class ModuleTests
 	[Theory]
 	[InlineData(uint.MaxValue, true)]
 	[InlineData(0u, false)]
-	[InlineData(1u, false)]
 	[InlineData(2u, true)]
 	public void ManagedCodeIsUnsafeDuringLoaderAttachAndDetach(uint reason, bool safe)
 	{

@@ -20,10 +20,7 @@ namespace b
 	{
 		internal ModuleLoadExceptionHandlerException(string message, Exception innerException, Exception nestedException) : base(message, innerException)
 		{
-			NestedException = nestedException;
 		}
-
-		internal Exception NestedException { get; }
 	}
 
 	// Runs the module's unload handlers when the domain unloads or the process exits.
