@@ -64,14 +64,28 @@ public class ProgramTests : IDisposable
     }
 
     [Fact]
-    public void UndoKeepsBackupWhenAFolderCannotGoBack()
+    public void UndoKeepsBackupWhenAFolderCannotGoBackAndCanBeRetried()
     {
-        Run(List("a"), "backup", P("bk"));
+        string list = List("a");
+        File.WriteAllText(P("a/f.txt"), "kept");
+        Run(list, "backup", P("bk"));
         File.WriteAllText(P("a"), "a file now stands where the folder was");
         File.WriteAllText(P("index.xml"), "<Backup><Folder Index=\"0\">" + P("a") + "</Folder></Backup>");
         Assert.Equal(0, Run("undo", P("bk.zip"), P("index.xml"), P("restore")));
         Assert.True(File.Exists(P("bk.zip")) && File.Exists(P("index.xml")) && Directory.Exists(P("restore/0")));
         Assert.Contains("Error could not Move to Directory : " + P("a"), File.ReadAllText(P("tmp/temp-efc.txt")));
+        File.Delete(P("a"));
+        Assert.Equal(1, Run("undo", P("bk.zip"), P("index.xml"), P("restore")));
+        Assert.Equal("kept", File.ReadAllText(P("a/f.txt")));
+    }
+
+    [Fact]
+    public void BackupFolderStaysWhenTheZipCannotBeWritten()
+    {
+        Directory.CreateDirectory(P("bk.zip"));
+        Assert.Equal(0, Run(List("a"), "backup", P("bk")));
+        Assert.True(Directory.Exists(P("bk/0/sub")));
+        Assert.Contains("Error could not Zip Backup Folder !", File.ReadAllText(P("tmp/temp-efc.txt")));
     }
 
     [Fact]
@@ -80,6 +94,8 @@ public class ProgramTests : IDisposable
         Assert.Equal(0, Run(P("nolist.txt")));
         Assert.Contains("Error occured !", File.ReadAllText(P("tmp/temp-efc.txt")));
         Assert.Equal(0, Run());
+        Directory.Delete(P("tmp"), true);
+        Assert.Equal(0, Run(List("a")));
     }
 
     [Fact]

@@ -12,9 +12,9 @@ namespace EmptyFolderCleaner
         {
             if (Directory.Exists(strSourceDir))
             {
-                // Directory.Move cannot cross volumes, so a different root falls back to copy then
-                // delete.
-                if (Directory.GetDirectoryRoot(strSourceDir) == Directory.GetDirectoryRoot(strDestDir))
+                // Directory.Move cannot cross volumes and does not keep the source, so a different
+                // root or a kept source falls back to copy, then delete.
+                if (bDelSource && Directory.GetDirectoryRoot(strSourceDir) == Directory.GetDirectoryRoot(strDestDir))
                 {
                     Directory.Move(strSourceDir, strDestDir);
                 }

@@ -77,10 +77,12 @@ namespace EmptyFolderCleaner
                         {
                             // Removes a file occupying the backup path so CreateDirectory can
                             // succeed; an existing directory stays as is.
-                            System.IO.File.Delete(folderbackup);
+                            if (System.IO.File.Exists(folderbackup))
+                                System.IO.File.Delete(folderbackup);
                             System.IO.Directory.CreateDirectory(folderbackup);
 
-                            zip.ExtractAll(folderbackup);
+                            // A retried undo finds the files of the failed one there already.
+                            zip.ExtractAll(folderbackup, ExtractExistingFileAction.OverwriteSilently);
 
                             XmlDocument xdocIndex = new XmlDocument();
                             xdocIndex.Load(fileindex);
@@ -227,11 +229,12 @@ namespace EmptyFolderCleaner
 
                         if (args.Length >= 3 && args[1].ToLower() == "backup")
                         {
+                            bool zipped = false;
                             try
                             {
                                 // Creates folder + ".zip" beside the backup folder, e.g.
                                 // "C:\\bk\\run1.zip" for "C:\\bk\\run1".
-                                ZipHelper.ZipBackup(folder + ".zip", folder);
+                                zipped = ZipHelper.ZipBackup(folder + ".zip", folder);
 
                             }
                             catch (Exception ex)
@@ -243,8 +246,8 @@ namespace EmptyFolderCleaner
                             // Short pause before deleting the folder the zip was just built from.
                             System.Threading.Thread.Sleep(500);
 
-                            // The backup folder is deleted even when zipping failed.
-                            if (System.IO.Directory.Exists(folder))
+                            // The backup folder is deleted only once it is in the zip.
+                            if (zipped && System.IO.Directory.Exists(folder))
                             {
                                 try
                                 {
@@ -269,11 +272,14 @@ namespace EmptyFolderCleaner
             }
             finally
             {
-                // sw is null here if the log could not be opened, so this line then throws.
-                sw.Flush();
-                sw.Close();
-                sw.Dispose();
-                sw = null;
+                // sw is null here if the log could not be opened.
+                if (sw != null)
+                {
+                    sw.Flush();
+                    sw.Close();
+                    sw.Dispose();
+                    sw = null;
+                }
             }
 
             //Tout est ok, on renvoie 1
@@ -302,8 +308,8 @@ namespace EmptyFolderCleaner
         {
             if (Directory.Exists(strSourceDir))
             {
-                // Same-root paths use a rename; otherwise copy then delete.
-                if (Directory.GetDirectoryRoot(strSourceDir) == Directory.GetDirectoryRoot(strDestDir))
+                // Same-root paths use a rename when the source goes; otherwise copy, then delete.
+                if (bDelSource && Directory.GetDirectoryRoot(strSourceDir) == Directory.GetDirectoryRoot(strDestDir))
                 {
                     Directory.Move(strSourceDir, strDestDir);
                 }
