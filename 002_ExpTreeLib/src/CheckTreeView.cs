@@ -86,9 +86,9 @@ namespace ExpTreeLib
                         break;
                     // When My Computer is checked, every unchecked entry except UNC paths
                     // (starting with \\) is cleared, since all drives are now checked. Otherwise
-                    // only entries under strPath are cleared, by plain prefix, so checking C:\A
-                    // also clears C:\AB.
-                    if (tmpCheckedTree.ExplicitNotCheckedSubDirectories[i].StartsWith(strPath) | csh.GetFileName() == CShItem.strMyComputer & !tmpCheckedTree.ExplicitNotCheckedSubDirectories[i].StartsWith(@"\\"))
+                    // only entries under strPath are cleared, compared up to a separator, so
+                    // checking C:\A leaves C:\AB.
+                    if ((tmpCheckedTree.ExplicitNotCheckedSubDirectories[i] + Path.DirectorySeparatorChar).StartsWith(strPath.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar) | csh.GetFileName() == CShItem.strMyComputer & !tmpCheckedTree.ExplicitNotCheckedSubDirectories[i].StartsWith(@"\\"))
                     {
                         tmpCheckedTree.ExplicitNotCheckedSubDirectories.RemoveAt(i);
                         // Step back after RemoveAt so the item that slid into slot i is not
@@ -101,6 +101,10 @@ namespace ExpTreeLib
             }
             else
             {
+                // Unchecking My Computer takes back the drive roots its check recorded.
+                if (csh.GetFileName() == CShItem.strMyComputer)
+                    foreach (DriveInfo di in DriveInfo.GetDrives())
+                        tmpCheckedTree.CheckedDirectories.Remove(di.RootDirectory.FullName);
                 tmpCheckedTree.CheckedDirectories.Remove(strPath);
 
                 // An unchecked folder is remembered as an exception only when subfolders inherit

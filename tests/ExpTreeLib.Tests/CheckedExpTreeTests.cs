@@ -40,10 +40,12 @@ public class CheckedExpTreeTests : IDisposable
     public void CheckedFolderIsRecordedAndItsChildrenShowCheckedWhenExpanded()
     {
         TreeNode alpha = Show("Alpha");
+        tree.ExplicitNotCheckedSubDirectories.AddRange(new[] { Dir("Alpha/a1"), Dir("AlphaB") });
         alpha.Checked = true;
         alpha.Expand();
         Assert.Contains(Dir("Alpha"), tree.CheckedDirectories);
         Assert.All(alpha.Nodes.Cast<TreeNode>(), n => Assert.True(n.Checked));
+        Assert.Equal(new[] { Dir("AlphaB") }, tree.ExplicitNotCheckedSubDirectories);
     }
 
     [Theory]
@@ -62,7 +64,7 @@ public class CheckedExpTreeTests : IDisposable
     }
 
     [Fact]
-    public void CheckingMyComputerRecordsEveryDriveAndClearsAllButUncExceptions()
+    public void CheckingMyComputerRecordsEveryDriveAndClearsAllButUncExceptionsUntilUnchecked()
     {
         TreeNode myComputer = Show(CShItem.strMyComputer);
         tree.ExplicitNotCheckedSubDirectories.AddRange(new[] { Dir("Alpha/a1"), @"\\server\share" });
@@ -70,6 +72,8 @@ public class CheckedExpTreeTests : IDisposable
         foreach (DriveInfo di in DriveInfo.GetDrives())
             Assert.Contains(di.RootDirectory.FullName, tree.CheckedDirectories);
         Assert.Equal(new[] { @"\\server\share" }, tree.ExplicitNotCheckedSubDirectories);
+        myComputer.Checked = false;
+        Assert.Empty(tree.CheckedDirectories);
     }
 
     [Fact]
