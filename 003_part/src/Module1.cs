@@ -939,8 +939,8 @@ internal unsafe partial class Module1
 		CNxStorageBase* cNxStorageBase;
 		try
 		{
-			// Adds the resolver again on every call; the same handler can therefore end up
-			// registered several times.
+			// Takes the resolver off before adding it, so that it stays registered once.
+			AppDomain.CurrentDomain.AssemblyResolve -= new ResolveEventHandler(AssemblyResolver.MyResolveEventHandler);
 			AppDomain.CurrentDomain.AssemblyResolve += new ResolveEventHandler(AssemblyResolver.MyResolveEventHandler);
 			cNxStorageBase = null;
 			switch (eStorage)

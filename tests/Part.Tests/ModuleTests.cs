@@ -1,4 +1,5 @@
 using System;
+using System.Reflection;
 using System.Runtime.InteropServices;
 using Xunit;
 
@@ -34,6 +35,9 @@ public unsafe class ModuleTests
 		void* storage = (void*)1;
 		Assert.Equal(client == null ? E_INVALIDARG : 0, Module1.NxCloudStorageCreate((tagNX_CLOUDSTORAGE)code, &storage));
 		Assert.Equal(client, storage == null ? null : Module1.GetCloudStorage(&((CNxStorageBase*)storage)->CloudStorage).GetType());
+		Module1.NxCloudStorageCreate((tagNX_CLOUDSTORAGE)code, &storage);
+		var resolvers = (Delegate)typeof(AppDomain).GetField("AssemblyResolve", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(AppDomain.CurrentDomain);
+		Assert.Single(resolvers.GetInvocationList(), d => d.Method.Name == "MyResolveEventHandler");
 	}
 
 	[Fact]
