@@ -1,6 +1,6 @@
 Public NotInheritable Class FirstStart
     Dim pos As Point
-    Dim secondsLeft As Integer
+    Dim secondsLeft As Integer = 5
 
     ''' <summary>
     ''' Closing is refused while secondsLeft is above zero, so Alt+F4 and the title-bar button also

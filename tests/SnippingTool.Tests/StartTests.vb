@@ -173,6 +173,18 @@ Public Class StartTests
         Assert.Equal(Screen.PrimaryScreen.Bounds.Size, F.snipptool.pb_1.Image.Size)
     End Sub
 
+    <Fact>
+    Sub FirstStartClosesOnlyAfterItsCountdown()
+        Dim fs = F.FirstStart
+        Pump(Sub() fs.Show())
+        Assert.False(fs.btn_close.Enabled)
+        fs.Close()
+        Assert.True(fs.Visible)
+        Pump(done:=Function() fs.btn_close.Enabled)
+        fs.btn_close.PerformClick()
+        Assert.False(fs.Visible)
+    End Sub
+
     <Theory>
     <InlineData("abc", 3)>
     <InlineData("Größe", 7)>
