@@ -24,7 +24,7 @@ Public Class start
         For Each cmd As String In Environment.GetCommandLineArgs
             ' Only the last character of each argument counts. "r" or "f" ends the scan and clears
             ' any earlier "h".
-            Dim endstr As String = cmd.Substring(cmd.Length - 1)
+            Dim endstr As String = cmd.Substring(Math.Max(cmd.Length - 1, 0))
             Select Case endstr
                 Case "h"
                     hiddenstart = True

@@ -51,6 +51,7 @@ Public Class StartTests
     <InlineData("x/h", False, "")>
     <InlineData("h -f", True, "freihand")>
     <InlineData("/r f h", True, "rechteck")>
+    <InlineData(" h", False, "")>
     Sub SecondStartPassesItsArguments(args As String, toolbar As Boolean, capture As String)
         F.start.TimerShowStart.Enabled = False : F.start.canshowstart = True
         F.auswählen.screensize = Screen.PrimaryScreen.Bounds.Size : F.auswählen.openrect = False

@@ -9,7 +9,7 @@ Namespace My
             Dim CmdMin As Boolean = False
             For Each arg As String In e.CommandLine
                 ' Only the last character counts, so "-r", "/r" and "r" all select the same mode.
-                Dim argument As String = arg.Substring(arg.Length - 1)
+                Dim argument As String = arg.Substring(Math.Max(arg.Length - 1, 0))
                 Select Case argument
                     Case "h"
                         CmdMin = True
