@@ -123,6 +123,8 @@ Public Class start
             Else : My.Settings.loadedSettingFile = New Date(2011, 1, 1)
             End If
         Catch
+            ' The file is passed over; the icon and the timer stopped above are restored.
+            pb_online.Image = If(onl, My.Resources.online, My.Resources.offline) : startstoptimer()
         End Try
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowStart.Tick

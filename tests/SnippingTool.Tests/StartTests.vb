@@ -130,6 +130,12 @@ Public Class StartTests
         Assert.Empty(Pump(Sub() F.start.searchSettings()))
         Assert.Equal(432, S.waittime)
         Assert.False(IO.File.Exists(file))
+        ' A file of fewer than three lines is passed over, and the splash steps go on.
+        IO.File.WriteAllText(file, "<STPsettings autoLoad=""True"" />")
+        F.start.TimerShowStart.Enabled = True
+        F.start.searchSettings()
+        IO.File.Delete(file)
+        Assert.True(F.start.TimerShowStart.Enabled)
     End Sub
 
     <Fact>
