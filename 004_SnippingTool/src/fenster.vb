@@ -117,6 +117,7 @@ Public Class fenster
             If Not snipptool.Visible Then
                 snipptool.Show()
             End If
+            s = Environment.TickCount
             While Environment.TickCount - s < 10
             End While
             SetForegroundWindow(snipptool.Handle)
