@@ -9,7 +9,8 @@ Public Class groesseaendern
     Dim resolutionChanged As Boolean = False 'Flag, ob die Auflösung geändert wird.
 
     Private Sub groesseaendern_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        pb_img.Image = snipptool.pb_1.Image
+        ' A copy, so a resolution changed here reaches the editor's image only through OK.
+        pb_img.Image = snipptool.pb_1.Image.Clone()
         With CType(pb_img.Image, Bitmap)
             pb_img.Size = .Size
             orgsize = .Size
@@ -46,6 +47,11 @@ Public Class groesseaendern
 
     Private Sub btn_abort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_abort.Click
         Me.Close()
+    End Sub
+
+    Private Sub groesseaendern_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Only the copy made in Load; the editor's image stays.
+        pb_img.Image.Dispose()
     End Sub
 
     Private Sub chk_seitenverhaeltnis_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_seitenverhaeltnis.CheckedChanged

@@ -131,6 +131,13 @@ Public Class EditorTests
         Assert.Equal(New Size(100, 50), st.pb_1.Image.Size)
         ' The window stays wide enough for the tool bars.
         Assert.True(st.Width >= st.MinimumSize.Width)
+        ' Abbrechen leaves the image's resolution as it was.
+        Dim dpi As Single = st.pb_1.Image.HorizontalResolution
+        g = F.groesseaendern
+        g.Show()
+        g.nud_resolution_h.Value = 150
+        g.btn_abort.PerformClick()
+        Assert.Equal(dpi, st.pb_1.Image.HorizontalResolution)
     End Sub
 
     <Fact>
