@@ -167,10 +167,14 @@ Public Class Stempel
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_resize.Click
+        Dim oldimg As Bitmap = snipptool.stampimg
         snipptool.stampimg = New Bitmap(snipptool.originalimg.Width, snipptool.originalimg.Height)
         Dim img As Graphics = Graphics.FromImage(snipptool.stampimg)
         img.DrawImage(snipptool.originalimg, New Rectangle(0, 0, snipptool.stampimg.Width, snipptool.stampimg.Height))
+        img.Dispose()
         prev()
+        ' Disposed only after prev has put the new image into both previews.
+        oldimg.Dispose()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ok.Click
@@ -180,12 +184,15 @@ Public Class Stempel
     Sub sizech()
         If Not ready Then Return
         ' Always resamples from originalimg, so repeated resizes do not stack quality loss.
+        Dim oldimg As Bitmap = snipptool.stampimg
         snipptool.stampimg = New Bitmap(Convert.ToInt32(nud_width.Value), Convert.ToInt32(nud_height.Value))
         Dim img As Graphics = Graphics.FromImage(snipptool.stampimg)
         img.InterpolationMode = InterpolationMode.HighQualityBicubic
         img.CompositingQuality = CompositingQuality.HighQuality
         img.DrawImage(snipptool.originalimg, New Rectangle(0, 0, snipptool.stampimg.Width, snipptool.stampimg.Height))
+        img.Dispose()
         prev()
+        oldimg.Dispose()
     End Sub
 
     Private Sub nud_width_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -260,9 +267,10 @@ Public Class Stempel
     Private Sub btn_minus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_minus.Click
         Try
             If System.IO.File.Exists(pth + "\" + ComboBox1.SelectedItem.ToString + ".png") = True Then
+                ' Deleted first, so a failed delete leaves both images usable.
+                System.IO.File.Delete(pth + "\" + ComboBox1.SelectedItem.ToString + ".png")
                 snipptool.stampimg.Dispose()
                 snipptool.originalimg.Dispose()
-                System.IO.File.Delete(pth + "\" + ComboBox1.SelectedItem.ToString + ".png")
             End If
             ' Placeholders keep stampimg and originalimg usable after the files are removed.
             snipptool.stampimg = New Bitmap(2, 2)
@@ -272,7 +280,8 @@ Public Class Stempel
             ComboBox1.SelectedIndex = 0
             refreshcb()
             prev()
-        Catch
+        Catch ex As Exception
+            MsgBox("Die Vorauswahl konnte nicht gelöscht werden:" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Fehler!")
         End Try
     End Sub
 
