@@ -182,8 +182,11 @@ Public Class freihand
             Do
             Loop Until (Environment.TickCount - ticks) >= My.Settings.waittime
             myGraphic.CopyFromScreen(x, y, 0, 0, New Size(w, h))
-            myGraphic.FillRegion(New SolidBrush(My.Settings.fhbackground), myRegion)
+            Using brush As New SolidBrush(My.Settings.fhbackground)
+                myGraphic.FillRegion(brush, myRegion)
+            End Using
             myGraphic.Dispose()
+            .Dispose() : myPath.Dispose()
 
             snipptool.fenster = False
             snipptool.scrn = Screen.FromRectangle(New Rectangle(x, y, w, h)).Bounds
