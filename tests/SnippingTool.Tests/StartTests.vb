@@ -51,6 +51,7 @@ Public Class StartTests
     <InlineData("x/h", False, "")>
     <InlineData("h -f", True, "freihand")>
     <InlineData("/r f h", True, "rechteck")>
+    <InlineData(" h", False, "")>
     Sub SecondStartPassesItsArguments(args As String, toolbar As Boolean, capture As String)
         F.start.TimerShowStart.Enabled = False : F.start.canshowstart = True
         F.auswählen.screensize = Screen.PrimaryScreen.Bounds.Size : F.auswählen.openrect = False
@@ -129,6 +130,12 @@ Public Class StartTests
         Assert.Empty(Pump(Sub() F.start.searchSettings()))
         Assert.Equal(432, S.waittime)
         Assert.False(IO.File.Exists(file))
+        ' A file of fewer than three lines is passed over, and the splash steps go on.
+        IO.File.WriteAllText(file, "<STPsettings autoLoad=""True"" />")
+        F.start.TimerShowStart.Enabled = True
+        F.start.searchSettings()
+        IO.File.Delete(file)
+        Assert.True(F.start.TimerShowStart.Enabled)
     End Sub
 
     <Fact>
@@ -171,6 +178,18 @@ Public Class StartTests
         Assert.True(F.About.Visible)
         Pump(Sub() F.auswählen.btn_vollbild.PerformClick())
         Assert.Equal(Screen.PrimaryScreen.Bounds.Size, F.snipptool.pb_1.Image.Size)
+    End Sub
+
+    <Fact>
+    Sub FirstStartClosesOnlyAfterItsCountdown()
+        Dim fs = F.FirstStart
+        Pump(Sub() fs.Show())
+        Assert.False(fs.btn_close.Enabled)
+        fs.Close()
+        Assert.True(fs.Visible)
+        Pump(done:=Function() fs.btn_close.Enabled)
+        fs.btn_close.PerformClick()
+        Assert.False(fs.Visible)
     End Sub
 
     <Theory>
