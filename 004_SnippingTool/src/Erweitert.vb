@@ -28,8 +28,8 @@ Public Class erweitert
   End Sub
 
   Private Sub btn_ok_uhrzeit_Click(sender As System.Object, e As System.EventArgs) Handles btn_ok_uhrzeit.Click
-    ' The boxes hold at most two digits, so only the upper bounds need checking.
-    If CDbl(txt_stunde.Text) > 23 OrElse CDbl(txt_minute.Text) > 59 OrElse CDbl(txt_sekunde.Text) > 59 Then
+    ' The boxes hold at most two digits or nothing, so an empty box and the upper bounds need checking.
+    If txt_stunde.Text = "" OrElse txt_minute.Text = "" OrElse txt_sekunde.Text = "" OrElse CDbl(txt_stunde.Text) > 23 OrElse CDbl(txt_minute.Text) > 59 OrElse CDbl(txt_sekunde.Text) > 59 Then
       MsgBox("Fehler. Ungültige Uhrzeit!")
       Exit Sub
     End If
@@ -52,9 +52,10 @@ Public Class erweitert
 
     End Function
   Private Sub txt_TextChanged(ByVal sender As TextBox, ByVal e As EventArgs) Handles txt_sekunde.TextChanged, txt_stunde.TextChanged, txt_minute.TextChanged
-    ' Setting Text raises TextChanged again, so this repeats until only digits remain.
+    ' Only the characters that are not digits are removed; setting Text raises TextChanged again,
+    ' which then finds only digits.
     If sender.Text <> Nothing And Not istzahl(sender.Text) Then
-            sender.Text = sender.Text.Substring(0, sender.Text.Length - 1)
+            sender.Text = New String(sender.Text.Where(AddressOf Char.IsDigit).ToArray())
       sender.SelectionStart = sender.Text.Length
     End If
     End Sub
@@ -162,6 +163,7 @@ Public Class erweitert
       Catch ex As Exception
         MsgBox("Fehler beim erstellen der Datei:" & vbNewLine & ex.Message)
       End Try
+      bm.Dispose()
     End If
     auswählen.notifiycontext1.Items(2).Text = "Erweitert (Noch " & verbleibend & " Foto" & IIf(verbleibend > 1, "s", "") & ")"
     If verbleibend < 1 Then

@@ -279,4 +279,18 @@ Public Class EditorTests
         Assert.True(File.Exists(Path.Combine(dir, "img_001.png")))
         Assert.True(File.Exists(Path.Combine(dir, "img_002.png")))
     End Sub
+
+    <Fact>
+    Sub ErweitertTimeBoxesKeepTheirDigitsAndAnEmptyOneIsRefused()
+        Editor()
+        Dim er = F.erweitert
+        er.Show()
+        er.rb_uhrzeit.Checked = True
+        ' A letter typed before a digit is dropped, the digit stays.
+        er.txt_stunde.Text = "a5"
+        Assert.Equal("5", er.txt_stunde.Text)
+        er.txt_minute.Text = ""
+        Assert.Equal(1, Pump(Sub() er.btn_ok_uhrzeit.PerformClick()).Count)
+        Assert.False(er.läuft)
+    End Sub
 End Class
