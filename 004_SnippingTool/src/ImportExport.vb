@@ -252,7 +252,8 @@ Public Class ImportExport
         Try
             ' UnicodeEncoding writes the file as UTF-16.
             Dim ue As New System.Text.UnicodeEncoding
-            Dim writer As New XmlTextWriter(datei, ue)
+            ' Using closes the file also when an error ends the writing early.
+            Using writer As New XmlTextWriter(datei, ue)
             With writer
                 .Formatting = Formatting.Indented
                 .Indentation = 2
@@ -297,6 +298,7 @@ Public Class ImportExport
                 .WriteEndElement()
                 .Close()
             End With
+            End Using
             MsgBox("Speichern erfolgreich! Speicherort: " & datei, MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox("Fehler! Einstellungen konnten nicht gespeichert werden: " & ex.Message & vbNewLine & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Fehler")

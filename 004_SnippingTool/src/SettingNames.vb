@@ -135,8 +135,10 @@ Module SettingNames
                                             ImportExport.pnl_1.Controls.Add(lbl)
                                         End If
                                     ElseIf proptyp.Equals(GetType(Integer)) Then
-                                        ' The result label is added before the value is checked,
-                                        ' and its text is filled in later.
+                                        ' The value is converted before the result label is added, so
+                                        ' a value that is no number adds no label. The label's text is
+                                        ' filled in later.
+                                        Dim tmp As Integer = CType(.Item("value"), Integer)
                                         Dim lbl As New Label
                                         If visible Then
                                             lbl.Name = "add_" & curname
@@ -144,7 +146,6 @@ Module SettingNames
                                         End If
                                         If ii.ContainsKey(curname) Then
                                             'is it number or string?
-                                            Dim tmp As Integer = CType(.Item("value"), Integer)
                                             If ii(curname)(1).GetType().Equals(GetType(String)) Then
                                                 'String
                                                 If tmp >= ii(curname)(0) And tmp <= (ii(curname).Length - 2) + ii(curname)(0) Then

@@ -119,6 +119,35 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub FailedExportReleasesTheFile()
+        Dim file As String = Path.GetTempFileName()
+        Dim boxes = Pump(Sub()
+                             F.ImportExport.Show()
+                             F.ImportExport.tab_export.Controls.RemoveByKey("ctrl_waittime")
+                             F.ImportExport.saveSettings(file)
+                         End Sub)
+        Assert.Equal({"Fehler"}, boxes)
+        IO.File.WriteAllText(file, "")
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Sub ImportShowsNoResultForAValueThatIsNoNumber()
+        Dim file As String = Path.GetTempFileName()
+        IO.File.WriteAllText(file, "<STPsettings><Setting name=""penthi"" value=""dick"" /><Setting name=""waittime"" value=""300"" /></STPsettings>")
+        Pump(Sub()
+                 F.ImportExport.Show()
+                 F.ImportExport.loadSettings(file)
+                 F.ImportExport.btn_import.PerformClick()
+             End Sub)
+        IO.File.Delete(file)
+        ' The row is marked red, and no empty result lies over the panel's first row.
+        Assert.Equal(Color.FromArgb(180, 255, 200, 200), F.ImportExport.pnl_1.Controls("lbl_penthi").BackColor)
+        Assert.False(F.ImportExport.pnl_1.Controls.ContainsKey("add_penthi"))
+        Assert.Equal(300, S.waittime)
+    End Sub
+
+    <Fact>
     Sub SettingsFileBesideTheProgramIsImportedAtStart()
         Dim file As String = Path.Combine(Path.GetDirectoryName(Windows.Forms.Application.ExecutablePath), "STPsettings.xml")
         S.waittime = 0
