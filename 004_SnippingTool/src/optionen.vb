@@ -71,7 +71,7 @@ Public Class optionen
                 Dim endungen() = {"jpg", "jpeg", "tif", "tiff", "gif", "png"}
                 txt_fld.Text = a
                 cb_endung.SelectedIndex = System.Array.IndexOf(Of String)(endungen, b) + 1
-                Dim mdat As String = dat.Replace(a, "").Replace(b, "") 'img_XXX.
+                Dim mdat As String = dat.Substring(a.Length).Replace("." & b, ".") 'img_XXX.
                 Dim xxxi As Integer = mdat.IndexOf("XXX") 'img_
                 ' Without "XXX" in the name, the prefix becomes empty.
                 If xxxi = -1 Then
@@ -233,7 +233,7 @@ Public Class optionen
         ' The main window's position and offline title are restored only if the close goes ahead.
         If Not e.Cancel And auswählen.Visible Then
             auswählen.Location = pos
-            auswählen.Text = "Snipping Tool Plus" & IIf(onl, "", " [Offline-Modus]")
+            auswählen.Text = "Snipping Tool Plus" & IIf(My.Settings.online, "", " [Offline-Modus]")
         End If
     End Sub
 
@@ -427,9 +427,9 @@ Public Class optionen
         something_changed()
         txt_standarddir.Enabled = chk_standarddir.Checked
         With txt_standarddir
-            If chk_standarddir.Checked Then
-                ' The current path is kept in Tag, and unchecking shows it again. An unset Tag
-                ' counts as empty.
+            If Not chk_standarddir.Checked Then
+                ' Unchecking keeps the current path in Tag, and checking again shows it again. An
+                ' unset Tag counts as empty.
                 .Tag = .Text
                 .Text = "Kein Ordner ausgewählt"
             ElseIf .Tag <> "" Then

@@ -162,16 +162,26 @@ Public Class StartTests
 
     <Fact>
     Sub OptionsStoreDiscardAndRestoreTheDefaults()
-        S.waittime = 250
+        S.waittime = 250 : S.autofile = "shot_XXX.png" : S.standarddir = "/tmp/std/"
         F.optionen.Show()
         F.optionen.nud_waittime.Value = 500
+        ' Unchecked and checked again, the standard folder comes back.
+        F.optionen.chk_standarddir.Checked = False
+        F.optionen.chk_standarddir.Checked = True
         F.optionen.Button1.PerformClick()
         Assert.Equal(500, S.waittime)
-        ' Abbrechen asks whether to discard the change: Yes keeps the stored value.
+        Assert.Equal("/tmp/std/", S.standarddir)
+        ' A file pattern without a folder keeps its name.
+        Assert.Equal("shot_XXX.png", S.autofile)
+        ' Abbrechen asks whether to discard the changes: Yes keeps the stored values, also the toolbar's offline title.
+        S.online = False : F.start.TimerShowStart.Enabled = False : F.start.canshowstart = True
+        F.auswählen.Show()
         F.optionen.Show()
         F.optionen.nud_waittime.Value = 700
+        F.optionen.btn_online.PerformClick()
         Assert.Equal({"Änderungen verwerfen?"}, Pump(Sub() F.optionen.Button2.PerformClick(), answer:=DialogResult.Yes))
         Assert.Equal(500, S.waittime)
+        Assert.Equal("Snipping Tool Plus [Offline-Modus]", F.auswählen.Text)
         Dim lbl As LinkLabel = F.optionen.lbl_standard
         Assert.Equal({"Standard wiederherstellen?"}, Pump(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).
                                                              Invoke(lbl, {New LinkLabelLinkClickedEventArgs(lbl.Links(0), MouseButtons.Left)}), answer:=DialogResult.Yes))
