@@ -472,7 +472,8 @@ Public Class snipptool
             My.Settings.rubberquality = My.Settings.standardrubberq
         End If
 
-        If My.Settings.showdt Then
+        ' Only a new capture is dated; a resize or cut keeps the date it has and its undo steps.
+        If My.Settings.showdt And notonlysize Then
             dpos = My.Settings.datepos
             ' datepos 0 to 3 names a corner as in setdatetime. A value of 4 or more asks the
             ' user to click, and posdate routes that click to PictureBox1_MouseUp.

@@ -168,6 +168,20 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Sub ResizeAddsNoDateAndKeepsTheUndoSteps()
+        Dim st = Editor()
+        st.border = True
+        Drag(New Point(10, 10), New Point(50, 50))
+        Drag(New Point(100, 10), New Point(150, 50))
+        S.showdt = True : S.datepos = 0 : S.datetransp = 0 : S.datecol1 = Color.Navy
+        st.resizeimg(200, 100, 96, 96)
+        Assert.Equal(White, Px(5, 5))
+        st.btn_undo.PerformClick()
+        Assert.Equal(Red, Px(10, 30))
+        Assert.Equal(White, Px(100, 30))
+    End Sub
+
+    <Fact>
     Sub ZoomByWheelMenuAndLabel()
         Dim st = Editor()
         GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).
