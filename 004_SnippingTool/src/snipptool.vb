@@ -349,8 +349,9 @@ Public Class snipptool
                     Dim ext As String = autofile.Substring(autofile.LastIndexOf(".") + 1)
                     Dim nr As Integer = 1
                     ' The first number whose file does not exist yet is used. With
-                    ' ShotXXX.png, when Shot001.png exists, the file becomes Shot002.png.
-                    Do While IO.File.Exists(replacexs(autofile, nr))
+                    ' ShotXXX.png, when Shot001.png exists, the file becomes Shot002.png. A name
+                    ' without XXX takes no number, and its file is overwritten.
+                    Do While IO.File.Exists(replacexs(autofile, nr)) And replacexs(autofile, nr) <> autofile
                         nr += 1
                     Loop
                     autofile = replacexs(autofile, nr)

@@ -240,7 +240,11 @@ Public Class EditorTests
         st.newImage(New Bitmap(20, 20))
         S.autosave = False : S.notask = True
         st.btn_save.PerformClick()
+        ' A name without the number is overwritten.
+        S.autofile = dir & "\shot.png"
+        st.btn_save.PerformClick() : st.btn_save.PerformClick()
         S.notask = False
+        Assert.True(File.Exists(Path.Combine(dir, "shot.png")))
         Assert.True(File.Exists(Path.Combine(dir, "shot_001.png")))
         Assert.True(File.Exists(Path.Combine(dir, "shot_002.png")))
     End Sub
