@@ -237,14 +237,15 @@ Public Class snipptool
         If Width < MinimumSize.Width Then Width = MinimumSize.Width
 
         'Email Item Click Events
+        ' Load reruns for each capture and re-show; the handlers are attached by the first one only.
         For Each tsi In cm_email.Items
-            AddHandler tsi.Click, AddressOf cm_email_Item_Click
+            If Not los Then AddHandler tsi.Click, AddressOf cm_email_Item_Click
             tsi.Checked = False
         Next
 
         'Zoom Item Click Events
         For Each tsi2 In cm_zoom.Items
-            AddHandler tsi2.Click, AddressOf cm_item_zoom_Click
+            If Not los Then AddHandler tsi2.Click, AddressOf cm_item_zoom_Click
         Next
 
         ' emailformat is an index into cm_email.Items. The order PNG, JPG, GIF, BMP, TIF must

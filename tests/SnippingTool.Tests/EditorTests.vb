@@ -194,6 +194,18 @@ Public Class EditorTests
         Assert.Equal("100%", st.lbl_zoom.Text)
     End Sub
 
+    <Fact>
+    Sub MenuItemRunsOnceAfterTheEditorIsShownAgain()
+        Dim st = Editor()
+        st.newImage(New Bitmap(20, 20))
+        Dim n As Integer = 0
+        Dim count As ComponentModel.PropertyChangedEventHandler = Sub(o, e) If e.PropertyName = "emailformat" Then n += 1
+        AddHandler S.PropertyChanged, count
+        st.tmi_JPG.PerformClick()
+        RemoveHandler S.PropertyChanged, count
+        Assert.Equal(1, n)
+    End Sub
+
     <Theory>
     <InlineData("a.bmp", 1, "424D")>
     <InlineData("a.jpeg", 2, "FFD8")>
