@@ -339,7 +339,19 @@ Public Class snipptool
                                 pb_1.Image.Save(fname, Imaging.ImageFormat.Gif)
                             Case 6
                                 If noext Then fname &= ".bmp"
-                                pb_1.Image.Save(fname)
+                                ' All image files: the format follows the extension of the name.
+                                Select Case fname.Substring(fname.LastIndexOf(".") + 1).ToLower()
+                                    Case "bmp"
+                                        pb_1.Image.Save(fname, Imaging.ImageFormat.Bmp)
+                                    Case "jpg", "jpeg", "jpe"
+                                        saveJpeg(fname)
+                                    Case "tif", "tiff"
+                                        pb_1.Image.Save(fname, Imaging.ImageFormat.Tiff)
+                                    Case "gif"
+                                        pb_1.Image.Save(fname, Imaging.ImageFormat.Gif)
+                                    Case Else
+                                        pb_1.Image.Save(fname)
+                                End Select
                         End Select
                         lbl_saveinfo.Text = "Bild unter " & fname & " gespeichert"
                         tm_hide.Start()

@@ -212,6 +212,7 @@ Public Class EditorTests
     <InlineData("a.tif", 3, "4949")>
     <InlineData("a.png", 4, "89504E47")>
     <InlineData("a.gif", 5, "474946")>
+    <InlineData("a.JPG", 6, "FFD8")>
     Sub SaveDialogTakesTheFilterOfTheExtension(name As String, index As Integer, magic As String)
         Dim st = Editor()
         Dim f As String = Path.Combine(dir, name)
