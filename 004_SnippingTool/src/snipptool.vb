@@ -1304,9 +1304,10 @@ Public Class snipptool
             Dim mw, mh As Single
             mw = pw
             mh = ph
-            ' At the right edge the tile is narrowed and printrow advances. printsite is set
-            ' to 0 and incremented below, so the next page starts at column 1 of the new row.
-            If actx * pw + pw > bmp.Width Then
+            ' At the right edge, the last column even when it ends exactly there, the tile is
+            ' narrowed and printrow advances. printsite is set to 0 and incremented below, so
+            ' the next page starts at column 1 of the new row.
+            If actx * pw + pw >= bmp.Width Then
                 mw = bmp.Width - actx * pw
                 printrow = printrow + 1
                 printsite = 0

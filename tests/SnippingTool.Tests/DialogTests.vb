@@ -74,12 +74,14 @@ Public Class DialogTests
 
     ''' <summary>
     ''' An image 2.5 margin widths by 1.5 margin heights fits on one page, or takes 3 x 2 tiles in
-    ''' original size. A second run, as the preview and its print button make, counts the same.
+    ''' original size; one 2 margin widths wide takes 2 x 2. A second run, as the preview and its
+    ''' print button make, counts the same.
     ''' </summary>
     <Theory>
-    <InlineData(True, 1)>
-    <InlineData(False, 6)>
-    Sub DruckenPrintsOnOnePageOrInTiles(small As Boolean, pages As Integer)
+    <InlineData(True, 2.5, 1)>
+    <InlineData(False, 2.5, 6)>
+    <InlineData(False, 2, 4)>
+    Sub DruckenPrintsOnOnePageOrInTiles(small As Boolean, w As Single, pages As Integer)
         Dim st = F.snipptool
         Dim ps As PageSettings = st.print_document.DefaultPageSettings
         Dim oldm As Margins = ps.Margins
@@ -87,7 +89,7 @@ Public Class DialogTests
         ps.Margins = New Margins(0, ps.PaperSize.Width - 40, 0, ps.PaperSize.Height - 40)
         Dim pw As Integer = 40, ph As Integer = 40
         ' The print button stands beside the image, out of edit mode.
-        Editor(pw * 2.5, ph * 1.5, Function(x, y) Color.Gray).chk_edit.Checked = False
+        Editor(pw * w, ph * 1.5, Function(x, y) Color.Gray).chk_edit.Checked = False
         Dim dlg = F.drucken
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
