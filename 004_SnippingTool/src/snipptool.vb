@@ -997,19 +997,24 @@ Public Class snipptool
             'Bildstempel
             If stamp Then
                 ' The stamp preview is drawn at 50 % alpha, centred on the pointer.
-                edgr.DrawImage(SetImageAlpha(stampimg, 50), New Rectangle(coord.X - stampimg.Width / 2, coord.Y - stampimg.Height / 2, stampimg.Width, stampimg.Height))
+                Using alphaimg As Bitmap = SetImageAlpha(stampimg, 50)
+                    edgr.DrawImage(alphaimg, New Rectangle(coord.X - stampimg.Width / 2, coord.Y - stampimg.Height / 2, stampimg.Width, stampimg.Height))
+                End Using
             ElseIf txt Then
                 'Schreibt Text auf das bild
                 Dim edCol As Color = My.Settings.txtcol
                 edCol = Color.FromArgb(128, edCol.R, edCol.G, edCol.B)
                 Dim edfont As Font = My.Settings.txtfont
                 Dim txtsize As SizeF = edgr.MeasureString(wrtxt, edfont)
-                edgr.DrawString(wrtxt, edfont, New SolidBrush(edCol), coord.X - txtsize.Width / 2, coord.Y - txtsize.Height / 2)
+                Using edbrush As New SolidBrush(edCol)
+                    edgr.DrawString(wrtxt, edfont, edbrush, coord.X - txtsize.Width / 2, coord.Y - txtsize.Height / 2)
+                End Using
             End If
 
             pb_1.Refresh()
             ' Previews do not depend on mouse buttons; stamp and text take effect only in
             ' MouseUp.
+            edgr.Dispose()
             Exit Sub
         ElseIf (drpen And line) Then
 
@@ -1026,14 +1031,16 @@ Public Class snipptool
             ' erasing covers 11 px (rb 5), while the outline reaches 6 px from the centre.
             Dim rb As Integer = Math.Ceiling(My.Settings.rubberthi / 2) + 1
 
-            edgr.DrawRectangle(New Pen(Color.FromArgb(128, 255, 50, 50)), New Rectangle(coord.X - rb, coord.Y - rb, 2 * rb, 2 * rb))
+            Using rbpen As New Pen(Color.FromArgb(128, 255, 50, 50))
+                edgr.DrawRectangle(rbpen, New Rectangle(coord.X - rb, coord.Y - rb, 2 * rb, 2 * rb))
+            End Using
 
             pb_1.Refresh()
 
         End If
 
         ' wenn die Maustaste nicht angehangen ist: Kein Zeichnen
-        If e.Button = Windows.Forms.MouseButtons.None Then Exit Sub
+        If e.Button = Windows.Forms.MouseButtons.None Then edgr.Dispose() : Exit Sub
 
         Select Case True
             Case rubber
@@ -1064,10 +1071,13 @@ Public Class snipptool
                 ' tempImg is refreshed after erasing and before the outline is drawn, so it
                 ' never holds the red square. MouseUp and MouseLeave paint it back to remove
                 ' the outline.
+                If Not IsNothing(tempImg) Then tempImg.Dispose()
                 tempImg = New Bitmap(pb_1.Image)
                 tempImg.SetResolution(pb_1.Image.HorizontalResolution, pb_1.Image.VerticalResolution)
                 rb += 1
-                edgr.DrawRectangle(New Pen(Color.FromArgb(128, 255, 50, 50)), New Rectangle(coord.X - rb, coord.Y - rb, 2 * rb, 2 * rb))
+                Using rbpen As New Pen(Color.FromArgb(128, 255, 50, 50))
+                    edgr.DrawRectangle(rbpen, New Rectangle(coord.X - rb, coord.Y - rb, 2 * rb, 2 * rb))
+                End Using
                 pb_1.Refresh()
 
             Case pixelate, cut, (drpen And border)
@@ -1087,6 +1097,7 @@ Public Class snipptool
                     pen.DashStyle = DashStyle.Dash
                 End If
                 edgr.DrawRectangle(pen, Math.Min(pixelstart.X, coord.X), Math.Min(pixelstart.Y, coord.Y), Math.Abs(coord.X - pixelstart.X), Math.Abs(coord.Y - pixelstart.Y))
+                pen.Dispose()
                 pb_1.Refresh()
 
             Case drpen
@@ -1124,6 +1135,7 @@ Public Class snipptool
                 End If
 
         End Select
+        edgr.Dispose()
     End Sub
 
     ''' <summary>
@@ -1154,6 +1166,7 @@ Public Class snipptool
         ' head's width and length in pen widths.
         If linemode < 2 Then pen.CustomEndCap = New AdjustableArrowCap(arrsize, arrsize, linemode = 0)
         edgr.DrawLine(pen, linestart, If(preview, New Point(x, y), lineend))
+        pen.Dispose()
         edgr.Dispose()
         pb_1.Refresh()
         If Not preview Then linestart = New Point(1000000, 1000000)
@@ -1174,13 +1187,15 @@ Public Class snipptool
         Dim glatt As Single = My.Settings.malglatt / 100
         ' The preview follows prevmode (0 straight pieces, 1 smoothed); the final stroke is
         ' always smoothed. A closed curve needs three points.
+        Dim pen As Pen = drawpen()
         If rightButton And pts.Length > 2 Then
-            edgr.DrawClosedCurve(drawpen(), pts, glatt, FillMode.Alternate)
+            edgr.DrawClosedCurve(pen, pts, glatt, FillMode.Alternate)
         ElseIf final Or My.Settings.prevmode > 0 Then
-            edgr.DrawCurve(drawpen(), pts, glatt)
+            edgr.DrawCurve(pen, pts, glatt)
         Else
-            edgr.DrawLines(drawpen(), pts)
+            edgr.DrawLines(pen, pts)
         End If
+        pen.Dispose()
         edgr.Dispose()
         pb_1.Refresh()
         If final Then
@@ -1540,6 +1555,8 @@ Public Class snipptool
 
         Dim gr As Graphics = Graphics.FromImage(pb_1.Image)
         gr.FillRectangle(pixel_brush, x, y, wid, hgt)
+        gr.Dispose()
+        pixel_brush.Dispose()
 
     End Sub
 #End Region
@@ -1715,15 +1732,19 @@ Public Class snipptool
             firlr.DrawImage(firstpic, arg1, arg2, GraphicsUnit.Pixel)
             pasb.DrawImage(pb_1.Image, arg1, arg2, GraphicsUnit.Pixel)
         End If
+        laser.Dispose() : leaser.Dispose() : firlr.Dispose() : pasb.Dispose()
+        laststep.Dispose() : beforestep.Dispose() : firstpic.Dispose()
         laststep = If(laststepex, New Bitmap(newsize), New Bitmap(1, 1))
         beforestep = If(beforestepex, New Bitmap(prevnewsize), New Bitmap(1, 1))
         firstpic = New Bitmap(firstpicsize)
+        newsize.Dispose() : prevnewsize.Dispose() : firstpicsize.Dispose()
         If Not (hres = Nothing) And Not (vres = Nothing) Then
             laststep.SetResolution(hres, vres)
             beforestep.SetResolution(hres, vres)
             firstpic.SetResolution(hres, vres)
         End If
         ' The previews repaint tempImg, so it takes the new size too.
+        If Not IsNothing(tempImg) Then tempImg.Dispose()
         tempImg = New Bitmap(bpn)
         ' With notonlysize False, newImage does not call clearback, so the firstpic and undo
         ' steps built above are kept.
