@@ -175,6 +175,20 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Sub ResizeAddsNoDateAndKeepsTheUndoSteps()
+        Dim st = Editor()
+        st.border = True
+        Drag(New Point(10, 10), New Point(50, 50))
+        Drag(New Point(100, 10), New Point(150, 50))
+        S.showdt = True : S.datepos = 0 : S.datetransp = 0 : S.datecol1 = Color.Navy
+        st.resizeimg(200, 100, 96, 96)
+        Assert.Equal(White, Px(5, 5))
+        st.btn_undo.PerformClick()
+        Assert.Equal(Red, Px(10, 30))
+        Assert.Equal(White, Px(100, 30))
+    End Sub
+
+    <Fact>
     Sub ZoomByWheelMenuAndLabel()
         Dim st = Editor()
         GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).
@@ -187,12 +201,25 @@ Public Class EditorTests
         Assert.Equal("100%", st.lbl_zoom.Text)
     End Sub
 
+    <Fact>
+    Sub MenuItemRunsOnceAfterTheEditorIsShownAgain()
+        Dim st = Editor()
+        st.newImage(New Bitmap(20, 20))
+        Dim n As Integer = 0
+        Dim count As ComponentModel.PropertyChangedEventHandler = Sub(o, e) If e.PropertyName = "emailformat" Then n += 1
+        AddHandler S.PropertyChanged, count
+        st.tmi_JPG.PerformClick()
+        RemoveHandler S.PropertyChanged, count
+        Assert.Equal(1, n)
+    End Sub
+
     <Theory>
     <InlineData("a.bmp", 1, "424D")>
     <InlineData("a.jpeg", 2, "FFD8")>
     <InlineData("a.tif", 3, "4949")>
     <InlineData("a.png", 4, "89504E47")>
     <InlineData("a.gif", 5, "474946")>
+    <InlineData("a.JPG", 6, "FFD8")>
     Sub SaveDialogTakesTheFilterOfTheExtension(name As String, index As Integer, magic As String)
         Dim st = Editor()
         Dim f As String = Path.Combine(dir, name)
@@ -233,7 +260,11 @@ Public Class EditorTests
         st.newImage(New Bitmap(20, 20))
         S.autosave = False : S.notask = True
         st.btn_save.PerformClick()
+        ' A name without the number is overwritten.
+        S.autofile = dir & "\shot.png"
+        st.btn_save.PerformClick() : st.btn_save.PerformClick()
         S.notask = False
+        Assert.True(File.Exists(Path.Combine(dir, "shot.png")))
         Assert.True(File.Exists(Path.Combine(dir, "shot_001.png")))
         Assert.True(File.Exists(Path.Combine(dir, "shot_002.png")))
     End Sub
