@@ -1742,6 +1742,10 @@ Public Class snipptool
             laststep.SetResolution(hres, vres)
             beforestep.SetResolution(hres, vres)
             firstpic.SetResolution(hres, vres)
+        ElseIf firstpic.HorizontalResolution = 0 Then
+            ' A cut passes no resolution, and under Mono a new Bitmap has 0 dpi, which undo's
+            ' SetResolution refuses: as in newImage, such steps get 96 dpi.
+            laststep.SetResolution(96, 96) : beforestep.SetResolution(96, 96) : firstpic.SetResolution(96, 96)
         End If
         ' The previews repaint tempImg, so it takes the new size too.
         If Not IsNothing(tempImg) Then tempImg.Dispose()

@@ -118,6 +118,13 @@ Public Class EditorTests
         st.rb_pen.Checked = True : st.txt = True : st.wrtxt = "."
         Mouse("Move", 40, 20, MouseButtons.None)
         Assert.Equal(Color.Black.ToArgb(), Px(0, 0))
+        ' Undo after the cut takes back the next edit and keeps the cut size.
+        st.txt = False : st.border = True
+        Drag(New Point(5, 5), New Point(20, 20))
+        Assert.Equal(Red, Px(5, 10))
+        st.btn_undo.PerformClick()
+        Assert.Equal(White, Px(5, 10))
+        Assert.Equal(New Size(50, 30), st.pb_1.Image.Size)
     End Sub
 
     <Fact>
