@@ -119,7 +119,7 @@ Public Class EditorTests
         Mouse("Move", 40, 20, MouseButtons.None)
         Assert.Equal(Color.Black.ToArgb(), Px(0, 0))
         ' Undo after the cut takes back the next edit and keeps the cut size.
-        st.txt = False : st.border = True
+        st.txt = False : st.hand = False : st.border = True
         Drag(New Point(5, 5), New Point(20, 20))
         Assert.Equal(Red, Px(5, 10))
         st.btn_undo.PerformClick()
