@@ -153,6 +153,11 @@ Public Class EditorTests
         st.border = True
         Drag(New Point(10, 10), New Point(50, 50))
         Drag(New Point(100, 10), New Point(150, 50))
+        ' A resize with the date on neither dates the image again nor loses the steps.
+        S.showdt = True : S.datepos = 0 : S.datetransp = 0 : S.datecol1 = Color.Navy
+        st.resizeimg(200, 100, 96, 96)
+        S.showdt = False
+        Assert.Equal(White, Px(5, 5))
         st.btn_undo.PerformClick()
         Assert.Equal(Red, Px(10, 30))
         Assert.Equal(White, Px(100, 30))
@@ -179,20 +184,6 @@ Public Class EditorTests
         If pos = 4 Then Mouse("Up", x, y)
         Assert.NotEqual(White, Px(x, y))
         Assert.Equal(White, Px(200 - x, 100 - y))
-    End Sub
-
-    <Fact>
-    Sub ResizeAddsNoDateAndKeepsTheUndoSteps()
-        Dim st = Editor()
-        st.border = True
-        Drag(New Point(10, 10), New Point(50, 50))
-        Drag(New Point(100, 10), New Point(150, 50))
-        S.showdt = True : S.datepos = 0 : S.datetransp = 0 : S.datecol1 = Color.Navy
-        st.resizeimg(200, 100, 96, 96)
-        Assert.Equal(White, Px(5, 5))
-        st.btn_undo.PerformClick()
-        Assert.Equal(Red, Px(10, 30))
-        Assert.Equal(White, Px(100, 30))
     End Sub
 
     <Fact>
