@@ -54,14 +54,14 @@ namespace EmptyFolderCleaner
                     sw.AutoFlush = true;
                     swProgress.AutoFlush = true;
 
-                    int i = 0, i2 = 0;
-                    for(int i3=0;i3<args.Length;i3++)
+                    int i = 0, iDeleted = 0;
+                    for(int iArg=0;iArg<args.Length;iArg++)
                     {
                         // Strips one pair of surrounding quotes, e.g. "\"C:\\a b\"" becomes "C:\\a
                         // b".
-                        if(args[i3].StartsWith("\"") && args[i3].EndsWith("\""))
+                        if(args[iArg].StartsWith("\"") && args[iArg].EndsWith("\""))
                         {
-                            args[i3] = args[i3].Substring(1,args[i3].Length - 2);
+                            args[iArg] = args[iArg].Substring(1,args[iArg].Length - 2);
                         }
                     }
                     
@@ -89,27 +89,27 @@ namespace EmptyFolderCleaner
                             // Each Folder node's Index attribute names an extracted subfolder and
                             // its text is the path to restore it to.
                             XmlNodeList xnlNodes = xdocIndex.SelectNodes("//Folder");
-                            int i4=0;
+                            int iNode=0;
 
-                            // i and i4 both start at 0 and advance together; i4 indexes the node
+                            // i and iNode both start at 0 and advance together; iNode indexes the node
                             // list.
-                            for (; i < xnlNodes.Count; i++, i4++)
+                            for (; i < xnlNodes.Count; i++, iNode++)
                             {
                                 try
                                 {
-                                    string foldermoveback = System.IO.Path.Combine(folderbackup,xnlNodes[i4].Attributes.GetNamedItem("Index").Value);
+                                    string foldermoveback = System.IO.Path.Combine(folderbackup,xnlNodes[iNode].Attributes.GetNamedItem("Index").Value);
 
                                     if (System.IO.Directory.Exists(foldermoveback))
                                     {
                                         // The source is deleted after restoring, so the extracted
                                         // copy disappears as each folder moves back.
-                                        DirectoryHelper.MoveDirectory(foldermoveback, xnlNodes[i4].InnerText, true);
+                                        DirectoryHelper.MoveDirectory(foldermoveback, xnlNodes[iNode].InnerText, true);
                                     }
                                 }
                                 catch (Exception ex)
                                 {
-                                    err = err + "Error could not Move to Directory : " + xnlNodes[i4].InnerText + " - " + ex.Message + "\r\n";
-                                    sw.WriteLine("Error could not Move to Directory : " + xnlNodes[i4].InnerText + " - " + ex.Message + "\r\n");
+                                    err = err + "Error could not Move to Directory : " + xnlNodes[iNode].InnerText + " - " + ex.Message + "\r\n";
+                                    sw.WriteLine("Error could not Move to Directory : " + xnlNodes[iNode].InnerText + " - " + ex.Message + "\r\n");
                                 }
                             }
                         }
@@ -195,9 +195,9 @@ namespace EmptyFolderCleaner
                                                 System.IO.Directory.Delete(line, true);
                                             }
                                         }
-                                        // i2 counts only folders actually removed, moved or
+                                        // iDeleted counts only folders actually removed, moved or
                                         // recycled.
-                                        i2++;
+                                        iDeleted++;
 
                                     }
                                     
@@ -224,7 +224,7 @@ namespace EmptyFolderCleaner
                         }
 
                         // The count between "|||" markers can be parsed from the log.
-                        sw.WriteLine("|||" + i2.ToString() + "|||");
+                        sw.WriteLine("|||" + iDeleted.ToString() + "|||");
                         sw.WriteLine("Deleted Folders :" + sb.ToString());
 
                         if (args.Length >= 3 && args[1].ToLower() == "backup")
