@@ -56,7 +56,7 @@ namespace ExpTreeLib
             if (e.Node == e.Node.TreeView.Nodes[0])
                 strPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory);
 
-            CheckedExpTree tmpCheckedTree = (CheckedExpTree)e.Node.TreeView.Parent;
+            CheckedExpTree checkedExpTree = (CheckedExpTree)e.Node.TreeView.Parent;
             if (e.Node.Checked)
 
             {
@@ -65,32 +65,32 @@ namespace ExpTreeLib
                 {
                     foreach (DriveInfo di in DriveInfo.GetDrives())
                     {
-                        if (!tmpCheckedTree.CheckedDirectories.Contains(di.RootDirectory.FullName))
-                            tmpCheckedTree.CheckedDirectories.Add(di.RootDirectory.FullName);
-                        tmpCheckedTree.ExplicitNotCheckedSubDirectories.Remove(di.RootDirectory.FullName);
+                        if (!checkedExpTree.CheckedDirectories.Contains(di.RootDirectory.FullName))
+                            checkedExpTree.CheckedDirectories.Add(di.RootDirectory.FullName);
+                        checkedExpTree.ExplicitNotCheckedSubDirectories.Remove(di.RootDirectory.FullName);
                     }
                 }
                 else
                 {
-                    if (!tmpCheckedTree.CheckedDirectories.Contains(strPath))
-                        tmpCheckedTree.CheckedDirectories.Add(strPath);
+                    if (!checkedExpTree.CheckedDirectories.Contains(strPath))
+                        checkedExpTree.CheckedDirectories.Add(strPath);
 
-                    tmpCheckedTree.ExplicitNotCheckedSubDirectories.Remove(strPath);
+                    checkedExpTree.ExplicitNotCheckedSubDirectories.Remove(strPath);
                 }
 
                 // The bound is computed once, but items are removed inside the loop; the check
                 // below stops the walk once the list has shrunk below i.
-                for (int i = 0, loopTo = tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1; i <= loopTo; i++)
+                for (int i = 0, loopTo = checkedExpTree.ExplicitNotCheckedSubDirectories.Count - 1; i <= loopTo; i++)
                 {
-                    if (i > tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1)
+                    if (i > checkedExpTree.ExplicitNotCheckedSubDirectories.Count - 1)
                         break;
                     // When My Computer is checked, every unchecked entry except UNC paths
                     // (starting with \\) is cleared, since all drives are now checked. Otherwise
                     // only entries under strPath are cleared, compared up to a separator, so
                     // checking C:\A leaves C:\AB.
-                    if ((tmpCheckedTree.ExplicitNotCheckedSubDirectories[i] + Path.DirectorySeparatorChar).StartsWith(strPath.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar) | csh.GetFileName() == CShItem.strMyComputer & !tmpCheckedTree.ExplicitNotCheckedSubDirectories[i].StartsWith(@"\\"))
+                    if ((checkedExpTree.ExplicitNotCheckedSubDirectories[i] + Path.DirectorySeparatorChar).StartsWith(strPath.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar) | csh.GetFileName() == CShItem.strMyComputer & !checkedExpTree.ExplicitNotCheckedSubDirectories[i].StartsWith(@"\\"))
                     {
-                        tmpCheckedTree.ExplicitNotCheckedSubDirectories.RemoveAt(i);
+                        checkedExpTree.ExplicitNotCheckedSubDirectories.RemoveAt(i);
                         // Step back after RemoveAt so the item that slid into slot i is not
                         // skipped.
                         i -= 1;
@@ -104,31 +104,31 @@ namespace ExpTreeLib
                 // Unchecking My Computer takes back the drive roots its check recorded.
                 if (csh.GetFileName() == CShItem.strMyComputer)
                     foreach (DriveInfo di in DriveInfo.GetDrives())
-                        tmpCheckedTree.CheckedDirectories.Remove(di.RootDirectory.FullName);
-                tmpCheckedTree.CheckedDirectories.Remove(strPath);
+                        checkedExpTree.CheckedDirectories.Remove(di.RootDirectory.FullName);
+                checkedExpTree.CheckedDirectories.Remove(strPath);
 
                 // An unchecked folder is remembered as an exception only when subfolders inherit
                 // checks and its parent is still checked; otherwise removing it from
                 // CheckedDirectories is enough.
-                if (tmpCheckedTree.CheckSubDirectories & e.Node.Parent != null && e.Node.Parent.Checked)
-                    tmpCheckedTree.ExplicitNotCheckedSubDirectories.Add(strPath);
+                if (checkedExpTree.CheckSubDirectories & e.Node.Parent != null && e.Node.Parent.Checked)
+                    checkedExpTree.ExplicitNotCheckedSubDirectories.Add(strPath);
             }
         }
 
         protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
         {
             base.OnBeforeExpand(e);
-            CheckedExpTree tmpCheckedTree = (CheckedExpTree)e.Node.TreeView.Parent;
+            CheckedExpTree checkedExpTree = (CheckedExpTree)e.Node.TreeView.Parent;
             // Children of a checked node are checked as they are shown, unless the user unchecked
             // them before or they are shell-only items.
-            if (tmpCheckedTree.CheckSubDirectories & e.Node.Checked)
+            if (checkedExpTree.CheckSubDirectories & e.Node.Checked)
             {
                 for (int i = 0, loopTo = e.Node.Nodes.Count - 1; i <= loopTo; i++)
                 {
-                    var tmpCShItem = (CShItem)e.Node.Nodes[i].Tag;
-                    string strPath = tmpCShItem.Path;
-                    if (!tmpCheckedTree.ExplicitNotCheckedSubDirectories.Contains(strPath))
-                        if (!strPath.Contains("::") | tmpCShItem.GetFileName() == CShItem.strMyComputer)
+                    var csh = (CShItem)e.Node.Nodes[i].Tag;
+                    string strPath = csh.Path;
+                    if (!checkedExpTree.ExplicitNotCheckedSubDirectories.Contains(strPath))
+                        if (!strPath.Contains("::") | csh.GetFileName() == CShItem.strMyComputer)
                             e.Node.Nodes[i].Checked = true;
                 }
             }
@@ -139,42 +139,42 @@ namespace ExpTreeLib
         /// case-insensitive path match, keeps CheckedDirectories free of a duplicate entry and
         /// drops any matching unchecked exception.
         /// </summary>
-        public void AfterAddNode(TreeNode no)
+        public void AfterAddNode(TreeNode node)
         {
             bool IsInitial = default;
-            CheckedExpTree tmpCheckedTree = CheckedExpTree.Instance;
-            if (no is object)
+            CheckedExpTree checkedExpTree = CheckedExpTree.Instance;
+            if (node is object)
             {
-                var tmpCShItem = (CShItem)no.Tag;
-                string strPath = tmpCShItem.Path;
+                var csh = (CShItem)node.Tag;
+                string strPath = csh.Path;
                 string strLowerPath = strPath.ToLower();
-                for (int i = 0, loopTo = tmpCheckedTree.InitialCheckedDirectories.Count - 1; i <= loopTo; i++)
+                for (int i = 0, loopTo = checkedExpTree.InitialCheckedDirectories.Count - 1; i <= loopTo; i++)
                 {
-                    if (string.Compare(tmpCheckedTree.InitialCheckedDirectories[i].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
+                    if (string.Compare(checkedExpTree.InitialCheckedDirectories[i].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
                         IsInitial = true;
                 }
 
                 if (IsInitial)
                 {
-                    no.Checked = true;
+                    node.Checked = true;
                     // IsInitial is reused here to mean the path is already in CheckedDirectories.
                     IsInitial = false;
-                    for (int j = 0, loopTo1 = tmpCheckedTree.CheckedDirectories.Count - 1; j <= loopTo1; j++)
+                    for (int j = 0, loopTo1 = checkedExpTree.CheckedDirectories.Count - 1; j <= loopTo1; j++)
                     {
-                        if (string.Compare(tmpCheckedTree.CheckedDirectories[j].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
+                        if (string.Compare(checkedExpTree.CheckedDirectories[j].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
                             IsInitial = true;
                     }
 
                     if (!IsInitial)
-                        tmpCheckedTree.CheckedDirectories.Add(strPath);
-                    for (int k = 0, loopTo2 = tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1; k <= loopTo2; k++)
+                        checkedExpTree.CheckedDirectories.Add(strPath);
+                    for (int k = 0, loopTo2 = checkedExpTree.ExplicitNotCheckedSubDirectories.Count - 1; k <= loopTo2; k++)
                     {
                         // Guards against the list shrinking below k after RemoveAt.
-                        if (k > tmpCheckedTree.ExplicitNotCheckedSubDirectories.Count - 1)
+                        if (k > checkedExpTree.ExplicitNotCheckedSubDirectories.Count - 1)
                             break;
-                        if (string.Compare(tmpCheckedTree.ExplicitNotCheckedSubDirectories[k].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
+                        if (string.Compare(checkedExpTree.ExplicitNotCheckedSubDirectories[k].ToLower(), strLowerPath, StringComparison.Ordinal) == 0)
                         {
-                            tmpCheckedTree.ExplicitNotCheckedSubDirectories.RemoveAt(k);
+                            checkedExpTree.ExplicitNotCheckedSubDirectories.RemoveAt(k);
                             k -= 1;
                         }
                     }
@@ -186,19 +186,19 @@ namespace ExpTreeLib
         /// Only expanded nodes are walked, since collapsed children are handled by OnBeforeExpand
         /// when they open.
         /// </summary>
-        private void CheckChildNodes(TreeNode no)
+        private void CheckChildNodes(TreeNode node)
         {
-            if (no.IsExpanded)
+            if (node.IsExpanded)
             {
-                for (int i = 0, loopTo = no.Nodes.Count - 1; i <= loopTo; i++)
+                for (int i = 0, loopTo = node.Nodes.Count - 1; i <= loopTo; i++)
                 {
-                    var tmpCShItem = (CShItem)no.Nodes[i].Tag;
-                    string strPath = tmpCShItem.Path;
-                    if (!strPath.Contains("::") | tmpCShItem.GetFileName() == CShItem.strMyComputer)
+                    var csh = (CShItem)node.Nodes[i].Tag;
+                    string strPath = csh.Path;
+                    if (!strPath.Contains("::") | csh.GetFileName() == CShItem.strMyComputer)
                     {
-                        no.Nodes[i].Checked = true;
-                        if (no.Nodes[i].IsExpanded)
-                            CheckChildNodes(no.Nodes[i]);
+                        node.Nodes[i].Checked = true;
+                        if (node.Nodes[i].IsExpanded)
+                            CheckChildNodes(node.Nodes[i]);
                     }
                 }
             }
