@@ -1,7 +1,6 @@
 #region
 
 using System;
-using System.Collections;
 using System.Collections.Generic;
 using System.Diagnostics;
 using System.IO;
@@ -13,13 +12,9 @@ namespace ExpTreeLib
 {
     public class CheckTreeView : TreeView
     {
-        private static ArrayList __ENCList = new ArrayList();
-
         [DebuggerNonUserCode]
         public CheckTreeView()
         {
-            lock (__ENCList)
-                __ENCList.Add(new WeakReference(this));
             InitializeComponent();
         }
 
