@@ -10,4 +10,3 @@ namespace ExpTreeLib.My
         }
     }
 }
-#pragma warning restore

@@ -14,4 +14,3 @@ namespace ExpTreeLib.My
         }
     }
 }
-#pragma warning restore
