@@ -247,7 +247,7 @@ internal unsafe partial class Module1
 		if (NeedsInitialization())
 		{
 			InitializeDefaultAppDomain(p);
-			SetMessage((cv*)p, "The C++ module failed to load during native initialization.\n");
+			SetMessage((MessageHandle*)p, "The C++ module failed to load during native initialization.\n");
 			if (!IsSafeForManagedCode())
 			{
 				throw new InvalidOperationException("Managed code can't start while the native loader attaches or detaches the module.");
@@ -258,13 +258,13 @@ internal unsafe partial class Module1
 				__native_startup_state = __enative_startup_state.__initialized;
 				pv = true;
 			}
-			SetMessage((cv*)p, "The C++ module failed to load during process initialization.\n");
+			SetMessage((MessageHandle*)p, "The C++ module failed to load during process initialization.\n");
 			_initatexit_m();
 			RegisterExitCallback();
 			po = true;
 			pq = true;
 		}
-		SetMessage((cv*)p, "The C++ module failed to load during appdomain initialization.\n");
+		SetMessage((MessageHandle*)p, "The C++ module failed to load during appdomain initialization.\n");
 		_initatexit_app_domain();
 		initialized = 1;
 		InitializeUninitializer(p);

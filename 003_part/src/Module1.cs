@@ -445,7 +445,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe h* SetCloudStorage(h* p, NxCloud.Base.ICloudStorage t)
+	internal static unsafe CloudStorageHandle* SetCloudStorage(CloudStorageHandle* p, NxCloud.Base.ICloudStorage t)
 	{
 		// Every handle accessor below reads a GCHandle stored as a 64-bit value at p. Set, Get and
 		// To are valid only between the matching Alloc and Free calls.
@@ -456,7 +456,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Base.ICloudStorage GetCloudStorage(h* p)
+	internal static unsafe NxCloud.Base.ICloudStorage GetCloudStorage(CloudStorageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -464,7 +464,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel GetAuthPanel(i* p)
+	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel GetAuthPanel(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -472,7 +472,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxAntiFreeze GetAntiFreeze(j* p)
+	internal static unsafe NxAntiFreeze GetAntiFreeze(AntiFreezeHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -481,7 +481,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe l* AllocBoxDriveHandle(l* p)
+	internal static unsafe BoxDriveHandle* AllocBoxDriveHandle(BoxDriveHandle* p)
 	{
 		// Allocates a normal, unpinned handle with no target. The object is added later with the
 		// matching Set call, so Get returns null until then.
@@ -492,7 +492,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeBoxDriveHandle(l* p)
+	internal static unsafe void FreeBoxDriveHandle(BoxDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -504,7 +504,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe l* SetBoxDrive(l* p, NxCloud.Box.BoxDrive t)
+	internal static unsafe BoxDriveHandle* SetBoxDrive(BoxDriveHandle* p, NxCloud.Box.BoxDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -513,7 +513,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Box.BoxDrive GetBoxDrive(l* p)
+	internal static unsafe NxCloud.Box.BoxDrive GetBoxDrive(BoxDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -521,7 +521,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Box.BoxDrive ToBoxDrive(l* p)
+	internal static unsafe NxCloud.Box.BoxDrive ToBoxDrive(BoxDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -530,7 +530,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe m* SetStorageDelegate(m* p, CNxStorageBase.delegate_proxy_type t)
+	internal static unsafe StorageDelegateHandle* SetStorageDelegate(StorageDelegateHandle* p, CNxStorageBase.delegate_proxy_type t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -539,7 +539,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe CNxStorageBase.delegate_proxy_type GetStorageDelegate(m* p)
+	internal static unsafe CNxStorageBase.delegate_proxy_type GetStorageDelegate(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -565,7 +565,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe ai* AllocGoogleDriveHandle(ai* p)
+	internal static unsafe GoogleDriveHandle* AllocGoogleDriveHandle(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -574,7 +574,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeGoogleDriveHandle(ai* p)
+	internal static unsafe void FreeGoogleDriveHandle(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -584,7 +584,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe ai* SetGoogleDrive(ai* p, NxCloud.GoogleDrive.GoogleDrive t)
+	internal static unsafe GoogleDriveHandle* SetGoogleDrive(GoogleDriveHandle* p, NxCloud.GoogleDrive.GoogleDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -593,7 +593,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.GoogleDrive.GoogleDrive GetGoogleDrive(ai* p)
+	internal static unsafe NxCloud.GoogleDrive.GoogleDrive GetGoogleDrive(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -601,7 +601,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.GoogleDrive.GoogleDrive ToGoogleDrive(ai* p)
+	internal static unsafe NxCloud.GoogleDrive.GoogleDrive ToGoogleDrive(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -610,7 +610,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe aj* AllocHiDriveHandle(aj* p)
+	internal static unsafe HiDriveHandle* AllocHiDriveHandle(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -619,7 +619,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeHiDriveHandle(aj* p)
+	internal static unsafe void FreeHiDriveHandle(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -629,7 +629,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe aj* SetHiDrive(aj* p, NxCloud.HiDrive.HiDrive t)
+	internal static unsafe HiDriveHandle* SetHiDrive(HiDriveHandle* p, NxCloud.HiDrive.HiDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -638,7 +638,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.HiDrive.HiDrive GetHiDrive(aj* p)
+	internal static unsafe NxCloud.HiDrive.HiDrive GetHiDrive(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -646,7 +646,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.HiDrive.HiDrive ToHiDrive(aj* p)
+	internal static unsafe NxCloud.HiDrive.HiDrive ToHiDrive(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -655,7 +655,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe al* AllocSkyDriveHandle(al* p)
+	internal static unsafe SkyDriveHandle* AllocSkyDriveHandle(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -664,7 +664,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeSkyDriveHandle(al* p)
+	internal static unsafe void FreeSkyDriveHandle(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -674,7 +674,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe al* SetSkyDrive(al* p, NxCloud.SkyDrive.SkyDrive t)
+	internal static unsafe SkyDriveHandle* SetSkyDrive(SkyDriveHandle* p, NxCloud.SkyDrive.SkyDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -683,7 +683,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.SkyDrive.SkyDrive GetSkyDrive(al* p)
+	internal static unsafe NxCloud.SkyDrive.SkyDrive GetSkyDrive(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -691,7 +691,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.SkyDrive.SkyDrive ToSkyDrive(al* p)
+	internal static unsafe NxCloud.SkyDrive.SkyDrive ToSkyDrive(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -724,7 +724,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe h* AllocCloudStorageHandle(h* p)
+	internal static unsafe CloudStorageHandle* AllocCloudStorageHandle(CloudStorageHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -733,7 +733,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeCloudStorageHandle(h* p)
+	internal static unsafe void FreeCloudStorageHandle(CloudStorageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -743,7 +743,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe i* AllocAuthPanelHandle(i* p)
+	internal static unsafe AuthPanelHandle* AllocAuthPanelHandle(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -752,7 +752,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeAuthPanelHandle(i* p)
+	internal static unsafe void FreeAuthPanelHandle(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -762,7 +762,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe i* SetAuthPanel(i* p, NxCloud.Authentication.OAuthWinformsPanel t)
+	internal static unsafe AuthPanelHandle* SetAuthPanel(AuthPanelHandle* p, NxCloud.Authentication.OAuthWinformsPanel t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -771,7 +771,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel ToAuthPanel(i* p)
+	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel ToAuthPanel(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -780,7 +780,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe j* AllocAntiFreezeHandle(j* p)
+	internal static unsafe AntiFreezeHandle* AllocAntiFreezeHandle(AntiFreezeHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -789,7 +789,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeAntiFreezeHandle(j* p)
+	internal static unsafe void FreeAntiFreezeHandle(AntiFreezeHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -799,7 +799,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe j* SetAntiFreeze(j* p, NxAntiFreeze t)
+	internal static unsafe AntiFreezeHandle* SetAntiFreeze(AntiFreezeHandle* p, NxAntiFreeze t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -809,7 +809,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe at* AllocRegexHandle(at* p)
+	internal static unsafe RegexHandle* AllocRegexHandle(RegexHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -818,7 +818,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeRegexHandle(at* p)
+	internal static unsafe void FreeRegexHandle(RegexHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -828,7 +828,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe at* SetRegex(at* p, Regex t)
+	internal static unsafe RegexHandle* SetRegex(RegexHandle* p, Regex t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -837,7 +837,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe Regex GetRegex(at* p)
+	internal static unsafe Regex GetRegex(RegexHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -846,7 +846,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe m* AllocStorageDelegateHandle(m* p)
+	internal static unsafe StorageDelegateHandle* AllocStorageDelegateHandle(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -855,7 +855,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeStorageDelegateHandle(m* p)
+	internal static unsafe void FreeStorageDelegateHandle(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -864,7 +864,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe CNxStorageBase.delegate_proxy_type ToStorageDelegate(m* p)
+	internal static unsafe CNxStorageBase.delegate_proxy_type ToStorageDelegate(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -872,7 +872,7 @@ internal unsafe partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal static unsafe bool IsComPointerSet(int comparand, aq* p)
+	internal static unsafe bool IsComPointerSet(int comparand, ComPointer* p)
 	{
 		// Any nonzero comparand raises a COM error before the pointer is checked; with 0 this only
 		// reports whether the stored pointer is nonzero.
@@ -1086,7 +1086,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe bf* AllocDropboxHandle(bf* p)
+	internal static unsafe DropboxHandle* AllocDropboxHandle(DropboxHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -1095,7 +1095,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeDropboxHandle(bf* p)
+	internal static unsafe void FreeDropboxHandle(DropboxHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1105,7 +1105,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe bf* SetDropbox(bf* p, NxCloud.Dropbox.Dropbox t)
+	internal static unsafe DropboxHandle* SetDropbox(DropboxHandle* p, NxCloud.Dropbox.Dropbox t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1114,7 +1114,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Dropbox.Dropbox GetDropbox(bf* p)
+	internal static unsafe NxCloud.Dropbox.Dropbox GetDropbox(DropboxHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1122,7 +1122,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Dropbox.Dropbox ToDropbox(bf* p)
+	internal static unsafe NxCloud.Dropbox.Dropbox ToDropbox(DropboxHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1135,7 +1135,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe bh* AllocWebDavHandle(bh* p)
+	internal static unsafe WebDavHandle* AllocWebDavHandle(WebDavHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -1144,7 +1144,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeWebDavHandle(bh* p)
+	internal static unsafe void FreeWebDavHandle(WebDavHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1154,7 +1154,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe bh* SetWebDav(bh* p, NxCloud.WebDav.WebDav t)
+	internal static unsafe WebDavHandle* SetWebDav(WebDavHandle* p, NxCloud.WebDav.WebDav t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1163,7 +1163,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.WebDav.WebDav GetWebDav(bh* p)
+	internal static unsafe NxCloud.WebDav.WebDav GetWebDav(WebDavHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1171,7 +1171,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.WebDav.WebDav ToWebDav(bh* p)
+	internal static unsafe NxCloud.WebDav.WebDav ToWebDav(WebDavHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1309,7 +1309,7 @@ internal unsafe partial class Module1
 	{
 		// The message is set before the step runs, so a failure in that step is reported with this
 		// text.
-		SetMessage((cv*)p, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
+		SetMessage((MessageHandle*)p, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
 		aag();
 	}
 
@@ -1317,7 +1317,7 @@ internal unsafe partial class Module1
 	[DebuggerStepThrough]
 	internal static unsafe void InitializeUninitializer(b.LanguageSupport* p)
 	{
-		SetMessage((cv*)p, "The C++ module failed to load during registration for the unload events.\n");
+		SetMessage((MessageHandle*)p, "The C++ module failed to load during registration for the unload events.\n");
 		RegisterUninitializer(new EventHandler(DomainUnload));
 	}
 
@@ -1396,15 +1396,15 @@ internal unsafe partial class Module1
 	internal static unsafe b.LanguageSupport* ConstructLanguageSupport(b.LanguageSupport* p)
 	{
 		// The language-support block starts with a message handle, which is why it can be cast to
-		// cv* and used with SetMessage and GetMessage.
-		AllocMessageHandle((cv*)p);
+		// MessageHandle* and used with SetMessage and GetMessage.
+		AllocMessageHandle((MessageHandle*)p);
 		return p;
 	}
 
 	[SecurityCritical]
 	internal static unsafe void DestructLanguageSupport(b.LanguageSupport* p)
 	{
-		FreeMessageHandle((cv*)p);
+		FreeMessageHandle((MessageHandle*)p);
 	}
 
 	[SecurityCritical]
@@ -1416,7 +1416,7 @@ internal unsafe partial class Module1
 		RuntimeHelpers.PrepareConstrainedRegions();
 		try
 		{
-			SetMessage((cv*)p, "The C++ module failed to load.\n");
+			SetMessage((MessageHandle*)p, "The C++ module failed to load.\n");
 			RuntimeHelpers.PrepareConstrainedRegions();
 			try
 			{
@@ -1442,7 +1442,7 @@ internal unsafe partial class Module1
 			}
 			// Cleanup may throw a nested load exception of its own; when it does, that exception
 			// replaces this one.
-			ThrowModuleLoadException(GetMessage((cv*)p), innerException);
+			ThrowModuleLoadException(GetMessage((MessageHandle*)p), innerException);
 		}
 		catch
 		{
@@ -1450,13 +1450,13 @@ internal unsafe partial class Module1
 			{
 				Cleanup(p, null);
 			}
-			ThrowModuleLoadException(GetMessage((cv*)p), null);
+			ThrowModuleLoadException(GetMessage((MessageHandle*)p), null);
 		}
 	}
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe cv* AllocMessageHandle(cv* p)
+	internal static unsafe MessageHandle* AllocMessageHandle(MessageHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -1465,7 +1465,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeMessageHandle(cv* p)
+	internal static unsafe void FreeMessageHandle(MessageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1475,7 +1475,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe cv* SetMessage(cv* p, string t)
+	internal static unsafe MessageHandle* SetMessage(MessageHandle* p, string t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1484,7 +1484,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe string GetMessage(cv* p)
+	internal static unsafe string GetMessage(MessageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;

@@ -6,19 +6,19 @@ using System.Reflection;
 using System.Runtime.InteropServices;
 
 // Each slot holds one 64-bit GCHandle value, read and written by Module1's Alloc/Set/Get/To/Free.
-internal struct h { internal long handle; }   // the storage's NxCloud.Base.ICloudStorage
-internal struct i { internal long handle; }   // NxCloud.Authentication.OAuthWinformsPanel
-internal struct j { internal long handle; }   // NxAntiFreeze
-internal struct l { internal long handle; }   // NxCloud.Box.BoxDrive
-internal struct m { internal long handle; }   // CNxStorageBase.delegate_proxy_type
-internal struct ai { internal long handle; }  // NxCloud.GoogleDrive.GoogleDrive
-internal struct aj { internal long handle; }  // NxCloud.HiDrive.HiDrive
-internal struct al { internal long handle; }  // NxCloud.SkyDrive.SkyDrive
-internal struct at { internal long handle; }  // System.Text.RegularExpressions.Regex
-internal struct bf { internal long handle; }  // NxCloud.Dropbox.Dropbox
-internal struct bh { internal long handle; }  // NxCloud.WebDav.WebDav
-internal struct cv { internal long handle; }  // a message string
-internal struct aq { internal long pointer; } // a COM pointer
+internal struct CloudStorageHandle { internal long handle; }    // the storage's NxCloud.Base.ICloudStorage
+internal struct AuthPanelHandle { internal long handle; }       // NxCloud.Authentication.OAuthWinformsPanel
+internal struct AntiFreezeHandle { internal long handle; }      // NxAntiFreeze
+internal struct BoxDriveHandle { internal long handle; }        // NxCloud.Box.BoxDrive
+internal struct StorageDelegateHandle { internal long handle; } // CNxStorageBase.delegate_proxy_type
+internal struct GoogleDriveHandle { internal long handle; }     // NxCloud.GoogleDrive.GoogleDrive
+internal struct HiDriveHandle { internal long handle; }         // NxCloud.HiDrive.HiDrive
+internal struct SkyDriveHandle { internal long handle; }        // NxCloud.SkyDrive.SkyDrive
+internal struct RegexHandle { internal long handle; }           // System.Text.RegularExpressions.Regex
+internal struct DropboxHandle { internal long handle; }         // NxCloud.Dropbox.Dropbox
+internal struct WebDavHandle { internal long handle; }          // NxCloud.WebDav.WebDav
+internal struct MessageHandle { internal long handle; }         // a message string
+internal struct ComPointer { internal long pointer; }           // a COM pointer
 
 internal enum tagNX_CLOUDSTORAGE
 {
@@ -37,7 +37,7 @@ internal enum tagNX_CLOUDSTORAGE
 // The part every storage starts with: the slot of its cloud client.
 internal struct CNxStorageBase
 {
-	internal h CloudStorage;
+	internal CloudStorageHandle CloudStorage;
 
 	// The managed object that forwards the client's events to the native storage.
 	internal class delegate_proxy_type
@@ -46,23 +46,23 @@ internal struct CNxStorageBase
 }
 
 [StructLayout(LayoutKind.Sequential, Size = 136)]
-internal struct CNxDropbox { internal CNxStorageBase Base; internal bf Dropbox; }
+internal struct CNxDropbox { internal CNxStorageBase Base; internal DropboxHandle Dropbox; }
 
 [StructLayout(LayoutKind.Sequential, Size = 136)]
-internal struct CNxGoogleDrive { internal CNxStorageBase Base; internal ai GoogleDrive; }
+internal struct CNxGoogleDrive { internal CNxStorageBase Base; internal GoogleDriveHandle GoogleDrive; }
 
 [StructLayout(LayoutKind.Sequential, Size = 136)]
-internal struct CNxSkyDrive { internal CNxStorageBase Base; internal al SkyDrive; }
+internal struct CNxSkyDrive { internal CNxStorageBase Base; internal SkyDriveHandle SkyDrive; }
 
 [StructLayout(LayoutKind.Sequential, Size = 136)]
-internal struct CNxBoxDrive { internal CNxStorageBase Base; internal l BoxDrive; }
+internal struct CNxBoxDrive { internal CNxStorageBase Base; internal BoxDriveHandle BoxDrive; }
 
 [StructLayout(LayoutKind.Sequential, Size = 136)]
-internal struct CNxHiDrive { internal CNxStorageBase Base; internal aj HiDrive; }
+internal struct CNxHiDrive { internal CNxStorageBase Base; internal HiDriveHandle HiDrive; }
 
 // One class for the four WebDAV codes; eStorage tells which one it is.
 [StructLayout(LayoutKind.Sequential, Size = 136)]
-internal struct CNxWebDav { internal CNxStorageBase Base; internal bh WebDav; internal tagNX_CLOUDSTORAGE eStorage; }
+internal struct CNxWebDav { internal CNxStorageBase Base; internal WebDavHandle WebDav; internal tagNX_CLOUDSTORAGE eStorage; }
 
 internal class NxAntiFreeze
 {

@@ -36,7 +36,7 @@ namespace b
 	}
 
 	// Starts with the handle of its message.
-	internal struct LanguageSupport { internal cv message; }
+	internal struct LanguageSupport { internal MessageHandle message; }
 
 	internal class ThisModule
 	{

@@ -53,7 +53,7 @@ public unsafe class ModuleTests
 	[Fact]
 	public void HandleSlotHoldsItsObjectFromAllocToFree()
 	{
-		bf slot;
+		DropboxHandle slot;
 		Module1.AllocDropboxHandle(&slot);
 		Assert.Null(Module1.GetDropbox(&slot));
 		var dropbox = new NxCloud.Dropbox.Dropbox();
@@ -85,8 +85,8 @@ public unsafe class ModuleTests
 	{
 		Assert.Throws<OutOfMemoryException>(() => Module1.ThrowOutOfMemory());
 		Assert.Equal(-2147467259, Assert.Throws<COMException>(() => Module1.ThrowHResult(-2147467259)).ErrorCode);
-		Assert.Equal(-2147467261, Assert.Throws<COMException>(() => { aq com = default; Module1.IsComPointerSet(1, &com); }).ErrorCode);
-		aq set = new aq { pointer = 8 };
+		Assert.Equal(-2147467261, Assert.Throws<COMException>(() => { ComPointer com = default; Module1.IsComPointerSet(1, &com); }).ErrorCode);
+		ComPointer set = new ComPointer { pointer = 8 };
 		Assert.True(Module1.IsComPointerSet(0, &set));
 	}
 
