@@ -242,7 +242,7 @@ internal unsafe partial class Module1
 	}
 
 	// The start-up stages, each setting its message before its work.
-	internal static void aau(b.LanguageSupport* p)
+	internal static void aau(CrtImplementationDetails.LanguageSupport* p)
 	{
 		if (NeedsInitialization())
 		{

@@ -11,19 +11,19 @@ internal unsafe partial class Module1
 {
 #pragma warning disable 649
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedVtables;
+	internal static CrtImplementationDetails.Progress.State initializedVtables;
 	[FixedAddressValueType]
 	internal static bool isDefaultDomain;
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedNative;
+	internal static CrtImplementationDetails.Progress.State initializedNative;
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedPerProcess;
+	internal static CrtImplementationDetails.Progress.State initializedPerProcess;
 	[FixedAddressValueType]
 	internal static int uninitialized;
 	[FixedAddressValueType]
 	internal static int initialized;
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedPerAppDomain;
+	internal static CrtImplementationDetails.Progress.State initializedPerAppDomain;
 	[FixedAddressValueType]
 	internal static ulong __exit_list_size_app_domain;
 	[FixedAddressValueType]
@@ -1228,22 +1228,22 @@ internal unsafe partial class Module1
 
 	internal static void ThrowNestedModuleLoadException(Exception innerException, Exception nestedException)
 	{
-		throw new b.ModuleLoadExceptionHandlerException("A nested exception occurred after the primary exception that caused the C++ module to fail to load.\n", innerException, nestedException);
+		throw new CrtImplementationDetails.ModuleLoadExceptionHandlerException("A nested exception occurred after the primary exception that caused the C++ module to fail to load.\n", innerException, nestedException);
 	}
 
 	internal static void ThrowModuleLoadException(string errorMessage)
 	{
-		throw new b.ModuleLoadException(errorMessage);
+		throw new CrtImplementationDetails.ModuleLoadException(errorMessage);
 	}
 
 	internal static void ThrowModuleLoadException(string errorMessage, Exception innerException)
 	{
-		throw new b.ModuleLoadException(errorMessage, innerException);
+		throw new CrtImplementationDetails.ModuleLoadException(errorMessage, innerException);
 	}
 
 	internal static void RegisterUninitializer(EventHandler handler)
 	{
-		b.ModuleUninitializer._ModuleUninitializer.AddHandler(handler);
+		CrtImplementationDetails.ModuleUninitializer._ModuleUninitializer.AddHandler(handler);
 	}
 
 	[SecuritySafeCritical]
@@ -1286,26 +1286,26 @@ internal unsafe partial class Module1
 
 	internal static void ResetInitializedVtables()
 	{
-		initializedVtables = b.Progress.State.NotStarted;
+		initializedVtables = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	internal static void ResetInitializedPerProcess()
 	{
-		initializedPerProcess = b.Progress.State.NotStarted;
+		initializedPerProcess = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	internal static void ResetInitializedPerAppDomain()
 	{
-		initializedPerAppDomain = b.Progress.State.NotStarted;
+		initializedPerAppDomain = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	internal static void ResetInitializedNative()
 	{
-		initializedNative = b.Progress.State.NotStarted;
+		initializedNative = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	[SecurityCritical]
-	internal static unsafe void InitializeDefaultAppDomain(b.LanguageSupport* p)
+	internal static unsafe void InitializeDefaultAppDomain(CrtImplementationDetails.LanguageSupport* p)
 	{
 		// The message is set before the step runs, so a failure in that step is reported with this
 		// text.
@@ -1315,7 +1315,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void InitializeUninitializer(b.LanguageSupport* p)
+	internal static unsafe void InitializeUninitializer(CrtImplementationDetails.LanguageSupport* p)
 	{
 		SetMessage((MessageHandle*)p, "The C++ module failed to load during registration for the unload events.\n");
 		RegisterUninitializer(new EventHandler(DomainUnload));
@@ -1371,7 +1371,7 @@ internal unsafe partial class Module1
 	[ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void Cleanup(b.LanguageSupport* p, Exception innerException)
+	internal static unsafe void Cleanup(CrtImplementationDetails.LanguageSupport* p, Exception innerException)
 	{
 		try
 		{
@@ -1393,7 +1393,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecurityCritical]
-	internal static unsafe b.LanguageSupport* ConstructLanguageSupport(b.LanguageSupport* p)
+	internal static unsafe CrtImplementationDetails.LanguageSupport* ConstructLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
 		// The language-support block starts with a message handle, which is why it can be cast to
 		// MessageHandle* and used with SetMessage and GetMessage.
@@ -1402,7 +1402,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecurityCritical]
-	internal static unsafe void DestructLanguageSupport(b.LanguageSupport* p)
+	internal static unsafe void DestructLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
 		FreeMessageHandle((MessageHandle*)p);
 	}
@@ -1410,7 +1410,7 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	[DebuggerStepThrough]
 	[ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
-	internal static unsafe void InitializeLanguageSupport(b.LanguageSupport* p)
+	internal static unsafe void InitializeLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
 		bool flag = false;
 		RuntimeHelpers.PrepareConstrainedRegions();
@@ -1665,8 +1665,8 @@ internal unsafe partial class Module1
 	[DebuggerStepThrough]
 	internal static ModuleHandle GetThisModuleHandle()
 	{
-		// b.ThisModule is used only to find this assembly's module; its members are not used.
-		return typeof(b.ThisModule).Module.ModuleHandle;
+		// ThisModule is used only to find this assembly's module; its members are not used.
+		return typeof(CrtImplementationDetails.ThisModule).Module.ModuleHandle;
 	}
 
 	[SecurityCritical]

@@ -124,7 +124,7 @@ public unsafe class ModuleTests
 	[Fact]
 	public void LoadsThenUnloadsOnce()
 	{
-		b.LanguageSupport support;
+		CrtImplementationDetails.LanguageSupport support;
 		Module1.ConstructLanguageSupport(&support);
 		Module1.InitializeLanguageSupport(&support);
 		Assert.False(Module1.NeedsInitialization());
@@ -141,10 +141,10 @@ public unsafe class ModuleTests
 	[Fact]
 	public void FailedStageNamesItselfInModuleLoadException()
 	{
-		b.LanguageSupport support;
-		b.LanguageSupport* p = Module1.ConstructLanguageSupport(&support);
+		CrtImplementationDetails.LanguageSupport support;
+		CrtImplementationDetails.LanguageSupport* p = Module1.ConstructLanguageSupport(&support);
 		Module1.__native_dllmain_reason = 1;
-		var e = Assert.Throws<b.ModuleLoadException>(() => Module1.InitializeLanguageSupport(p));
+		var e = Assert.Throws<CrtImplementationDetails.ModuleLoadException>(() => Module1.InitializeLanguageSupport(p));
 		Module1.__native_dllmain_reason = uint.MaxValue;
 		Assert.Equal("The C++ module failed to load during native initialization.\n", e.Message);
 		Assert.Equal(0, Module1.ps);
