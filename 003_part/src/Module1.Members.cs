@@ -118,7 +118,7 @@ internal unsafe partial class Module1
 
 	// The string's destructor step: a heap buffer is freed after its first newsize characters are
 	// kept in the small buffer, which then holds the terminated string.
-	internal static void zi(std.bj* p, bool built, ulong newsize)
+	internal static void zi(std.basic_string* p, bool built, ulong newsize)
 	{
 		if (built && p->_Myres >= 8)
 		{

@@ -51,7 +51,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAssign(ATL.g* p0, char* p1);
+	internal static extern ATL.CStringT* CStringAssign(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -61,33 +61,33 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.ag* SimpleStringConstruct(ATL.ag* p0, ATL.IAtlStringMgr* p1);
+	internal static extern ATL.CSimpleStringT* SimpleStringConstruct(ATL.CSimpleStringT* p0, ATL.IAtlStringMgr* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringDestruct(ATL.ag* p0);
+	internal static extern void SimpleStringDestruct(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void CStringDestruct(ATL.g* p0);
+	internal static extern void CStringDestruct(ATL.CStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAssign(ATL.g* p0, ATL.g* p1);
+	internal static extern ATL.CStringT* CStringAssign(ATL.CStringT* p0, ATL.CStringT* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern char* SimpleStringGetString(ATL.ag* p0);
+	internal static extern char* SimpleStringGetString(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal static extern bool SimpleStringIsEmpty(ATL.ag* p0);
+	internal static extern bool SimpleStringIsEmpty(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -111,32 +111,32 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringCompare(ATL.g* p0, char* p1);
+	internal static extern int CStringCompare(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringFind(ATL.g* p0, char* p1, int p2);
+	internal static extern int CStringFind(ATL.CStringT* p0, char* p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringMid(ATL.g* p0, ATL.g* p1, int p2);
+	internal static extern ATL.CStringT* CStringMid(ATL.CStringT* p0, ATL.CStringT* p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringRight(ATL.g* p0, ATL.g* p1, int p2);
+	internal static extern ATL.CStringT* CStringRight(ATL.CStringT* p0, ATL.CStringT* p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringLoadString(ATL.g* p0, HINSTANCE__* p1, uint p2, ushort p3);
+	internal static extern int CStringLoadString(ATL.CStringT* p0, HINSTANCE__* p1, uint p2, ushort p3);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1, ATL.IAtlStringMgr* p2);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, char* p1, ATL.IAtlStringMgr* p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -147,7 +147,7 @@ internal unsafe partial class Module1
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	[return: MarshalAs(UnmanagedType.U2)]
-	internal static extern char SimpleStringGetAt(ATL.ag* p0, int p1);
+	internal static extern char SimpleStringGetAt(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
@@ -157,7 +157,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringReleaseBuffer(ATL.ag* p0, int p1);
+	internal static extern void SimpleStringReleaseBuffer(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -177,7 +177,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1, int p2, ATL.IAtlStringMgr* p3);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, char* p1, int p2, ATL.IAtlStringMgr* p3);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -212,17 +212,17 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.aw* CStringGetData(ATL.g* p0);
+	internal static extern ATL.CStringData* CStringGetData(ATL.CStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, ATL.IAtlStringMgr* p1);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, ATL.IAtlStringMgr* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringTruncate(ATL.ag* p0, int p1);
+	internal static extern void SimpleStringTruncate(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -232,17 +232,17 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAppend(ATL.g* p0, char* p1);
+	internal static extern ATL.CStringT* CStringAppend(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringFind(ATL.g* p0, [MarshalAs(UnmanagedType.U2)] char p1, int p2);
+	internal static extern int CStringFind(ATL.CStringT* p0, [MarshalAs(UnmanagedType.U2)] char p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringReplace(ATL.g* p0, [MarshalAs(UnmanagedType.U2)] char p1, [MarshalAs(UnmanagedType.U2)] char p2);
+	internal static extern int CStringReplace(ATL.CStringT* p0, [MarshalAs(UnmanagedType.U2)] char p1, [MarshalAs(UnmanagedType.U2)] char p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -252,7 +252,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -267,27 +267,27 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringEmpty(ATL.ag* p0);
+	internal static extern void SimpleStringEmpty(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int SimpleStringGetLength(ATL.ag* p0);
+	internal static extern int SimpleStringGetLength(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern char* SimpleStringGetBuffer(ATL.ag* p0);
+	internal static extern char* SimpleStringGetBuffer(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern char* SimpleStringGetBufferSetLength(ATL.ag* p0, int p1);
+	internal static extern char* SimpleStringGetBufferSetLength(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -307,7 +307,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, ATL.g* p1);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, ATL.CStringT* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -317,7 +317,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAssign(ATL.g* p0, sbyte* p1);
+	internal static extern ATL.CStringT* CStringAssign(ATL.CStringT* p0, sbyte* p1);
 
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
@@ -1129,7 +1129,7 @@ internal unsafe partial class Module1
 		return (NxCloud.Dropbox.Dropbox)handle.Target;
 	}
 
-	internal static unsafe void SetTokens(CNxWebDav* p, ATL.g* strTokens)
+	internal static unsafe void SetTokens(CNxWebDav* p, ATL.CStringT* strTokens)
 	{
 	}
 
@@ -1188,7 +1188,7 @@ internal unsafe partial class Module1
 		_atexit_m((delegate*<void>)(&yk));
 	}
 
-	internal static unsafe void DestroyString(std.bj* p)
+	internal static unsafe void DestroyString(std.basic_string* p)
 	{
 		// The second and third arguments are passed as true and zero.
 		zi(p, true, 0uL);

@@ -47,9 +47,9 @@ internal enum __enative_startup_state { __uninitialized, __initialized }
 
 namespace ATL
 {
-	internal struct g { }
-	internal struct ag { }
-	internal struct aw { }
+	internal struct CStringT { }
+	internal struct CSimpleStringT { }
+	internal struct CStringData { }
 	internal struct IAtlStringMgr { }
 	internal struct CAtlComModule { }
 }
@@ -64,7 +64,7 @@ namespace std
 	// A wide string: a small buffer of 8 characters or a pointer to a heap buffer, its length and
 	// its capacity.
 	[StructLayout(LayoutKind.Explicit, Size = 32)]
-	internal unsafe struct bj
+	internal unsafe struct basic_string
 	{
 		[FieldOffset(0)] internal fixed char _Buf[8];
 		[FieldOffset(0)] internal char* _Ptr;
