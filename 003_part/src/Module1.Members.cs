@@ -38,7 +38,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxDropbox* wh(CNxDropbox* p)
+	internal static CNxDropbox* ConstructDropbox(CNxDropbox* p)
 	{
 		var client = new NxCloud.Dropbox.Dropbox();
 		ConstructStorageBase(&p->Base, client);
@@ -46,7 +46,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxGoogleDrive* rf(CNxGoogleDrive* p)
+	internal static CNxGoogleDrive* ConstructGoogleDrive(CNxGoogleDrive* p)
 	{
 		var client = new NxCloud.GoogleDrive.GoogleDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -54,7 +54,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxSkyDrive* rz(CNxSkyDrive* p)
+	internal static CNxSkyDrive* ConstructSkyDrive(CNxSkyDrive* p)
 	{
 		var client = new NxCloud.SkyDrive.SkyDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -62,7 +62,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxBoxDrive* qj(CNxBoxDrive* p)
+	internal static CNxBoxDrive* ConstructBoxDrive(CNxBoxDrive* p)
 	{
 		var client = new NxCloud.Box.BoxDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -70,7 +70,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxHiDrive* rp(CNxHiDrive* p)
+	internal static CNxHiDrive* ConstructHiDrive(CNxHiDrive* p)
 	{
 		var client = new NxCloud.HiDrive.HiDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -78,7 +78,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxWebDav* wr(CNxWebDav* p, tagNX_CLOUDSTORAGE eStorage)
+	internal static CNxWebDav* ConstructWebDav(CNxWebDav* p, tagNX_CLOUDSTORAGE eStorage)
 	{
 		var client = new NxCloud.WebDav.WebDav();
 		ConstructStorageBase(&p->Base, client);
@@ -89,7 +89,7 @@ internal unsafe partial class Module1
 
 	// Copies at most cchDest - 1 characters (and no more than cchToCopy) and always terminates;
 	// a source cut short gives STRSAFE_E_INSUFFICIENT_BUFFER.
-	internal static int vf(char* pszDest, ulong cchDest, ulong* pcchNewDestLength, char* pszSrc, ulong cchToCopy)
+	internal static int StringCopyWorkerW(char* pszDest, ulong cchDest, ulong* pcchNewDestLength, char* pszSrc, ulong cchToCopy)
 	{
 		int hr = 0;
 		ulong copied = 0;
@@ -118,7 +118,7 @@ internal unsafe partial class Module1
 
 	// The string's destructor step: a heap buffer is freed after its first newsize characters are
 	// kept in the small buffer, which then holds the terminated string.
-	internal static void zi(std.basic_string* p, bool built, ulong newsize)
+	internal static void TidyString(std.basic_string* p, bool built, ulong newsize)
 	{
 		if (built && p->_Myres >= 8)
 		{
@@ -166,7 +166,7 @@ internal unsafe partial class Module1
 	}
 
 	// Runs at managed exit: the native half's clean-up.
-	internal static void yk()
+	internal static void RunNativeCleanup()
 	{
 		NativeCleanup();
 	}
@@ -203,18 +203,18 @@ internal unsafe partial class Module1
 	}
 
 	// The lock object behind lockHandle: store, read and free it.
-	internal static void abk(object value)
+	internal static void AllocLockHandle(object value)
 	{
 		lockHandle = GCHandle.ToIntPtr(GCHandle.Alloc(value)).ToPointer();
 	}
 
-	internal static object abl()
+	internal static object GetLockObject()
 	{
 		ValueType handle = GetLockHandle();
 		return handle == null ? null : ((GCHandle)handle).Target;
 	}
 
-	internal static void abm()
+	internal static void FreeLockHandle()
 	{
 		ValueType handle = GetLockHandle();
 		if (handle != null)
@@ -225,24 +225,24 @@ internal unsafe partial class Module1
 	}
 
 	// This module has per-process start-up (its exit list) and native start-up (the native half).
-	internal static bool aac()
+	internal static bool HasPerProcessStartup()
 	{
 		return true;
 	}
 
-	internal static bool aad()
+	internal static bool HasNativeStartup()
 	{
 		return true;
 	}
 
 	// Runs DefaultDomainCallback in the default domain, the one domain the module runs in here.
-	internal static void aag()
+	internal static void CallInDefaultDomain()
 	{
 		DefaultDomainCallback(null);
 	}
 
 	// The start-up stages, each setting its message before its work.
-	internal static void aau(CrtImplementationDetails.LanguageSupport* p)
+	internal static void RunStartupStages(CrtImplementationDetails.LanguageSupport* p)
 	{
 		if (NeedsInitialization())
 		{
@@ -271,7 +271,7 @@ internal unsafe partial class Module1
 	}
 
 	// The per-process teardown, run by the last domain to leave.
-	internal static void aax()
+	internal static void UninitializePerProcess()
 	{
 		if (NeedsUninitialization())
 		{

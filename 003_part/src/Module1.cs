@@ -897,7 +897,7 @@ internal unsafe partial class Module1
 		{
 			// The source is read up to int.MaxValue - 1 characters, leaving room for the
 			// terminating null.
-			result = vf(pszDest, cchDest, null, pszSrc, 2147483646uL);
+			result = StringCopyWorkerW(pszDest, cchDest, null, pszSrc, 2147483646uL);
 		}
 		else if (cchDest > 0uL)
 		{
@@ -954,7 +954,7 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pDropbox != null) ? wh(pDropbox) : null);
+						cNxStorageBase = (CNxStorageBase*)((pDropbox != null) ? ConstructDropbox(pDropbox) : null);
 						constructed = true;
 					}
 					finally
@@ -972,7 +972,7 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pGoogleDrive != null) ? rf(pGoogleDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pGoogleDrive != null) ? ConstructGoogleDrive(pGoogleDrive) : null);
 						constructed = true;
 					}
 					finally
@@ -990,7 +990,7 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pSkyDrive != null) ? rz(pSkyDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pSkyDrive != null) ? ConstructSkyDrive(pSkyDrive) : null);
 						constructed = true;
 					}
 					finally
@@ -1008,7 +1008,7 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pBoxDrive != null) ? qj(pBoxDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pBoxDrive != null) ? ConstructBoxDrive(pBoxDrive) : null);
 						constructed = true;
 					}
 					finally
@@ -1026,7 +1026,7 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pHiDrive != null) ? rp(pHiDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pHiDrive != null) ? ConstructHiDrive(pHiDrive) : null);
 						constructed = true;
 					}
 					finally
@@ -1049,7 +1049,7 @@ internal unsafe partial class Module1
 					{
 						// All four WebDAV codes share one class, and eStorage is passed to its
 						// constructor so the object knows which variant it is.
-						cNxStorageBase = (CNxStorageBase*)((pWebDav != null) ? wr(pWebDav, eStorage) : null);
+						cNxStorageBase = (CNxStorageBase*)((pWebDav != null) ? ConstructWebDav(pWebDav, eStorage) : null);
 						constructed = true;
 					}
 					finally
@@ -1184,14 +1184,14 @@ internal unsafe partial class Module1
 
 	internal static unsafe void RegisterExitCallback()
 	{
-		// yk is queued to run at managed exit.
-		_atexit_m((delegate*<void>)(&yk));
+		// RunNativeCleanup is queued to run at managed exit.
+		_atexit_m((delegate*<void>)(&RunNativeCleanup));
 	}
 
 	internal static unsafe void DestroyString(std.basic_string* p)
 	{
 		// The second and third arguments are passed as true and zero.
-		zi(p, true, 0uL);
+		TidyString(p, true, 0uL);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
@@ -1260,7 +1260,7 @@ internal unsafe partial class Module1
 	{
 		// Initialization is needed when the first condition holds and po is clear, or when the
 		// second holds, pr is clear and native start-up has not begun.
-		return (aac() && !po) || (aad() && !pr && __native_startup_state == __enative_startup_state.__uninitialized);
+		return (HasPerProcessStartup() && !po) || (HasNativeStartup() && !pr && __native_startup_state == __enative_startup_state.__uninitialized);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
@@ -1310,7 +1310,7 @@ internal unsafe partial class Module1
 		// The message is set before the step runs, so a failure in that step is reported with this
 		// text.
 		SetMessage((MessageHandle*)p, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
-		aag();
+		CallInDefaultDomain();
 	}
 
 	[SecurityCritical]
@@ -1363,7 +1363,7 @@ internal unsafe partial class Module1
 			UninitializeAppDomain();
 			if (flag)
 			{
-				aax();
+				UninitializePerProcess();
 			}
 		}
 	}
@@ -1379,7 +1379,7 @@ internal unsafe partial class Module1
 			UninitializeAppDomain();
 			if (flag)
 			{
-				aax();
+				UninitializePerProcess();
 			}
 		}
 		catch (Exception ex)
@@ -1432,7 +1432,7 @@ internal unsafe partial class Module1
 			// Any exception from here on is wrapped in a ModuleLoadException whose text is
 			// whatever message was set last, so each start-up stage should set its own message
 			// before doing its work.
-			aau(p);
+			RunStartupStages(p);
 		}
 		catch (Exception innerException)
 		{
@@ -1509,10 +1509,10 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	internal static unsafe void SetLockObject(object value)
 	{
-		// The stored handle is cleared before abk stores the new value, so nothing is left
+		// The stored handle is cleared before AllocLockHandle stores the new value, so nothing is left
 		// pointing at the previous lock.
 		lockHandle = null;
-		abk(value);
+		AllocLockHandle(value);
 	}
 
 	[SecuritySafeCritical]
@@ -1521,7 +1521,7 @@ internal unsafe partial class Module1
 	internal static bool IsLockCreated()
 	{
 		int num;
-		if (abl() == null)
+		if (GetLockObject() == null)
 		{
 			num = 0;
 		}
@@ -1551,11 +1551,11 @@ internal unsafe partial class Module1
 	internal static void RemoveLockReference()
 	{
 		// Every RemoveLockReference must be paired with an earlier AddLockReference; when the
-		// count drops to zero the lock is released through abm.
+		// count drops to zero the lock is released through FreeLockHandle.
 		lockRefCount = lockRefCount - 1;
 		if (lockRefCount == 0)
 		{
-			abm();
+			FreeLockHandle();
 		}
 	}
 
@@ -1563,16 +1563,16 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	internal static void EnterLock()
 	{
-		// Both Monitor calls lock the object returned by abl, so that object must stay the same
+		// Both Monitor calls lock the object returned by GetLockObject, so that object must stay the same
 		// from enter to exit.
-		Monitor.Enter(abl());
+		Monitor.Enter(GetLockObject());
 	}
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
 	internal static void ExitLock()
 	{
-		Monitor.Exit(abl());
+		Monitor.Exit(GetLockObject());
 	}
 
 	[SecurityCritical]
