@@ -4,16 +4,16 @@ using System.Runtime.InteropServices;
 // The other part of Module1: the members that Module1.cs calls and doesn't hold.
 internal unsafe partial class Module1
 {
-	internal static bool po;
-	internal static bool pr;
-	internal static bool pq;
-	internal static bool pv;
-	internal static int ps;
+	internal static bool perProcessStarted;
+	internal static bool nativeStarted;
+	internal static bool perProcessTeardownNeeded;
+	internal static bool nativeStartupOwned;
+	internal static int domainCount;
 	// The per-process exit list: begin and end (encoded) and its room. Like the per-domain list's,
 	// their type is void*: Mono can't run code that names a pointer to a function pointer.
-	internal static void* qd;
-	internal static void* qe;
-	internal static ulong qc;
+	internal static void* __onexitbegin_m;
+	internal static void* __onexitend_m;
+	internal static ulong __exit_list_size;
 	internal static uint __native_dllmain_reason = uint.MaxValue;
 	internal static __enative_startup_state __native_startup_state;
 
@@ -138,22 +138,22 @@ internal unsafe partial class Module1
 		bool locked = TryEnterLock();
 		try
 		{
-			if (qc == 0)
+			if (__exit_list_size == 0)
 			{
 				return -1;
 			}
-			void** begin = (void**)DecodePointer(qd);
-			void** end = (void**)DecodePointer(qe);
+			void** begin = (void**)DecodePointer(__onexitbegin_m);
+			void** end = (void**)DecodePointer(__onexitend_m);
 			ulong count = (ulong)(end - begin);
-			if (count == qc)
+			if (count == __exit_list_size)
 			{
-				begin = (void**)Marshal.ReAllocHGlobal((IntPtr)begin, (IntPtr)(long)(qc * 16)).ToPointer();
+				begin = (void**)Marshal.ReAllocHGlobal((IntPtr)begin, (IntPtr)(long)(__exit_list_size * 16)).ToPointer();
 				end = begin + count;
-				qc *= 2;
-				qd = EncodePointer(begin);
+				__exit_list_size *= 2;
+				__onexitbegin_m = EncodePointer(begin);
 			}
 			*end = func;
-			qe = EncodePointer(end + 1);
+			__onexitend_m = EncodePointer(end + 1);
 			return 0;
 		}
 		finally
@@ -174,7 +174,7 @@ internal unsafe partial class Module1
 	// Run the per-process and the per-domain exit list.
 	internal static void _exit_callback()
 	{
-		RunExitList(ref qd, ref qe, ref qc);
+		RunExitList(ref __onexitbegin_m, ref __onexitend_m, ref __exit_list_size);
 	}
 
 	internal static void _app_exit_callback()
@@ -252,17 +252,17 @@ internal unsafe partial class Module1
 			{
 				throw new InvalidOperationException("Managed code can't start while the native loader attaches or detaches the module.");
 			}
-			pr = true;
+			nativeStarted = true;
 			if (__native_startup_state == __enative_startup_state.__uninitialized)
 			{
 				__native_startup_state = __enative_startup_state.__initialized;
-				pv = true;
+				nativeStartupOwned = true;
 			}
 			SetMessage((MessageHandle*)p, "The C++ module failed to load during process initialization.\n");
 			_initatexit_m();
 			RegisterExitCallback();
-			po = true;
-			pq = true;
+			perProcessStarted = true;
+			perProcessTeardownNeeded = true;
 		}
 		SetMessage((MessageHandle*)p, "The C++ module failed to load during appdomain initialization.\n");
 		_initatexit_app_domain();

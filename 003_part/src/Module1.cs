@@ -1258,15 +1258,15 @@ internal unsafe partial class Module1
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool NeedsInitialization()
 	{
-		// Initialization is needed when the first condition holds and po is clear, or when the
-		// second holds, pr is clear and native start-up has not begun.
-		return (HasPerProcessStartup() && !po) || (HasNativeStartup() && !pr && __native_startup_state == __enative_startup_state.__uninitialized);
+		// Initialization is needed when the first condition holds and perProcessStarted is clear, or
+		// when the second holds, nativeStarted is clear and native start-up has not begun.
+		return (HasPerProcessStartup() && !perProcessStarted) || (HasNativeStartup() && !nativeStarted && __native_startup_state == __enative_startup_state.__uninitialized);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool NeedsUninitialization()
 	{
-		return pq;
+		return perProcessTeardownNeeded;
 	}
 
 	internal static void ResetInitialized()
@@ -1333,16 +1333,16 @@ internal unsafe partial class Module1
 		// The exit callbacks run before the flags are cleared, so NeedsInitialization cannot
 		// report a fresh start while teardown is still running.
 		_exit_callback();
-		po = false;
-		// Native C runtime exit runs only when pv is set, and that step puts the native start-up
-		// state back to uninitialized so a later load can start again.
-		if (pv)
+		perProcessStarted = false;
+		// Native C runtime exit runs only when nativeStartupOwned is set, and that step puts the native
+		// start-up state back to uninitialized so a later load can start again.
+		if (nativeStartupOwned)
 		{
 			_cexit();
 			__native_startup_state = __enative_startup_state.__uninitialized;
-			pv = false;
+			nativeStartupOwned = false;
 		}
-		pr = false;
+		nativeStarted = false;
 		return 0;
 	}
 
@@ -1359,7 +1359,7 @@ internal unsafe partial class Module1
 			// The domain counter is decremented before the per-domain exit callbacks run, but
 			// per-process teardown waits until those callbacks have finished, so the last domain
 			// to leave sees zero and runs it after its own cleanup.
-			bool flag = Interlocked.Decrement(ref ps) == 0;
+			bool flag = Interlocked.Decrement(ref domainCount) == 0;
 			UninitializeAppDomain();
 			if (flag)
 			{
@@ -1375,7 +1375,7 @@ internal unsafe partial class Module1
 	{
 		try
 		{
-			bool flag = Interlocked.Decrement(ref ps) == 0;
+			bool flag = Interlocked.Decrement(ref domainCount) == 0;
 			UninitializeAppDomain();
 			if (flag)
 			{
@@ -1426,7 +1426,7 @@ internal unsafe partial class Module1
 				// The increment sits in the finally of a constrained region, so a thread abort
 				// cannot separate it from setting flag; Cleanup then decrements only when this
 				// increment really happened, keeping the counter balanced.
-				Interlocked.Increment(ref ps);
+				Interlocked.Increment(ref domainCount);
 				flag = true;
 			}
 			// Any exception from here on is wrapped in a ModuleLoadException whose text is
@@ -1636,9 +1636,9 @@ internal unsafe partial class Module1
 			System.IntPtr source = Marshal.AllocHGlobal(256);
 			// Begin and end are stored in encoded form and start out equal, meaning the list is
 			// empty; anything that reads them must decode them first.
-			qd = (delegate*<void>*)EncodePointer(source.ToPointer());
-			qe = qd;
-			qc = 32uL;
+			__onexitbegin_m = (delegate*<void>*)EncodePointer(source.ToPointer());
+			__onexitend_m = __onexitbegin_m;
+			__exit_list_size = 32uL;
 			result = 1;
 		}
 		return result;

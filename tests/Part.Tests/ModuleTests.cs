@@ -11,10 +11,10 @@ public unsafe class ModuleTests
 
 	public ModuleTests()
 	{
-		Module1.initialized = Module1.uninitialized = Module1.ps = 0;
-		Module1.po = Module1.pr = Module1.pq = Module1.pv = false;
+		Module1.initialized = Module1.uninitialized = Module1.domainCount = 0;
+		Module1.perProcessStarted = Module1.nativeStarted = Module1.perProcessTeardownNeeded = Module1.nativeStartupOwned = false;
 		Module1.__native_startup_state = __enative_startup_state.__uninitialized;
-		Module1.qc = Module1.__exit_list_size_app_domain = 0;
+		Module1.__exit_list_size = Module1.__exit_list_size_app_domain = 0;
 		Module1.lockRefCount = 1;
 		Module1.ReleaseLock();
 		ran = "";
@@ -132,7 +132,7 @@ public unsafe class ModuleTests
 		Module1.DomainUnload(null, EventArgs.Empty);
 		Module1.DomainUnload(null, EventArgs.Empty);
 		Assert.Equal("1", ran);
-		Assert.Equal(0, Module1.ps);
+		Assert.Equal(0, Module1.domainCount);
 		Assert.True(Module1.NeedsInitialization());
 		Assert.False(Module1.IsLockCreated());
 		Module1.DestructLanguageSupport(&support);
@@ -147,7 +147,7 @@ public unsafe class ModuleTests
 		var e = Assert.Throws<CrtImplementationDetails.ModuleLoadException>(() => Module1.InitializeLanguageSupport(p));
 		Module1.__native_dllmain_reason = uint.MaxValue;
 		Assert.Equal("The C++ module failed to load during native initialization.\n", e.Message);
-		Assert.Equal(0, Module1.ps);
+		Assert.Equal(0, Module1.domainCount);
 		Module1.DestructLanguageSupport(&support);
 	}
 
@@ -158,8 +158,8 @@ public unsafe class ModuleTests
 	[InlineData(true, false, 1, false)]
 	public void NeedsInitializationUntilBothStartUpsRan(bool perProcess, bool native, int nativeState, bool needed)
 	{
-		Module1.po = perProcess;
-		Module1.pr = native;
+		Module1.perProcessStarted = perProcess;
+		Module1.nativeStarted = native;
 		Module1.__native_startup_state = (__enative_startup_state)nativeState;
 		Assert.Equal(needed, Module1.NeedsInitialization());
 	}
