@@ -961,7 +961,7 @@ internal unsafe partial class Module1
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pDropbox);
+							___CxxCallUnwindDelDtor(&DeletePointer, pDropbox);
 						}
 					}
 					break;
@@ -979,7 +979,7 @@ internal unsafe partial class Module1
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pGoogleDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pGoogleDrive);
 						}
 					}
 					break;
@@ -997,7 +997,7 @@ internal unsafe partial class Module1
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pSkyDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pSkyDrive);
 						}
 					}
 					break;
@@ -1015,7 +1015,7 @@ internal unsafe partial class Module1
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pBoxDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pBoxDrive);
 						}
 					}
 					break;
@@ -1033,7 +1033,7 @@ internal unsafe partial class Module1
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pHiDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pHiDrive);
 						}
 					}
 					break;
@@ -1056,7 +1056,7 @@ internal unsafe partial class Module1
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pWebDav);
+							___CxxCallUnwindDelDtor(&DeletePointer, pWebDav);
 						}
 					}
 					break;
@@ -1185,7 +1185,7 @@ internal unsafe partial class Module1
 	internal static unsafe void RegisterExitCallback()
 	{
 		// RunNativeCleanup is queued to run at managed exit.
-		_atexit_m((delegate*<void>)(&RunNativeCleanup));
+		_atexit_m(&RunNativeCleanup);
 	}
 
 	internal static unsafe void DestroyString(std.basic_string* p)
@@ -1197,33 +1197,15 @@ internal unsafe partial class Module1
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool IsSafeForManagedCode()
 	{
-		int num;
 		// uint.MaxValue means no native entry-point reason was recorded, and in that case managed
 		// code is always allowed.
 		if (__native_dllmain_reason == uint.MaxValue)
 		{
-			num = 0;
-		}
-		else
-		{
-			num = 1;
-		}
-		if ((byte)num == 0)
-		{
 			return true;
 		}
-		int num2;
 		// Otherwise managed code is allowed only when the reason is neither 1 nor 0; with either
 		// of those values this returns false.
-		if ((byte)((__native_dllmain_reason == 1u) ? 1 : 0) == 0 && (byte)((__native_dllmain_reason == 0u) ? 1 : 0) == 0)
-		{
-			num2 = 1;
-		}
-		else
-		{
-			num2 = 0;
-		}
-		return (byte)num2 != 0;
+		return __native_dllmain_reason != 1u && __native_dllmain_reason != 0u;
 	}
 
 	internal static void ThrowNestedModuleLoadException(Exception innerException, Exception nestedException)
@@ -1520,16 +1502,7 @@ internal unsafe partial class Module1
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool IsLockCreated()
 	{
-		int num;
-		if (GetLockObject() == null)
-		{
-			num = 0;
-		}
-		else
-		{
-			num = 1;
-		}
-		return (byte)num != 0;
+		return GetLockObject() != null;
 	}
 
 	[SecurityCritical]
@@ -1625,18 +1598,17 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	internal static unsafe int _initatexit_m()
 	{
-		bool flag = true;
 		int result = 0;
 		// The list is set up only when the lock exists after taking a reference; otherwise this
 		// returns 0 and nothing is allocated.
-		if (AcquireLock() == flag)
+		if (AcquireLock())
 		{
 			// 256 bytes hold 32 eight-byte function pointers, which is where the capacity of 32
 			// comes from.
 			System.IntPtr source = Marshal.AllocHGlobal(256);
 			// Begin and end are stored in encoded form and start out equal, meaning the list is
 			// empty; anything that reads them must decode them first.
-			__onexitbegin_m = (delegate*<void>*)EncodePointer(source.ToPointer());
+			__onexitbegin_m = EncodePointer(source.ToPointer());
 			__onexitend_m = __onexitbegin_m;
 			__exit_list_size = 32uL;
 			result = 1;
@@ -1648,14 +1620,13 @@ internal unsafe partial class Module1
 	[DebuggerStepThrough]
 	internal static unsafe int _initatexit_app_domain()
 	{
-		bool flag = true;
 		// Unlike _initatexit_m this always returns 1, even when the lock could not be taken and no
 		// list was allocated.
-		if (AcquireLock() == flag)
+		if (AcquireLock())
 		{
 			// Same layout as the per-process list: 256 bytes make room for 32 pointers.
 			System.IntPtr source = Marshal.AllocHGlobal(256);
-			__onexitbegin_app_domain = (delegate*<void>*)EncodePointer(source.ToPointer());
+			__onexitbegin_app_domain = EncodePointer(source.ToPointer());
 			__onexitend_app_domain = __onexitbegin_app_domain;
 			__exit_list_size_app_domain = 32uL;
 		}
