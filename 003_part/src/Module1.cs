@@ -1341,9 +1341,9 @@ internal unsafe partial class Module1
 			// The domain counter is decremented before the per-domain exit callbacks run, but
 			// per-process teardown waits until those callbacks have finished, so the last domain
 			// to leave sees zero and runs it after its own cleanup.
-			bool flag = Interlocked.Decrement(ref domainCount) == 0;
+			bool lastDomain = Interlocked.Decrement(ref domainCount) == 0;
 			UninitializeAppDomain();
-			if (flag)
+			if (lastDomain)
 			{
 				UninitializePerProcess();
 			}
@@ -1357,9 +1357,9 @@ internal unsafe partial class Module1
 	{
 		try
 		{
-			bool flag = Interlocked.Decrement(ref domainCount) == 0;
+			bool lastDomain = Interlocked.Decrement(ref domainCount) == 0;
 			UninitializeAppDomain();
-			if (flag)
+			if (lastDomain)
 			{
 				UninitializePerProcess();
 			}
@@ -1394,7 +1394,7 @@ internal unsafe partial class Module1
 	[ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
 	internal static unsafe void InitializeLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
-		bool flag = false;
+		bool counted = false;
 		RuntimeHelpers.PrepareConstrainedRegions();
 		try
 		{
@@ -1406,10 +1406,10 @@ internal unsafe partial class Module1
 			finally
 			{
 				// The increment sits in the finally of a constrained region, so a thread abort
-				// cannot separate it from setting flag; Cleanup then decrements only when this
+				// cannot separate it from setting counted; Cleanup then decrements only when this
 				// increment really happened, keeping the counter balanced.
 				Interlocked.Increment(ref domainCount);
-				flag = true;
+				counted = true;
 			}
 			// Any exception from here on is wrapped in a ModuleLoadException whose text is
 			// whatever message was set last, so each start-up stage should set its own message
@@ -1418,7 +1418,7 @@ internal unsafe partial class Module1
 		}
 		catch (Exception innerException)
 		{
-			if (flag)
+			if (counted)
 			{
 				Cleanup(p, innerException);
 			}
@@ -1428,7 +1428,7 @@ internal unsafe partial class Module1
 		}
 		catch
 		{
-			if (flag)
+			if (counted)
 			{
 				Cleanup(p, null);
 			}
