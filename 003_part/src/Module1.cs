@@ -888,7 +888,7 @@ internal unsafe partial class Module1
 		int hr = 0;
 		// A destination size of 0 or above int.MaxValue is rejected with E_INVALIDARG before any
 		// copy is attempted.
-		if (cchDest == 0uL || cchDest > 2147483647uL)
+		if (cchDest == 0uL || cchDest > int.MaxValue)
 		{
 			hr = -2147024809;
 		}
@@ -897,7 +897,7 @@ internal unsafe partial class Module1
 		{
 			// The source is read up to int.MaxValue - 1 characters, leaving room for the
 			// terminating null.
-			result = StringCopyWorkerW(pszDest, cchDest, null, pszSrc, 2147483646uL);
+			result = StringCopyWorkerW(pszDest, cchDest, null, pszSrc, int.MaxValue - 1);
 		}
 		else if (cchDest > 0uL)
 		{
