@@ -178,7 +178,7 @@ public unsafe class ModuleTests
 	[Fact]
 	public void ResolvesAMethodTokenToItsEntryPoint()
 	{
-		var method = typeof(Module1).GetMethod(nameof(Module1.IsLockCreated), System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.NonPublic);
+		var method = typeof(Module1).GetMethod(nameof(Module1.IsLockCreated), BindingFlags.Static | BindingFlags.NonPublic);
 		Assert.Equal(method.MethodHandle.GetFunctionPointer(), (IntPtr)Module1.ResolveFunctionPointer((delegate*<void*>)method.MetadataToken));
 	}
 }
