@@ -4,16 +4,16 @@ using System.Runtime.InteropServices;
 // The other part of Module1: the members that Module1.cs calls and doesn't hold.
 internal unsafe partial class Module1
 {
-	internal static bool po;
-	internal static bool pr;
-	internal static bool pq;
-	internal static bool pv;
-	internal static int ps;
+	internal static bool perProcessStarted;
+	internal static bool nativeStarted;
+	internal static bool perProcessTeardownNeeded;
+	internal static bool nativeStartupOwned;
+	internal static int domainCount;
 	// The per-process exit list: begin and end (encoded) and its room. Like the per-domain list's,
 	// their type is void*: Mono can't run code that names a pointer to a function pointer.
-	internal static void* qd;
-	internal static void* qe;
-	internal static ulong qc;
+	internal static void* __onexitbegin_m;
+	internal static void* __onexitend_m;
+	internal static ulong __exit_list_size;
 	internal static uint __native_dllmain_reason = uint.MaxValue;
 	internal static __enative_startup_state __native_startup_state;
 
@@ -38,7 +38,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxDropbox* wh(CNxDropbox* p)
+	internal static CNxDropbox* ConstructDropbox(CNxDropbox* p)
 	{
 		var client = new NxCloud.Dropbox.Dropbox();
 		ConstructStorageBase(&p->Base, client);
@@ -46,7 +46,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxGoogleDrive* rf(CNxGoogleDrive* p)
+	internal static CNxGoogleDrive* ConstructGoogleDrive(CNxGoogleDrive* p)
 	{
 		var client = new NxCloud.GoogleDrive.GoogleDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -54,7 +54,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxSkyDrive* rz(CNxSkyDrive* p)
+	internal static CNxSkyDrive* ConstructSkyDrive(CNxSkyDrive* p)
 	{
 		var client = new NxCloud.SkyDrive.SkyDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -62,7 +62,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxBoxDrive* qj(CNxBoxDrive* p)
+	internal static CNxBoxDrive* ConstructBoxDrive(CNxBoxDrive* p)
 	{
 		var client = new NxCloud.Box.BoxDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -70,7 +70,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxHiDrive* rp(CNxHiDrive* p)
+	internal static CNxHiDrive* ConstructHiDrive(CNxHiDrive* p)
 	{
 		var client = new NxCloud.HiDrive.HiDrive();
 		ConstructStorageBase(&p->Base, client);
@@ -78,7 +78,7 @@ internal unsafe partial class Module1
 		return p;
 	}
 
-	internal static CNxWebDav* wr(CNxWebDav* p, tagNX_CLOUDSTORAGE eStorage)
+	internal static CNxWebDav* ConstructWebDav(CNxWebDav* p, tagNX_CLOUDSTORAGE eStorage)
 	{
 		var client = new NxCloud.WebDav.WebDav();
 		ConstructStorageBase(&p->Base, client);
@@ -89,7 +89,7 @@ internal unsafe partial class Module1
 
 	// Copies at most cchDest - 1 characters (and no more than cchToCopy) and always terminates;
 	// a source cut short gives STRSAFE_E_INSUFFICIENT_BUFFER.
-	internal static int vf(char* pszDest, ulong cchDest, ulong* pcchNewDestLength, char* pszSrc, ulong cchToCopy)
+	internal static int StringCopyWorkerW(char* pszDest, ulong cchDest, ulong* pcchNewDestLength, char* pszSrc, ulong cchToCopy)
 	{
 		int hr = 0;
 		ulong copied = 0;
@@ -118,7 +118,7 @@ internal unsafe partial class Module1
 
 	// The string's destructor step: a heap buffer is freed after its first newsize characters are
 	// kept in the small buffer, which then holds the terminated string.
-	internal static void zi(std.bj* p, bool built, ulong newsize)
+	internal static void TidyString(std.basic_string* p, bool built, ulong newsize)
 	{
 		if (built && p->_Myres >= 8)
 		{
@@ -138,22 +138,22 @@ internal unsafe partial class Module1
 		bool locked = TryEnterLock();
 		try
 		{
-			if (qc == 0)
+			if (__exit_list_size == 0)
 			{
 				return -1;
 			}
-			void** begin = (void**)DecodePointer(qd);
-			void** end = (void**)DecodePointer(qe);
+			void** begin = (void**)DecodePointer(__onexitbegin_m);
+			void** end = (void**)DecodePointer(__onexitend_m);
 			ulong count = (ulong)(end - begin);
-			if (count == qc)
+			if (count == __exit_list_size)
 			{
-				begin = (void**)Marshal.ReAllocHGlobal((IntPtr)begin, (IntPtr)(long)(qc * 16)).ToPointer();
+				begin = (void**)Marshal.ReAllocHGlobal((IntPtr)begin, (IntPtr)(long)(__exit_list_size * 16)).ToPointer();
 				end = begin + count;
-				qc *= 2;
-				qd = EncodePointer(begin);
+				__exit_list_size *= 2;
+				__onexitbegin_m = EncodePointer(begin);
 			}
 			*end = func;
-			qe = EncodePointer(end + 1);
+			__onexitend_m = EncodePointer(end + 1);
 			return 0;
 		}
 		finally
@@ -166,7 +166,7 @@ internal unsafe partial class Module1
 	}
 
 	// Runs at managed exit: the native half's clean-up.
-	internal static void yk()
+	internal static void RunNativeCleanup()
 	{
 		NativeCleanup();
 	}
@@ -174,7 +174,7 @@ internal unsafe partial class Module1
 	// Run the per-process and the per-domain exit list.
 	internal static void _exit_callback()
 	{
-		RunExitList(ref qd, ref qe, ref qc);
+		RunExitList(ref __onexitbegin_m, ref __onexitend_m, ref __exit_list_size);
 	}
 
 	internal static void _app_exit_callback()
@@ -203,18 +203,18 @@ internal unsafe partial class Module1
 	}
 
 	// The lock object behind lockHandle: store, read and free it.
-	internal static void abk(object value)
+	internal static void AllocLockHandle(object value)
 	{
 		lockHandle = GCHandle.ToIntPtr(GCHandle.Alloc(value)).ToPointer();
 	}
 
-	internal static object abl()
+	internal static object GetLockObject()
 	{
 		ValueType handle = GetLockHandle();
 		return handle == null ? null : ((GCHandle)handle).Target;
 	}
 
-	internal static void abm()
+	internal static void FreeLockHandle()
 	{
 		ValueType handle = GetLockHandle();
 		if (handle != null)
@@ -225,53 +225,53 @@ internal unsafe partial class Module1
 	}
 
 	// This module has per-process start-up (its exit list) and native start-up (the native half).
-	internal static bool aac()
+	internal static bool HasPerProcessStartup()
 	{
 		return true;
 	}
 
-	internal static bool aad()
+	internal static bool HasNativeStartup()
 	{
 		return true;
 	}
 
 	// Runs DefaultDomainCallback in the default domain, the one domain the module runs in here.
-	internal static void aag()
+	internal static void CallInDefaultDomain()
 	{
 		DefaultDomainCallback(null);
 	}
 
 	// The start-up stages, each setting its message before its work.
-	internal static void aau(b.LanguageSupport* p)
+	internal static void RunStartupStages(CrtImplementationDetails.LanguageSupport* p)
 	{
 		if (NeedsInitialization())
 		{
 			InitializeDefaultAppDomain(p);
-			SetMessage((cv*)p, "The C++ module failed to load during native initialization.\n");
+			SetMessage((MessageHandle*)p, "The C++ module failed to load during native initialization.\n");
 			if (!IsSafeForManagedCode())
 			{
 				throw new InvalidOperationException("Managed code can't start while the native loader attaches or detaches the module.");
 			}
-			pr = true;
+			nativeStarted = true;
 			if (__native_startup_state == __enative_startup_state.__uninitialized)
 			{
 				__native_startup_state = __enative_startup_state.__initialized;
-				pv = true;
+				nativeStartupOwned = true;
 			}
-			SetMessage((cv*)p, "The C++ module failed to load during process initialization.\n");
+			SetMessage((MessageHandle*)p, "The C++ module failed to load during process initialization.\n");
 			_initatexit_m();
 			RegisterExitCallback();
-			po = true;
-			pq = true;
+			perProcessStarted = true;
+			perProcessTeardownNeeded = true;
 		}
-		SetMessage((cv*)p, "The C++ module failed to load during appdomain initialization.\n");
+		SetMessage((MessageHandle*)p, "The C++ module failed to load during appdomain initialization.\n");
 		_initatexit_app_domain();
 		initialized = 1;
 		InitializeUninitializer(p);
 	}
 
 	// The per-process teardown, run by the last domain to leave.
-	internal static void aax()
+	internal static void UninitializePerProcess()
 	{
 		if (NeedsUninitialization())
 		{

@@ -11,19 +11,19 @@ internal unsafe partial class Module1
 {
 #pragma warning disable 649
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedVtables;
+	internal static CrtImplementationDetails.Progress.State initializedVtables;
 	[FixedAddressValueType]
 	internal static bool isDefaultDomain;
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedNative;
+	internal static CrtImplementationDetails.Progress.State initializedNative;
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedPerProcess;
+	internal static CrtImplementationDetails.Progress.State initializedPerProcess;
 	[FixedAddressValueType]
 	internal static int uninitialized;
 	[FixedAddressValueType]
 	internal static int initialized;
 	[FixedAddressValueType]
-	internal static b.Progress.State initializedPerAppDomain;
+	internal static CrtImplementationDetails.Progress.State initializedPerAppDomain;
 	[FixedAddressValueType]
 	internal static ulong __exit_list_size_app_domain;
 	[FixedAddressValueType]
@@ -51,7 +51,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAssign(ATL.g* p0, char* p1);
+	internal static extern ATL.CStringT* CStringAssign(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -61,33 +61,33 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.ag* SimpleStringConstruct(ATL.ag* p0, ATL.IAtlStringMgr* p1);
+	internal static extern ATL.CSimpleStringT* SimpleStringConstruct(ATL.CSimpleStringT* p0, ATL.IAtlStringMgr* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringDestruct(ATL.ag* p0);
+	internal static extern void SimpleStringDestruct(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void CStringDestruct(ATL.g* p0);
+	internal static extern void CStringDestruct(ATL.CStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAssign(ATL.g* p0, ATL.g* p1);
+	internal static extern ATL.CStringT* CStringAssign(ATL.CStringT* p0, ATL.CStringT* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern char* SimpleStringGetString(ATL.ag* p0);
+	internal static extern char* SimpleStringGetString(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal static extern bool SimpleStringIsEmpty(ATL.ag* p0);
+	internal static extern bool SimpleStringIsEmpty(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -111,32 +111,32 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringCompare(ATL.g* p0, char* p1);
+	internal static extern int CStringCompare(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringFind(ATL.g* p0, char* p1, int p2);
+	internal static extern int CStringFind(ATL.CStringT* p0, char* p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringMid(ATL.g* p0, ATL.g* p1, int p2);
+	internal static extern ATL.CStringT* CStringMid(ATL.CStringT* p0, ATL.CStringT* p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringRight(ATL.g* p0, ATL.g* p1, int p2);
+	internal static extern ATL.CStringT* CStringRight(ATL.CStringT* p0, ATL.CStringT* p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringLoadString(ATL.g* p0, HINSTANCE__* p1, uint p2, ushort p3);
+	internal static extern int CStringLoadString(ATL.CStringT* p0, HINSTANCE__* p1, uint p2, ushort p3);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1, ATL.IAtlStringMgr* p2);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, char* p1, ATL.IAtlStringMgr* p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -147,7 +147,7 @@ internal unsafe partial class Module1
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	[return: MarshalAs(UnmanagedType.U2)]
-	internal static extern char SimpleStringGetAt(ATL.ag* p0, int p1);
+	internal static extern char SimpleStringGetAt(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
@@ -157,7 +157,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringReleaseBuffer(ATL.ag* p0, int p1);
+	internal static extern void SimpleStringReleaseBuffer(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -177,7 +177,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1, int p2, ATL.IAtlStringMgr* p3);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, char* p1, int p2, ATL.IAtlStringMgr* p3);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -212,17 +212,17 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.aw* CStringGetData(ATL.g* p0);
+	internal static extern ATL.CStringData* CStringGetData(ATL.CStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, ATL.IAtlStringMgr* p1);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, ATL.IAtlStringMgr* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringTruncate(ATL.ag* p0, int p1);
+	internal static extern void SimpleStringTruncate(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -232,17 +232,17 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAppend(ATL.g* p0, char* p1);
+	internal static extern ATL.CStringT* CStringAppend(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringFind(ATL.g* p0, [MarshalAs(UnmanagedType.U2)] char p1, int p2);
+	internal static extern int CStringFind(ATL.CStringT* p0, [MarshalAs(UnmanagedType.U2)] char p1, int p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int CStringReplace(ATL.g* p0, [MarshalAs(UnmanagedType.U2)] char p1, [MarshalAs(UnmanagedType.U2)] char p2);
+	internal static extern int CStringReplace(ATL.CStringT* p0, [MarshalAs(UnmanagedType.U2)] char p1, [MarshalAs(UnmanagedType.U2)] char p2);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -252,7 +252,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -267,27 +267,27 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern void SimpleStringEmpty(ATL.ag* p0);
+	internal static extern void SimpleStringEmpty(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern int SimpleStringGetLength(ATL.ag* p0);
+	internal static extern int SimpleStringGetLength(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern char* SimpleStringGetBuffer(ATL.ag* p0);
+	internal static extern char* SimpleStringGetBuffer(ATL.CSimpleStringT* p0);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern char* SimpleStringGetBufferSetLength(ATL.ag* p0, int p1);
+	internal static extern char* SimpleStringGetBufferSetLength(ATL.CSimpleStringT* p0, int p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, char* p1);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, char* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -307,7 +307,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringConstruct(ATL.g* p0, ATL.g* p1);
+	internal static extern ATL.CStringT* CStringConstruct(ATL.CStringT* p0, ATL.CStringT* p1);
 
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
@@ -317,7 +317,7 @@ internal unsafe partial class Module1
 	[DllImport("nativehalf", CallingConvention = CallingConvention.Cdecl, SetLastError = true)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
-	internal static extern ATL.g* CStringAssign(ATL.g* p0, sbyte* p1);
+	internal static extern ATL.CStringT* CStringAssign(ATL.CStringT* p0, sbyte* p1);
 
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
@@ -445,7 +445,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe h* SetCloudStorage(h* p, NxCloud.Base.ICloudStorage t)
+	internal static unsafe CloudStorageHandle* SetCloudStorage(CloudStorageHandle* p, NxCloud.Base.ICloudStorage t)
 	{
 		// Every handle accessor below reads a GCHandle stored as a 64-bit value at p. Set, Get and
 		// To are valid only between the matching Alloc and Free calls.
@@ -456,7 +456,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Base.ICloudStorage GetCloudStorage(h* p)
+	internal static unsafe NxCloud.Base.ICloudStorage GetCloudStorage(CloudStorageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -464,7 +464,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel GetAuthPanel(i* p)
+	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel GetAuthPanel(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -472,7 +472,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxAntiFreeze GetAntiFreeze(j* p)
+	internal static unsafe NxAntiFreeze GetAntiFreeze(AntiFreezeHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -481,7 +481,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe l* AllocBoxDriveHandle(l* p)
+	internal static unsafe BoxDriveHandle* AllocBoxDriveHandle(BoxDriveHandle* p)
 	{
 		// Allocates a normal, unpinned handle with no target. The object is added later with the
 		// matching Set call, so Get returns null until then.
@@ -492,7 +492,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeBoxDriveHandle(l* p)
+	internal static unsafe void FreeBoxDriveHandle(BoxDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -504,7 +504,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe l* SetBoxDrive(l* p, NxCloud.Box.BoxDrive t)
+	internal static unsafe BoxDriveHandle* SetBoxDrive(BoxDriveHandle* p, NxCloud.Box.BoxDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -513,7 +513,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Box.BoxDrive GetBoxDrive(l* p)
+	internal static unsafe NxCloud.Box.BoxDrive GetBoxDrive(BoxDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -521,7 +521,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Box.BoxDrive ToBoxDrive(l* p)
+	internal static unsafe NxCloud.Box.BoxDrive ToBoxDrive(BoxDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -530,7 +530,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe m* SetStorageDelegate(m* p, CNxStorageBase.delegate_proxy_type t)
+	internal static unsafe StorageDelegateHandle* SetStorageDelegate(StorageDelegateHandle* p, CNxStorageBase.delegate_proxy_type t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -539,7 +539,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe CNxStorageBase.delegate_proxy_type GetStorageDelegate(m* p)
+	internal static unsafe CNxStorageBase.delegate_proxy_type GetStorageDelegate(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -565,7 +565,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe ai* AllocGoogleDriveHandle(ai* p)
+	internal static unsafe GoogleDriveHandle* AllocGoogleDriveHandle(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -574,7 +574,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeGoogleDriveHandle(ai* p)
+	internal static unsafe void FreeGoogleDriveHandle(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -584,7 +584,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe ai* SetGoogleDrive(ai* p, NxCloud.GoogleDrive.GoogleDrive t)
+	internal static unsafe GoogleDriveHandle* SetGoogleDrive(GoogleDriveHandle* p, NxCloud.GoogleDrive.GoogleDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -593,7 +593,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.GoogleDrive.GoogleDrive GetGoogleDrive(ai* p)
+	internal static unsafe NxCloud.GoogleDrive.GoogleDrive GetGoogleDrive(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -601,7 +601,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.GoogleDrive.GoogleDrive ToGoogleDrive(ai* p)
+	internal static unsafe NxCloud.GoogleDrive.GoogleDrive ToGoogleDrive(GoogleDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -610,7 +610,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe aj* AllocHiDriveHandle(aj* p)
+	internal static unsafe HiDriveHandle* AllocHiDriveHandle(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -619,7 +619,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeHiDriveHandle(aj* p)
+	internal static unsafe void FreeHiDriveHandle(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -629,7 +629,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe aj* SetHiDrive(aj* p, NxCloud.HiDrive.HiDrive t)
+	internal static unsafe HiDriveHandle* SetHiDrive(HiDriveHandle* p, NxCloud.HiDrive.HiDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -638,7 +638,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.HiDrive.HiDrive GetHiDrive(aj* p)
+	internal static unsafe NxCloud.HiDrive.HiDrive GetHiDrive(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -646,7 +646,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.HiDrive.HiDrive ToHiDrive(aj* p)
+	internal static unsafe NxCloud.HiDrive.HiDrive ToHiDrive(HiDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -655,7 +655,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe al* AllocSkyDriveHandle(al* p)
+	internal static unsafe SkyDriveHandle* AllocSkyDriveHandle(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -664,7 +664,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeSkyDriveHandle(al* p)
+	internal static unsafe void FreeSkyDriveHandle(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -674,7 +674,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe al* SetSkyDrive(al* p, NxCloud.SkyDrive.SkyDrive t)
+	internal static unsafe SkyDriveHandle* SetSkyDrive(SkyDriveHandle* p, NxCloud.SkyDrive.SkyDrive t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -683,7 +683,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.SkyDrive.SkyDrive GetSkyDrive(al* p)
+	internal static unsafe NxCloud.SkyDrive.SkyDrive GetSkyDrive(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -691,7 +691,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.SkyDrive.SkyDrive ToSkyDrive(al* p)
+	internal static unsafe NxCloud.SkyDrive.SkyDrive ToSkyDrive(SkyDriveHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -724,7 +724,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe h* AllocCloudStorageHandle(h* p)
+	internal static unsafe CloudStorageHandle* AllocCloudStorageHandle(CloudStorageHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -733,7 +733,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeCloudStorageHandle(h* p)
+	internal static unsafe void FreeCloudStorageHandle(CloudStorageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -743,7 +743,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe i* AllocAuthPanelHandle(i* p)
+	internal static unsafe AuthPanelHandle* AllocAuthPanelHandle(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -752,7 +752,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeAuthPanelHandle(i* p)
+	internal static unsafe void FreeAuthPanelHandle(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -762,7 +762,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe i* SetAuthPanel(i* p, NxCloud.Authentication.OAuthWinformsPanel t)
+	internal static unsafe AuthPanelHandle* SetAuthPanel(AuthPanelHandle* p, NxCloud.Authentication.OAuthWinformsPanel t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -771,7 +771,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel ToAuthPanel(i* p)
+	internal static unsafe NxCloud.Authentication.OAuthWinformsPanel ToAuthPanel(AuthPanelHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -780,7 +780,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe j* AllocAntiFreezeHandle(j* p)
+	internal static unsafe AntiFreezeHandle* AllocAntiFreezeHandle(AntiFreezeHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -789,7 +789,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeAntiFreezeHandle(j* p)
+	internal static unsafe void FreeAntiFreezeHandle(AntiFreezeHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -799,7 +799,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe j* SetAntiFreeze(j* p, NxAntiFreeze t)
+	internal static unsafe AntiFreezeHandle* SetAntiFreeze(AntiFreezeHandle* p, NxAntiFreeze t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -809,7 +809,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe at* AllocRegexHandle(at* p)
+	internal static unsafe RegexHandle* AllocRegexHandle(RegexHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -818,7 +818,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeRegexHandle(at* p)
+	internal static unsafe void FreeRegexHandle(RegexHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -828,7 +828,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe at* SetRegex(at* p, Regex t)
+	internal static unsafe RegexHandle* SetRegex(RegexHandle* p, Regex t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -837,7 +837,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe Regex GetRegex(at* p)
+	internal static unsafe Regex GetRegex(RegexHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -846,7 +846,7 @@ internal unsafe partial class Module1
 
 	[SecuritySafeCritical]
 	[DebuggerStepThrough]
-	internal static unsafe m* AllocStorageDelegateHandle(m* p)
+	internal static unsafe StorageDelegateHandle* AllocStorageDelegateHandle(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -855,7 +855,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeStorageDelegateHandle(m* p)
+	internal static unsafe void FreeStorageDelegateHandle(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -864,7 +864,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe CNxStorageBase.delegate_proxy_type ToStorageDelegate(m* p)
+	internal static unsafe CNxStorageBase.delegate_proxy_type ToStorageDelegate(StorageDelegateHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -872,7 +872,7 @@ internal unsafe partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal static unsafe bool IsComPointerSet(int comparand, aq* p)
+	internal static unsafe bool IsComPointerSet(int comparand, ComPointer* p)
 	{
 		// Any nonzero comparand raises a COM error before the pointer is checked; with 0 this only
 		// reports whether the stored pointer is nonzero.
@@ -888,7 +888,7 @@ internal unsafe partial class Module1
 		int hr = 0;
 		// A destination size of 0 or above int.MaxValue is rejected with E_INVALIDARG before any
 		// copy is attempted.
-		if (cchDest == 0uL || cchDest > 2147483647uL)
+		if (cchDest == 0uL || cchDest > int.MaxValue)
 		{
 			hr = -2147024809;
 		}
@@ -897,7 +897,7 @@ internal unsafe partial class Module1
 		{
 			// The source is read up to int.MaxValue - 1 characters, leaving room for the
 			// terminating null.
-			result = vf(pszDest, cchDest, null, pszSrc, 2147483646uL);
+			result = StringCopyWorkerW(pszDest, cchDest, null, pszSrc, int.MaxValue - 1);
 		}
 		else if (cchDest > 0uL)
 		{
@@ -954,14 +954,14 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pDropbox != null) ? wh(pDropbox) : null);
+						cNxStorageBase = (CNxStorageBase*)((pDropbox != null) ? ConstructDropbox(pDropbox) : null);
 						constructed = true;
 					}
 					finally
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pDropbox);
+							___CxxCallUnwindDelDtor(&DeletePointer, pDropbox);
 						}
 					}
 					break;
@@ -972,14 +972,14 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pGoogleDrive != null) ? rf(pGoogleDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pGoogleDrive != null) ? ConstructGoogleDrive(pGoogleDrive) : null);
 						constructed = true;
 					}
 					finally
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pGoogleDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pGoogleDrive);
 						}
 					}
 					break;
@@ -990,14 +990,14 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pSkyDrive != null) ? rz(pSkyDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pSkyDrive != null) ? ConstructSkyDrive(pSkyDrive) : null);
 						constructed = true;
 					}
 					finally
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pSkyDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pSkyDrive);
 						}
 					}
 					break;
@@ -1008,14 +1008,14 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pBoxDrive != null) ? qj(pBoxDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pBoxDrive != null) ? ConstructBoxDrive(pBoxDrive) : null);
 						constructed = true;
 					}
 					finally
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pBoxDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pBoxDrive);
 						}
 					}
 					break;
@@ -1026,14 +1026,14 @@ internal unsafe partial class Module1
 					bool constructed = false;
 					try
 					{
-						cNxStorageBase = (CNxStorageBase*)((pHiDrive != null) ? rp(pHiDrive) : null);
+						cNxStorageBase = (CNxStorageBase*)((pHiDrive != null) ? ConstructHiDrive(pHiDrive) : null);
 						constructed = true;
 					}
 					finally
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pHiDrive);
+							___CxxCallUnwindDelDtor(&DeletePointer, pHiDrive);
 						}
 					}
 					break;
@@ -1049,14 +1049,14 @@ internal unsafe partial class Module1
 					{
 						// All four WebDAV codes share one class, and eStorage is passed to its
 						// constructor so the object knows which variant it is.
-						cNxStorageBase = (CNxStorageBase*)((pWebDav != null) ? wr(pWebDav, eStorage) : null);
+						cNxStorageBase = (CNxStorageBase*)((pWebDav != null) ? ConstructWebDav(pWebDav, eStorage) : null);
 						constructed = true;
 					}
 					finally
 					{
 						if (!constructed)
 						{
-							___CxxCallUnwindDelDtor((delegate*<void*, void>)(&DeletePointer), (void*)pWebDav);
+							___CxxCallUnwindDelDtor(&DeletePointer, pWebDav);
 						}
 					}
 					break;
@@ -1086,7 +1086,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe bf* AllocDropboxHandle(bf* p)
+	internal static unsafe DropboxHandle* AllocDropboxHandle(DropboxHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -1095,7 +1095,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeDropboxHandle(bf* p)
+	internal static unsafe void FreeDropboxHandle(DropboxHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1105,7 +1105,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe bf* SetDropbox(bf* p, NxCloud.Dropbox.Dropbox t)
+	internal static unsafe DropboxHandle* SetDropbox(DropboxHandle* p, NxCloud.Dropbox.Dropbox t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1114,7 +1114,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Dropbox.Dropbox GetDropbox(bf* p)
+	internal static unsafe NxCloud.Dropbox.Dropbox GetDropbox(DropboxHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1122,20 +1122,20 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.Dropbox.Dropbox ToDropbox(bf* p)
+	internal static unsafe NxCloud.Dropbox.Dropbox ToDropbox(DropboxHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
 		return (NxCloud.Dropbox.Dropbox)handle.Target;
 	}
 
-	internal static unsafe void SetTokens(CNxWebDav* p, ATL.g* strTokens)
+	internal static unsafe void SetTokens(CNxWebDav* p, ATL.CStringT* strTokens)
 	{
 	}
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe bh* AllocWebDavHandle(bh* p)
+	internal static unsafe WebDavHandle* AllocWebDavHandle(WebDavHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -1144,7 +1144,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void FreeWebDavHandle(bh* p)
+	internal static unsafe void FreeWebDavHandle(WebDavHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1154,7 +1154,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe bh* SetWebDav(bh* p, NxCloud.WebDav.WebDav t)
+	internal static unsafe WebDavHandle* SetWebDav(WebDavHandle* p, NxCloud.WebDav.WebDav t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1163,7 +1163,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.WebDav.WebDav GetWebDav(bh* p)
+	internal static unsafe NxCloud.WebDav.WebDav GetWebDav(WebDavHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1171,7 +1171,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe NxCloud.WebDav.WebDav ToWebDav(bh* p)
+	internal static unsafe NxCloud.WebDav.WebDav ToWebDav(WebDavHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1184,66 +1184,48 @@ internal unsafe partial class Module1
 
 	internal static unsafe void RegisterExitCallback()
 	{
-		// yk is queued to run at managed exit.
-		_atexit_m((delegate*<void>)(&yk));
+		// RunNativeCleanup is queued to run at managed exit.
+		_atexit_m(&RunNativeCleanup);
 	}
 
-	internal static unsafe void DestroyString(std.bj* p)
+	internal static unsafe void DestroyString(std.basic_string* p)
 	{
 		// The second and third arguments are passed as true and zero.
-		zi(p, true, 0uL);
+		TidyString(p, true, 0uL);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool IsSafeForManagedCode()
 	{
-		int num;
 		// uint.MaxValue means no native entry-point reason was recorded, and in that case managed
 		// code is always allowed.
 		if (__native_dllmain_reason == uint.MaxValue)
 		{
-			num = 0;
-		}
-		else
-		{
-			num = 1;
-		}
-		if ((byte)num == 0)
-		{
 			return true;
 		}
-		int num2;
 		// Otherwise managed code is allowed only when the reason is neither 1 nor 0; with either
 		// of those values this returns false.
-		if ((byte)((__native_dllmain_reason == 1u) ? 1 : 0) == 0 && (byte)((__native_dllmain_reason == 0u) ? 1 : 0) == 0)
-		{
-			num2 = 1;
-		}
-		else
-		{
-			num2 = 0;
-		}
-		return (byte)num2 != 0;
+		return __native_dllmain_reason != 1u && __native_dllmain_reason != 0u;
 	}
 
 	internal static void ThrowNestedModuleLoadException(Exception innerException, Exception nestedException)
 	{
-		throw new b.ModuleLoadExceptionHandlerException("A nested exception occurred after the primary exception that caused the C++ module to fail to load.\n", innerException, nestedException);
+		throw new CrtImplementationDetails.ModuleLoadExceptionHandlerException("A nested exception occurred after the primary exception that caused the C++ module to fail to load.\n", innerException, nestedException);
 	}
 
 	internal static void ThrowModuleLoadException(string errorMessage)
 	{
-		throw new b.ModuleLoadException(errorMessage);
+		throw new CrtImplementationDetails.ModuleLoadException(errorMessage);
 	}
 
 	internal static void ThrowModuleLoadException(string errorMessage, Exception innerException)
 	{
-		throw new b.ModuleLoadException(errorMessage, innerException);
+		throw new CrtImplementationDetails.ModuleLoadException(errorMessage, innerException);
 	}
 
 	internal static void RegisterUninitializer(EventHandler handler)
 	{
-		b.ModuleUninitializer._ModuleUninitializer.AddHandler(handler);
+		CrtImplementationDetails.ModuleUninitializer._ModuleUninitializer.AddHandler(handler);
 	}
 
 	[SecuritySafeCritical]
@@ -1258,15 +1240,15 @@ internal unsafe partial class Module1
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool NeedsInitialization()
 	{
-		// Initialization is needed when the first condition holds and po is clear, or when the
-		// second holds, pr is clear and native start-up has not begun.
-		return (aac() && !po) || (aad() && !pr && __native_startup_state == __enative_startup_state.__uninitialized);
+		// Initialization is needed when the first condition holds and perProcessStarted is clear, or
+		// when the second holds, nativeStarted is clear and native start-up has not begun.
+		return (HasPerProcessStartup() && !perProcessStarted) || (HasNativeStartup() && !nativeStarted && __native_startup_state == __enative_startup_state.__uninitialized);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool NeedsUninitialization()
 	{
-		return pq;
+		return perProcessTeardownNeeded;
 	}
 
 	internal static void ResetInitialized()
@@ -1286,38 +1268,38 @@ internal unsafe partial class Module1
 
 	internal static void ResetInitializedVtables()
 	{
-		initializedVtables = b.Progress.State.NotStarted;
+		initializedVtables = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	internal static void ResetInitializedPerProcess()
 	{
-		initializedPerProcess = b.Progress.State.NotStarted;
+		initializedPerProcess = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	internal static void ResetInitializedPerAppDomain()
 	{
-		initializedPerAppDomain = b.Progress.State.NotStarted;
+		initializedPerAppDomain = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	internal static void ResetInitializedNative()
 	{
-		initializedNative = b.Progress.State.NotStarted;
+		initializedNative = CrtImplementationDetails.Progress.State.NotStarted;
 	}
 
 	[SecurityCritical]
-	internal static unsafe void InitializeDefaultAppDomain(b.LanguageSupport* p)
+	internal static unsafe void InitializeDefaultAppDomain(CrtImplementationDetails.LanguageSupport* p)
 	{
 		// The message is set before the step runs, so a failure in that step is reported with this
 		// text.
-		SetMessage((cv*)p, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
-		aag();
+		SetMessage((MessageHandle*)p, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
+		CallInDefaultDomain();
 	}
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void InitializeUninitializer(b.LanguageSupport* p)
+	internal static unsafe void InitializeUninitializer(CrtImplementationDetails.LanguageSupport* p)
 	{
-		SetMessage((cv*)p, "The C++ module failed to load during registration for the unload events.\n");
+		SetMessage((MessageHandle*)p, "The C++ module failed to load during registration for the unload events.\n");
 		RegisterUninitializer(new EventHandler(DomainUnload));
 	}
 
@@ -1333,16 +1315,16 @@ internal unsafe partial class Module1
 		// The exit callbacks run before the flags are cleared, so NeedsInitialization cannot
 		// report a fresh start while teardown is still running.
 		_exit_callback();
-		po = false;
-		// Native C runtime exit runs only when pv is set, and that step puts the native start-up
-		// state back to uninitialized so a later load can start again.
-		if (pv)
+		perProcessStarted = false;
+		// Native C runtime exit runs only when nativeStartupOwned is set, and that step puts the native
+		// start-up state back to uninitialized so a later load can start again.
+		if (nativeStartupOwned)
 		{
 			_cexit();
 			__native_startup_state = __enative_startup_state.__uninitialized;
-			pv = false;
+			nativeStartupOwned = false;
 		}
-		pr = false;
+		nativeStarted = false;
 		return 0;
 	}
 
@@ -1359,11 +1341,11 @@ internal unsafe partial class Module1
 			// The domain counter is decremented before the per-domain exit callbacks run, but
 			// per-process teardown waits until those callbacks have finished, so the last domain
 			// to leave sees zero and runs it after its own cleanup.
-			bool flag = Interlocked.Decrement(ref ps) == 0;
+			bool lastDomain = Interlocked.Decrement(ref domainCount) == 0;
 			UninitializeAppDomain();
-			if (flag)
+			if (lastDomain)
 			{
-				aax();
+				UninitializePerProcess();
 			}
 		}
 	}
@@ -1371,15 +1353,15 @@ internal unsafe partial class Module1
 	[ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe void Cleanup(b.LanguageSupport* p, Exception innerException)
+	internal static unsafe void Cleanup(CrtImplementationDetails.LanguageSupport* p, Exception innerException)
 	{
 		try
 		{
-			bool flag = Interlocked.Decrement(ref ps) == 0;
+			bool lastDomain = Interlocked.Decrement(ref domainCount) == 0;
 			UninitializeAppDomain();
-			if (flag)
+			if (lastDomain)
 			{
-				aax();
+				UninitializePerProcess();
 			}
 		}
 		catch (Exception ex)
@@ -1393,30 +1375,30 @@ internal unsafe partial class Module1
 	}
 
 	[SecurityCritical]
-	internal static unsafe b.LanguageSupport* ConstructLanguageSupport(b.LanguageSupport* p)
+	internal static unsafe CrtImplementationDetails.LanguageSupport* ConstructLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
 		// The language-support block starts with a message handle, which is why it can be cast to
-		// cv* and used with SetMessage and GetMessage.
-		AllocMessageHandle((cv*)p);
+		// MessageHandle* and used with SetMessage and GetMessage.
+		AllocMessageHandle((MessageHandle*)p);
 		return p;
 	}
 
 	[SecurityCritical]
-	internal static unsafe void DestructLanguageSupport(b.LanguageSupport* p)
+	internal static unsafe void DestructLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
-		FreeMessageHandle((cv*)p);
+		FreeMessageHandle((MessageHandle*)p);
 	}
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
 	[ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
-	internal static unsafe void InitializeLanguageSupport(b.LanguageSupport* p)
+	internal static unsafe void InitializeLanguageSupport(CrtImplementationDetails.LanguageSupport* p)
 	{
-		bool flag = false;
+		bool counted = false;
 		RuntimeHelpers.PrepareConstrainedRegions();
 		try
 		{
-			SetMessage((cv*)p, "The C++ module failed to load.\n");
+			SetMessage((MessageHandle*)p, "The C++ module failed to load.\n");
 			RuntimeHelpers.PrepareConstrainedRegions();
 			try
 			{
@@ -1424,39 +1406,39 @@ internal unsafe partial class Module1
 			finally
 			{
 				// The increment sits in the finally of a constrained region, so a thread abort
-				// cannot separate it from setting flag; Cleanup then decrements only when this
+				// cannot separate it from setting counted; Cleanup then decrements only when this
 				// increment really happened, keeping the counter balanced.
-				Interlocked.Increment(ref ps);
-				flag = true;
+				Interlocked.Increment(ref domainCount);
+				counted = true;
 			}
 			// Any exception from here on is wrapped in a ModuleLoadException whose text is
 			// whatever message was set last, so each start-up stage should set its own message
 			// before doing its work.
-			aau(p);
+			RunStartupStages(p);
 		}
 		catch (Exception innerException)
 		{
-			if (flag)
+			if (counted)
 			{
 				Cleanup(p, innerException);
 			}
 			// Cleanup may throw a nested load exception of its own; when it does, that exception
 			// replaces this one.
-			ThrowModuleLoadException(GetMessage((cv*)p), innerException);
+			ThrowModuleLoadException(GetMessage((MessageHandle*)p), innerException);
 		}
 		catch
 		{
-			if (flag)
+			if (counted)
 			{
 				Cleanup(p, null);
 			}
-			ThrowModuleLoadException(GetMessage((cv*)p), null);
+			ThrowModuleLoadException(GetMessage((MessageHandle*)p), null);
 		}
 	}
 
 	[DebuggerStepThrough]
 	[SecuritySafeCritical]
-	internal static unsafe cv* AllocMessageHandle(cv* p)
+	internal static unsafe MessageHandle* AllocMessageHandle(MessageHandle* p)
 	{
 		System.IntPtr ptr = (System.IntPtr)GCHandle.Alloc(null);
 		*(long*)p = (long)ptr.ToPointer();
@@ -1465,7 +1447,7 @@ internal unsafe partial class Module1
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
-	internal static unsafe void FreeMessageHandle(cv* p)
+	internal static unsafe void FreeMessageHandle(MessageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1475,7 +1457,7 @@ internal unsafe partial class Module1
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
-	internal static unsafe cv* SetMessage(cv* p, string t)
+	internal static unsafe MessageHandle* SetMessage(MessageHandle* p, string t)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1484,7 +1466,7 @@ internal unsafe partial class Module1
 	}
 
 	[SecuritySafeCritical]
-	internal static unsafe string GetMessage(cv* p)
+	internal static unsafe string GetMessage(MessageHandle* p)
 	{
 		System.IntPtr ptr = new System.IntPtr(*(long*)p);
 		GCHandle handle = (GCHandle)ptr;
@@ -1509,10 +1491,10 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	internal static unsafe void SetLockObject(object value)
 	{
-		// The stored handle is cleared before abk stores the new value, so nothing is left
+		// The stored handle is cleared before AllocLockHandle stores the new value, so nothing is left
 		// pointing at the previous lock.
 		lockHandle = null;
-		abk(value);
+		AllocLockHandle(value);
 	}
 
 	[SecuritySafeCritical]
@@ -1520,16 +1502,7 @@ internal unsafe partial class Module1
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal static bool IsLockCreated()
 	{
-		int num;
-		if (abl() == null)
-		{
-			num = 0;
-		}
-		else
-		{
-			num = 1;
-		}
-		return (byte)num != 0;
+		return GetLockObject() != null;
 	}
 
 	[SecurityCritical]
@@ -1551,11 +1524,11 @@ internal unsafe partial class Module1
 	internal static void RemoveLockReference()
 	{
 		// Every RemoveLockReference must be paired with an earlier AddLockReference; when the
-		// count drops to zero the lock is released through abm.
+		// count drops to zero the lock is released through FreeLockHandle.
 		lockRefCount = lockRefCount - 1;
 		if (lockRefCount == 0)
 		{
-			abm();
+			FreeLockHandle();
 		}
 	}
 
@@ -1563,16 +1536,16 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	internal static void EnterLock()
 	{
-		// Both Monitor calls lock the object returned by abl, so that object must stay the same
+		// Both Monitor calls lock the object returned by GetLockObject, so that object must stay the same
 		// from enter to exit.
-		Monitor.Enter(abl());
+		Monitor.Enter(GetLockObject());
 	}
 
 	[SecurityCritical]
 	[DebuggerStepThrough]
 	internal static void ExitLock()
 	{
-		Monitor.Exit(abl());
+		Monitor.Exit(GetLockObject());
 	}
 
 	[SecurityCritical]
@@ -1625,20 +1598,19 @@ internal unsafe partial class Module1
 	[SecurityCritical]
 	internal static unsafe int _initatexit_m()
 	{
-		bool flag = true;
 		int result = 0;
 		// The list is set up only when the lock exists after taking a reference; otherwise this
 		// returns 0 and nothing is allocated.
-		if (AcquireLock() == flag)
+		if (AcquireLock())
 		{
 			// 256 bytes hold 32 eight-byte function pointers, which is where the capacity of 32
 			// comes from.
 			System.IntPtr source = Marshal.AllocHGlobal(256);
 			// Begin and end are stored in encoded form and start out equal, meaning the list is
 			// empty; anything that reads them must decode them first.
-			qd = (delegate*<void>*)EncodePointer(source.ToPointer());
-			qe = qd;
-			qc = 32uL;
+			__onexitbegin_m = EncodePointer(source.ToPointer());
+			__onexitend_m = __onexitbegin_m;
+			__exit_list_size = 32uL;
 			result = 1;
 		}
 		return result;
@@ -1648,14 +1620,13 @@ internal unsafe partial class Module1
 	[DebuggerStepThrough]
 	internal static unsafe int _initatexit_app_domain()
 	{
-		bool flag = true;
 		// Unlike _initatexit_m this always returns 1, even when the lock could not be taken and no
 		// list was allocated.
-		if (AcquireLock() == flag)
+		if (AcquireLock())
 		{
 			// Same layout as the per-process list: 256 bytes make room for 32 pointers.
 			System.IntPtr source = Marshal.AllocHGlobal(256);
-			__onexitbegin_app_domain = (delegate*<void>*)EncodePointer(source.ToPointer());
+			__onexitbegin_app_domain = EncodePointer(source.ToPointer());
 			__onexitend_app_domain = __onexitbegin_app_domain;
 			__exit_list_size_app_domain = 32uL;
 		}
@@ -1665,8 +1636,8 @@ internal unsafe partial class Module1
 	[DebuggerStepThrough]
 	internal static ModuleHandle GetThisModuleHandle()
 	{
-		// b.ThisModule is used only to find this assembly's module; its members are not used.
-		return typeof(b.ThisModule).Module.ModuleHandle;
+		// ThisModule is used only to find this assembly's module; its members are not used.
+		return typeof(CrtImplementationDetails.ThisModule).Module.ModuleHandle;
 	}
 
 	[SecurityCritical]

@@ -11,10 +11,10 @@ public unsafe class ModuleTests
 
 	public ModuleTests()
 	{
-		Module1.initialized = Module1.uninitialized = Module1.ps = 0;
-		Module1.po = Module1.pr = Module1.pq = Module1.pv = false;
+		Module1.initialized = Module1.uninitialized = Module1.domainCount = 0;
+		Module1.perProcessStarted = Module1.nativeStarted = Module1.perProcessTeardownNeeded = Module1.nativeStartupOwned = false;
 		Module1.__native_startup_state = __enative_startup_state.__uninitialized;
-		Module1.qc = Module1.__exit_list_size_app_domain = 0;
+		Module1.__exit_list_size = Module1.__exit_list_size_app_domain = 0;
 		Module1.lockRefCount = 1;
 		Module1.ReleaseLock();
 		ran = "";
@@ -53,7 +53,7 @@ public unsafe class ModuleTests
 	[Fact]
 	public void HandleSlotHoldsItsObjectFromAllocToFree()
 	{
-		bf slot;
+		DropboxHandle slot;
 		Module1.AllocDropboxHandle(&slot);
 		Assert.Null(Module1.GetDropbox(&slot));
 		var dropbox = new NxCloud.Dropbox.Dropbox();
@@ -85,8 +85,8 @@ public unsafe class ModuleTests
 	{
 		Assert.Throws<OutOfMemoryException>(() => Module1.ThrowOutOfMemory());
 		Assert.Equal(-2147467259, Assert.Throws<COMException>(() => Module1.ThrowHResult(-2147467259)).ErrorCode);
-		Assert.Equal(-2147467261, Assert.Throws<COMException>(() => { aq com = default; Module1.IsComPointerSet(1, &com); }).ErrorCode);
-		aq set = new aq { pointer = 8 };
+		Assert.Equal(-2147467261, Assert.Throws<COMException>(() => { ComPointer com = default; Module1.IsComPointerSet(1, &com); }).ErrorCode);
+		ComPointer set = new ComPointer { pointer = 8 };
 		Assert.True(Module1.IsComPointerSet(0, &set));
 	}
 
@@ -124,7 +124,7 @@ public unsafe class ModuleTests
 	[Fact]
 	public void LoadsThenUnloadsOnce()
 	{
-		b.LanguageSupport support;
+		CrtImplementationDetails.LanguageSupport support;
 		Module1.ConstructLanguageSupport(&support);
 		Module1.InitializeLanguageSupport(&support);
 		Assert.False(Module1.NeedsInitialization());
@@ -132,7 +132,7 @@ public unsafe class ModuleTests
 		Module1.DomainUnload(null, EventArgs.Empty);
 		Module1.DomainUnload(null, EventArgs.Empty);
 		Assert.Equal("1", ran);
-		Assert.Equal(0, Module1.ps);
+		Assert.Equal(0, Module1.domainCount);
 		Assert.True(Module1.NeedsInitialization());
 		Assert.False(Module1.IsLockCreated());
 		Module1.DestructLanguageSupport(&support);
@@ -141,13 +141,13 @@ public unsafe class ModuleTests
 	[Fact]
 	public void FailedStageNamesItselfInModuleLoadException()
 	{
-		b.LanguageSupport support;
-		b.LanguageSupport* p = Module1.ConstructLanguageSupport(&support);
+		CrtImplementationDetails.LanguageSupport support;
+		CrtImplementationDetails.LanguageSupport* p = Module1.ConstructLanguageSupport(&support);
 		Module1.__native_dllmain_reason = 1;
-		var e = Assert.Throws<b.ModuleLoadException>(() => Module1.InitializeLanguageSupport(p));
+		var e = Assert.Throws<CrtImplementationDetails.ModuleLoadException>(() => Module1.InitializeLanguageSupport(p));
 		Module1.__native_dllmain_reason = uint.MaxValue;
 		Assert.Equal("The C++ module failed to load during native initialization.\n", e.Message);
-		Assert.Equal(0, Module1.ps);
+		Assert.Equal(0, Module1.domainCount);
 		Module1.DestructLanguageSupport(&support);
 	}
 
@@ -158,8 +158,8 @@ public unsafe class ModuleTests
 	[InlineData(true, false, 1, false)]
 	public void NeedsInitializationUntilBothStartUpsRan(bool perProcess, bool native, int nativeState, bool needed)
 	{
-		Module1.po = perProcess;
-		Module1.pr = native;
+		Module1.perProcessStarted = perProcess;
+		Module1.nativeStarted = native;
 		Module1.__native_startup_state = (__enative_startup_state)nativeState;
 		Assert.Equal(needed, Module1.NeedsInitialization());
 	}
@@ -178,7 +178,7 @@ public unsafe class ModuleTests
 	[Fact]
 	public void ResolvesAMethodTokenToItsEntryPoint()
 	{
-		var method = typeof(Module1).GetMethod(nameof(Module1.IsLockCreated), System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.NonPublic);
+		var method = typeof(Module1).GetMethod(nameof(Module1.IsLockCreated), BindingFlags.Static | BindingFlags.NonPublic);
 		Assert.Equal(method.MethodHandle.GetFunctionPointer(), (IntPtr)Module1.ResolveFunctionPointer((delegate*<void*>)method.MetadataToken));
 	}
 }
