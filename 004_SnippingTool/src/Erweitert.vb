@@ -227,7 +227,7 @@ Public Class erweitert
   Private Sub erweitert_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
     Dim pnt As System.Drawing.Graphics = e.Graphics
     ' Draws the separator line to the left of GroupBox1.
-    pnt.DrawLine(Pens.Black, CInt(GroupBox1.Location.X - 10), CInt(0), CInt(GroupBox1.Location.X - 10), CInt(Me.Height))
+    pnt.DrawLine(Pens.Black, GroupBox1.Location.X - 10, 0, GroupBox1.Location.X - 10, Me.Height)
   End Sub
 
   Private Sub txt_folder_Click(sender As System.Object, e As System.EventArgs) Handles txt_folder.Click

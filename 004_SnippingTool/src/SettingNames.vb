@@ -91,7 +91,6 @@ Module SettingNames
         Dim curname As String = ""
         Dim s As Boolean = True
         Try
-            Dim i As Integer = 0
             Dim xmlr As New Xml.XmlTextReader(New IO.StringReader(xmlcont))
             With xmlr
                 ' Without a resolver the reader does not fetch external DTDs or entities named in

@@ -66,8 +66,7 @@ Public Class fenster
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
             Dim p As IntPtr = GetForegroundWindow()
-            Dim me_h = Me.Handle()
-            If p <> me_h Then
+            If p <> Me.Handle Then
                 ' Stopped before ok so a slow capture is not re-entered by the next tick.
                 Timer1.Enabled = False
                 ok()

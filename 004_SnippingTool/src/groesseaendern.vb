@@ -11,7 +11,7 @@ Public Class groesseaendern
     Private Sub groesseaendern_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A copy, so a resolution changed here reaches the editor's image only through OK.
         pb_img.Image = snipptool.pb_1.Image.Clone()
-        With CType(pb_img.Image, Bitmap)
+        With pb_img.Image
             pb_img.Size = .Size
             orgsize = .Size
 

@@ -51,7 +51,6 @@ Module hotkey
     End Property
     Dim shiftPressed As Boolean = False
     Private Function KeyboardHookProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByRef lParam As KBDLLHOOKSTRUCT) As IntPtr
-        Dim handle As Boolean = False
         ' &H100 is WM_KEYDOWN and &H101 is WM_KEYUP; Shift state is tracked here because the hook
         ' sees raw key events.
         If (wParam = &H100 And (lParam.vkCode = Keys.ShiftKey Or lParam.vkCode = Keys.Shift Or lParam.vkCode = Keys.LShiftKey Or lParam.vkCode = Keys.RShiftKey)) Then

@@ -174,7 +174,7 @@ Public Class start
                 auswählen.HelpProvider1.HelpNamespace = helpfile
                 lbl("Lade Hauptfenster...")
                 TimerShowStart.Enabled = False
-                Snipping_Tool.hotkey.KeyHookEnable = (My.Settings.printbutton > 0 Or My.Settings.sprintbutton > 0)
+                hotkey.KeyHookEnable = (My.Settings.printbutton > 0 Or My.Settings.sprintbutton > 0)
                 If Not hiddenstart Then auswählen.Show()
         End Select
         ' The next tick is random within ±50 of num. With the default 250, Next(200, 300) yields
