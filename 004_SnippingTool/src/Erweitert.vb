@@ -42,13 +42,13 @@ Public Class erweitert
   End Sub
   Function istzahl(ByVal str As String) As Boolean
 
-        Dim argh As Boolean = True
+        Dim allDigits As Boolean = True
         For Each c As Char In str
             If Not Char.IsDigit(c) Then
-                argh = False
+                allDigits = False
             End If
         Next c
-        Return argh
+        Return allDigits
 
     End Function
   Private Sub txt_TextChanged(ByVal sender As TextBox, ByVal e As EventArgs) Handles txt_sekunde.TextChanged, txt_stunde.TextChanged, txt_minute.TextChanged

@@ -1694,45 +1694,45 @@ Public Class snipptool
         transform(w, h, True, hres, vres)
     End Sub
 
-    Sub transform(ByVal arg1 As Object, ByVal arg2 As Object, ByVal all As Boolean, Optional ByVal hres As Integer = Nothing, Optional ByVal vres As Integer = Nothing)
+    Sub transform(ByVal widthOrTarget As Object, ByVal heightOrSource As Object, ByVal all As Boolean, Optional ByVal hres As Integer = Nothing, Optional ByVal vres As Integer = Nothing)
         ' A 1x1 bitmap is the placeholder clearback leaves for an empty undo step. Only real
         ' steps are scaled or cropped; placeholders are recreated as 1x1.
         Dim laststepex As Boolean = Not laststep.Width = 1
         Dim beforestepex As Boolean = Not beforestep.Width = 1
         '100% Größe des Bildes
-        Dim w As Integer = If(all, arg1, arg1.Width)
-        Dim h As Integer = If(all, arg2, arg1.Height)
+        Dim w As Integer = If(all, widthOrTarget, widthOrTarget.Width)
+        Dim h As Integer = If(all, heightOrSource, widthOrTarget.Height)
 
         Dim newsize As New Bitmap(w, h)
         Dim prevnewsize As New Bitmap(w, h)
         Dim firstpicsize As New Bitmap(w, h)
-        Dim bpn As New Bitmap(w, h)
+        Dim newimg As New Bitmap(w, h)
 
         If Not (hres = Nothing) And Not (vres = Nothing) Then
             newsize.SetResolution(hres, vres)
             prevnewsize.SetResolution(hres, vres)
             firstpicsize.SetResolution(hres, vres)
-            bpn.SetResolution(hres, vres)
+            newimg.SetResolution(hres, vres)
         End If
         'DrawImage
 
-        Dim laser As Graphics = Graphics.FromImage(newsize)
-        Dim leaser As Graphics = Graphics.FromImage(prevnewsize)
-        Dim firlr As Graphics = Graphics.FromImage(firstpicsize)
-        Dim pasb As Graphics = Graphics.FromImage(bpn)
+        Dim lastgr As Graphics = Graphics.FromImage(newsize)
+        Dim beforegr As Graphics = Graphics.FromImage(prevnewsize)
+        Dim firstgr As Graphics = Graphics.FromImage(firstpicsize)
+        Dim imagegr As Graphics = Graphics.FromImage(newimg)
 
         If all Then
-            If laststepex Then laser.DrawImage(laststep, 0, 0, arg1, arg2)
-            If beforestepex Then leaser.DrawImage(beforestep, 0, 0, arg1, arg2)
-            firlr.DrawImage(firstpic, 0, 0, arg1, arg2)
-            pasb.DrawImage(pb_1.Image, 0, 0, arg1, arg2)
+            If laststepex Then lastgr.DrawImage(laststep, 0, 0, widthOrTarget, heightOrSource)
+            If beforestepex Then beforegr.DrawImage(beforestep, 0, 0, widthOrTarget, heightOrSource)
+            firstgr.DrawImage(firstpic, 0, 0, widthOrTarget, heightOrSource)
+            imagegr.DrawImage(pb_1.Image, 0, 0, widthOrTarget, heightOrSource)
         Else
-            If laststepex Then laser.DrawImage(laststep, arg1, arg2, GraphicsUnit.Pixel)
-            If beforestepex Then leaser.DrawImage(beforestep, arg1, arg2, GraphicsUnit.Pixel)
-            firlr.DrawImage(firstpic, arg1, arg2, GraphicsUnit.Pixel)
-            pasb.DrawImage(pb_1.Image, arg1, arg2, GraphicsUnit.Pixel)
+            If laststepex Then lastgr.DrawImage(laststep, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
+            If beforestepex Then beforegr.DrawImage(beforestep, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
+            firstgr.DrawImage(firstpic, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
+            imagegr.DrawImage(pb_1.Image, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
         End If
-        laser.Dispose() : leaser.Dispose() : firlr.Dispose() : pasb.Dispose()
+        lastgr.Dispose() : beforegr.Dispose() : firstgr.Dispose() : imagegr.Dispose()
         laststep.Dispose() : beforestep.Dispose() : firstpic.Dispose()
         laststep = If(laststepex, New Bitmap(newsize), New Bitmap(1, 1))
         beforestep = If(beforestepex, New Bitmap(prevnewsize), New Bitmap(1, 1))
@@ -1749,10 +1749,10 @@ Public Class snipptool
         End If
         ' The previews repaint tempImg, so it takes the new size too.
         If Not IsNothing(tempImg) Then tempImg.Dispose()
-        tempImg = New Bitmap(bpn)
+        tempImg = New Bitmap(newimg)
         ' With notonlysize False, newImage does not call clearback, so the firstpic and undo
         ' steps built above are kept.
-        newImage(bpn, True, False)
+        newImage(newimg, True, False)
         ' The form stays in edit mode after the change.
         chk_edit.Checked = True
     End Sub

@@ -129,7 +129,7 @@ Public Class start
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowStart.Tick
         If runned Then Exit Sub
-        Dim ra As New Random() : Dim num As Integer = 250
+        Dim ra As New Random() : Dim interval As Integer = 250
         ' A short busy delay of about 15 to 20 discarded Random calls.
         For waitL As Integer = Rnd(10) To ra.Next(15, 20) : ra.Next(100, 1000) : Next
         ' Step is 18, so five ticks fill the bar to 90.
@@ -156,13 +156,13 @@ Public Class start
                 If onl Then
                     pbimg(True) : lbl("Überprüfe Hilfedatei...") : laden()
                 Else
-                    lbl("Lade...") : num = 200
+                    lbl("Lade...") : interval = 200
                 End If
             Case 4 'Version abrufen, wenn übergeordnetes Setting = TRUE
                 If onl Then
-                    pbimg(True) : lbl("Suche nach neuer Version...") : vermsg() : num = 200
+                    pbimg(True) : lbl("Suche nach neuer Version...") : vermsg() : interval = 200
                 Else
-                    lbl("Lade...") : num = 150
+                    lbl("Lade...") : interval = 150
                 End If
             Case 5 'Hauptfenster laden
                 ' runned makes every later tick exit at once.
@@ -177,9 +177,9 @@ Public Class start
                 hotkey.KeyHookEnable = (My.Settings.printbutton > 0 Or My.Settings.sprintbutton > 0)
                 If Not hiddenstart Then auswählen.Show()
         End Select
-        ' The next tick is random within ±50 of num. With the default 250, Next(200, 300) yields
+        ' The next tick is random within ±50 of interval. With the default 250, Next(200, 300) yields
         ' 200 to 299 ms.
-        TimerShowStart.Interval = ra.Next(num - 50, num + 50)
+        TimerShowStart.Interval = ra.Next(interval - 50, interval + 50)
     End Sub
     Public Sub lbl(ByVal txt As String)
         lbl_do.Text = txt : lbl_do.Refresh()
