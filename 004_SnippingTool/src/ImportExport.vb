@@ -66,11 +66,11 @@ Public Class ImportExport
 
                     Dim show_cb As Boolean = False
 
-                    If SettingNames.ii.ContainsKey(key) Then
+                    If SettingNames.limits.ContainsKey(key) Then
                         ' The type of element 1 decides the editor. A String means the entry is a
                         ' label list and gets a ComboBox. An Integer means the entry is a min/max
                         ' pair for a NumericUpDown.
-                        If SettingNames.ii.Item(key)(1).GetType.Equals(GetType(String)) Then
+                        If SettingNames.limits.Item(key)(1).GetType.Equals(GetType(String)) Then
                             show_cb = True
                         End If
                     End If
@@ -81,23 +81,23 @@ Public Class ImportExport
 
                         ctrl_cb.Location = New System.Drawing.Point(206, y)
 
-                        For i As Integer = 1 To SettingNames.ii.Item(key).Length - 1
-                            ctrl_cb.Items.Add(SettingNames.ii.Item(key)(i))
+                        For i As Integer = 1 To SettingNames.limits.Item(key).Length - 1
+                            ctrl_cb.Items.Add(SettingNames.limits.Item(key)(i))
                         Next
-                        ' Index 0 of the ii entry is the value of the first list item, and the
+                        ' Index 0 of the limits entry is the value of the first list item, and the
                         ' labels start at index 1. With an offset of 1 and a stored 3, item 2 is
                         ' selected.
-                        ctrl_cb.SelectedIndex = sv.PropertyValue - SettingNames.ii.Item(key)(0)
+                        ctrl_cb.SelectedIndex = sv.PropertyValue - SettingNames.limits.Item(key)(0)
                         ctrl_cb.DropDownStyle = ComboBoxStyle.DropDownList
                         tab_export.Controls.Add(ctrl_cb)
                     Else
                         Dim ctrl_nud As New System.Windows.Forms.NumericUpDown
                         ctrl_nud.Name = "ctrl_" & key
                         ctrl_nud.Location = New System.Drawing.Point(206, y)
-                        If SettingNames.ii.ContainsKey(key) Then
-                            If SettingNames.ii.Item(key)(1).GetType.Equals(GetType(Integer)) Then
-                                ctrl_nud.Minimum = SettingNames.ii.Item(key)(0)
-                                ctrl_nud.Maximum = SettingNames.ii.Item(key)(1)
+                        If SettingNames.limits.ContainsKey(key) Then
+                            If SettingNames.limits.Item(key)(1).GetType.Equals(GetType(Integer)) Then
+                                ctrl_nud.Minimum = SettingNames.limits.Item(key)(0)
+                                ctrl_nud.Maximum = SettingNames.limits.Item(key)(1)
                             End If
                         End If
                         ' Set after the range: outside the default 0 to 100 (waittime up to 1000) it would throw.
@@ -194,7 +194,7 @@ Public Class ImportExport
                     DirectCast(ctrolo, NumericUpDown).Value = CInt(sttp.DefaultValue)
                 Else
                     ' Same offset mapping as in Load, applied to the default value.
-                    DirectCast(ctrolo, ComboBox).SelectedIndex = CInt(sttp.DefaultValue) - SettingNames.ii.Item(key)(0)
+                    DirectCast(ctrolo, ComboBox).SelectedIndex = CInt(sttp.DefaultValue) - SettingNames.limits.Item(key)(0)
                 End If
             ElseIf tp.Equals(GetType(Color)) Then
                 Dim cc As New ColorConverter
@@ -282,7 +282,7 @@ Public Class ImportExport
                             Else
                                 ' Inverse of the mapping in Load. Item 2 with an offset of 1
                                 ' writes 3.
-                                .WriteAttributeString("value", DirectCast(ctrol, ComboBox).SelectedIndex + SettingNames.ii.Item(key)(0))
+                                .WriteAttributeString("value", DirectCast(ctrol, ComboBox).SelectedIndex + SettingNames.limits.Item(key)(0))
                             End If
                         ElseIf tp.Equals(GetType(Color)) Then
                             ' Colors are exported as a single ARGB integer, not in the format of

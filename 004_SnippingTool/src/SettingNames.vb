@@ -5,12 +5,12 @@
 Module SettingNames
     Public nm As New Generic.Dictionary(Of String, String())
     'Name, Name and description in german
-    Public ii As New Generic.Dictionary(Of String, Object())
+    Public limits As New Generic.Dictionary(Of String, Object())
     'Name, minimum/index, maximum/indexname, ...
 
     Public Sub setSettingNames()
         ' Both tables are filled only once, because a second Add of the same key would throw.
-        If nm.Count > 0 Or ii.Count > 0 Then Exit Sub
+        If nm.Count > 0 Or limits.Count > 0 Then Exit Sub
         ' Only keys present in nm are imported, so every key must also be a name in My.Settings.
         With nm
             .Add("pencol", {"Stiftfarbe", "Farbe des Zeichenstiftes"})
@@ -59,7 +59,7 @@ Module SettingNames
         End With
         ' Element 0 is the minimum or first index. If element 1 is a String, the rest is a list of
         ' choices, otherwise element 1 is the inclusive maximum.
-        With ii
+        With limits
             .Add("penthi", {1, 200})
             .Add("transp", {0, 100})
             .Add("waittime", {0, 1000})
@@ -143,23 +143,23 @@ Module SettingNames
                                             lbl.Name = "add_" & curname
                                             ImportExport.pnl_1.Controls.Add(lbl)
                                         End If
-                                        If ii.ContainsKey(curname) Then
+                                        If limits.ContainsKey(curname) Then
                                             'is it number or string?
-                                            If ii(curname)(1).GetType().Equals(GetType(String)) Then
+                                            If limits(curname)(1).GetType().Equals(GetType(String)) Then
                                                 'String
-                                                If tmp >= ii(curname)(0) And tmp <= (ii(curname).Length - 2) + ii(curname)(0) Then
+                                                If tmp >= limits(curname)(0) And tmp <= (limits(curname).Length - 2) + limits(curname)(0) Then
                                                     My.Settings.Item(curname) = tmp
                                                     ' This maps the index to its choice name. For
                                                     ' datepos 0 it is element 1, "oben links", and for
                                                     ' fileformat 3 it is element 3, "TIFF".
-                                                    If visible Then lbl.Text = CType(ii(curname)((tmp + 1) - ii(curname)(0)), String)
+                                                    If visible Then lbl.Text = CType(limits(curname)((tmp + 1) - limits(curname)(0)), String)
                                                 Else
                                                     s = False
                                                     If visible Then lbl.Text = "außerhalb der Index-Begrenzungen"
                                                 End If
                                             Else
                                                 'Number
-                                                If tmp >= ii(curname)(0) And tmp <= ii(curname)(1) Then
+                                                If tmp >= limits(curname)(0) And tmp <= limits(curname)(1) Then
                                                     My.Settings.Item(curname) = tmp
                                                     If visible Then lbl.Text = CType(tmp, String)
                                                 Else
@@ -169,7 +169,7 @@ Module SettingNames
                                             End If
 
                                         Else
-                                            ' An Integer setting without an ii entry is stored
+                                            ' An Integer setting without a limits entry is stored
                                             ' without a range check, and its result label stays
                                             ' empty.
                                             My.Settings.Item(curname) = .Item("value")
