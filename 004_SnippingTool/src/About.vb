@@ -12,7 +12,7 @@ Public NotInheritable Class About
         End If
     End Sub
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.HelpProvider1.HelpNamespace = helpfile 'help
         ' Set the title of the form.
         Dim applicationTitle As String
@@ -34,7 +34,7 @@ Public NotInheritable Class About
         My.Forms.auswählen.Location = New Point(10, 10)
     End Sub
 
-    Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
+    Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
         Me.Close()
     End Sub
 
@@ -42,7 +42,7 @@ Public NotInheritable Class About
         Process.Start("http://www.author-site.example/")
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_help.Click
+    Private Sub btn_help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_help.Click
         Try
             ' The file is checked by helpfile, but help opens from HelpNamespace, which load set
             ' to the same value. The Throw sends a missing file to the same message as a failed

@@ -215,7 +215,7 @@ Public Class erweitert
     nud_w.Maximum = nud_x.Maximum - nud_x.Value
     nud_h.Maximum = nud_y.Maximum - nud_y.Value
   End Sub
-  Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles rb_bereich.CheckedChanged
+  Private Sub rb_bereich_CheckedChanged(sender As Object, e As EventArgs) Handles rb_bereich.CheckedChanged
     Dim c As Boolean = rb_bereich.Checked
     btn_assistent.Enabled = c
     nud_y.Enabled = c
@@ -236,14 +236,14 @@ Public Class erweitert
     txt_folder.SelectionStart = txt_folder.Text.Length
   End Sub
 
-  Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles rb_speichern.CheckedChanged
+  Private Sub rb_speichern_CheckedChanged(sender As Object, e As EventArgs) Handles rb_speichern.CheckedChanged
     Dim c As Boolean = rb_speichern.Checked
     txt_folder.Enabled = c
     txt_filename.Enabled = c
     cb_endung.Enabled = c
   End Sub
 
-  Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_hide.Click
+  Private Sub btn_hide_Click(sender As Object, e As EventArgs) Handles btn_hide.Click
     Me.Hide()
   End Sub
 

@@ -93,13 +93,13 @@ Public Class Farbewählen
     Private Sub nud_arrsize_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nud_arrsize.ValueChanged
         If init Then snipptool.arrsize = nud_arrsize.Value / 2
     End Sub
-    Private Sub TextBox1_Click(ByVal sender As System.Windows.Forms.TextBox, ByVal e As System.EventArgs) Handles txt_wrtxt.Click
+    Private Sub txt_wrtxt_Click(ByVal sender As System.Windows.Forms.TextBox, ByVal e As System.EventArgs) Handles txt_wrtxt.Click
         btn_ok.Focus()
         sender.Focus()
         If sender.Text = "Hier Text eingeben" Then sender.Text = ""
     End Sub
 
-    Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_wrtxt.KeyUp
+    Private Sub txt_wrtxt_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_wrtxt.KeyUp
         rb_txt.Checked = True
         snipptool.wrtxt = txt_wrtxt.Text
     End Sub

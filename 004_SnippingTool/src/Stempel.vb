@@ -38,7 +38,7 @@ Public Class Stempel
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_userdef.Click
+    Private Sub btn_userdef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_userdef.Click
         If ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
                 savenewimg(ofd.FileName)
@@ -166,7 +166,7 @@ Public Class Stempel
         ComboBox1.SelectedIndex = snipptool.stampsi
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_resize.Click
+    Private Sub btn_resize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_resize.Click
         Dim oldimg As Bitmap = snipptool.stampimg
         snipptool.stampimg = New Bitmap(snipptool.originalimg.Width, snipptool.originalimg.Height)
         Dim img As Graphics = Graphics.FromImage(snipptool.stampimg)
@@ -177,7 +177,7 @@ Public Class Stempel
         oldimg.Dispose()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ok.Click
+    Private Sub btn_ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ok.Click
         Me.Close()
     End Sub
 

@@ -394,7 +394,7 @@ Public Class auswählen
         Me.Close()
     End Sub
 
-    Private Sub btn_help_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_help.Click
+    Private Sub btn_help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_help.Click
         About.Show()
     End Sub
 

@@ -6,7 +6,7 @@ Public NotInheritable Class FirstStart
     ''' Closing is refused while secondsLeft is above zero, so Alt+F4 and the title-bar button also
     ''' wait; only after the countdown is the flag saved and auswählen restored.
     ''' </summary>
-    Private Sub About_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FirstStart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If secondsLeft <= 0 Then
             ' The setting holds text, so False is written as the string "False".
             My.Settings.firststartmessage = CStr(False)
@@ -22,7 +22,7 @@ Public NotInheritable Class FirstStart
     End Sub
 
 
-    Private Sub AboutBox1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FirstStart_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Finally starts the timer even if a step above throws; otherwise btn_close would stay
         ' disabled and the form could never close.
         Try

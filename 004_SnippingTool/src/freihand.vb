@@ -41,7 +41,7 @@ Public Class freihand
         oldp = auswählen.Location
         tm_load.Start()
     End Sub
-    Private Sub pb1_MouseDown(sender As Object, e As System.EventArgs) Handles Me.MouseDown
+    Private Sub freihand_MouseDown(sender As Object, e As System.EventArgs) Handles Me.MouseDown
         If ende = False Then
             ' Control.MousePosition is in screen coordinates, not form coordinates.
             path.Clear()
@@ -55,7 +55,7 @@ Public Class freihand
             auswählen.Location = loc
         End If
     End Sub
-    Private Sub pb1_MouseUp(sender As Object, e As System.EventArgs) Handles Me.MouseUp
+    Private Sub freihand_MouseUp(sender As Object, e As System.EventArgs) Handles Me.MouseUp
         ' Five or fewer points counts as a click rather than a shape. The path is cleared and the
         ' selection window is shown again.
         If path.Count > 4 Then
@@ -198,7 +198,7 @@ Public Class freihand
     ''' <summary>
     ''' MouseLeave also adds a point, so leaving the form does not cut the outline short.
     ''' </summary>
-    Private Sub pb1_MouseMove(sender As Object, e As System.EventArgs) Handles Me.MouseMove, Me.MouseLeave
+    Private Sub freihand_MouseMove(sender As Object, e As System.EventArgs) Handles Me.MouseMove, Me.MouseLeave
         If ende = False Then
             If path.Count > 0 Then
                 ok = True
@@ -233,7 +233,7 @@ Public Class freihand
         Return path.ConvertAll(Function(p) New Point(p.X - auswählen.upperleft.X, p.Y - auswählen.upperleft.Y)).ToArray
     End Function
     ''' <summary>
-    ''' The bounding box in form coordinates widened by rand, as pb1_MouseUp captures it (Empty for no path).
+    ''' The bounding box in form coordinates widened by rand, as freihand_MouseUp captures it (Empty for no path).
     ''' </summary>
     Private Function pathRect() As Rectangle
         If path.Count = 0 Then Return Rectangle.Empty

@@ -249,7 +249,7 @@ Public Class optionen
     ''' Backs up the current help file, downloads it again and restores the backup if the download
     ''' fails. If no help file exists, FileInfo.Length throws and the Catch reports it.
     ''' </summary>
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_aktualisieren.LinkClicked
+    Private Sub lbl_aktualisieren_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_aktualisieren.LinkClicked
         If Not onl Then
             If MsgBox("Sie befinden sich im Offline-Modus." + vbNewLine + "Wollen Sie wirklich eine Verbindung zum Internet herstellen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Verbindung zum Internet") <> MsgBoxResult.Yes Then
                 Exit Sub
@@ -298,7 +298,7 @@ Public Class optionen
         something_changed()
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_fld.Click
+    Private Sub txt_fld_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_fld.Click
         If fbd.ShowDialog() = DialogResult.OK Then
             ' The trailing backslash is needed because save appends the file name directly to this
             ' text.

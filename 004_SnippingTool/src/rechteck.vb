@@ -67,7 +67,7 @@ Public Class rechteck
         tm_load.Start()
     End Sub
     Dim selRect, sizeRect, lupeRect As rectangle, lastg, lupe, bo, reallypaint, painting As Boolean
-    Private Sub pb1_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseDown
+    Private Sub rechteck_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseDown
         If ende = False Then
             lockpoint = Control.MousePosition
             auswählen.WindowState = FormWindowState.Normal
@@ -109,7 +109,7 @@ Public Class rechteck
         Me.Close()
 
     End Sub
-    Private Sub pb1_MouseMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseMove
+    Private Sub rechteck_MouseMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseMove
 
         Application.DoEvents()
         Dim zoom As Boolean = bildschirmlupe
@@ -130,7 +130,7 @@ Public Class rechteck
         ' A repaint skipped while painting is done now, so the overlay shows the last position.
         If reallypaint Then repaint(lupe, False)
     End Sub
-    Private Sub pb1_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseUp
+    Private Sub rechteck_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseUp
         If ende Or lockpoint = New Point(1000000, 1000000) Then Exit Sub
         newpoint = Control.MousePosition
         ' The selection in screen coordinates, whichever way it was drawn.

@@ -129,7 +129,7 @@ Public Class snipptool
 
     Public Sub New()
         InitializeComponent()
-        AddHandler pb_1.MouseDown, AddressOf PictureBox1_MouseDown
+        AddHandler pb_1.MouseDown, AddressOf pb_1_MouseDown
         ' No line is started yet; the arrow head starts at the size Farbewählen shows as 4.
         linestart = New Point(1000000, 1000000)
         arrsize = 2
@@ -490,7 +490,7 @@ Public Class snipptool
         If My.Settings.showdt And notonlysize Then
             dpos = My.Settings.datepos
             ' datepos 0 to 3 names a corner as in setdatetime. A value of 4 or more asks the
-            ' user to click, and posdate routes that click to PictureBox1_MouseUp.
+            ' user to click, and posdate routes that click to pb_1_MouseUp.
             If My.Settings.datepos < 4 Then
                 setdatetime(dpos)
             Else
@@ -760,7 +760,7 @@ Public Class snipptool
 
 #Region "* * * Level 1: Dialoge * * * "
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_neu.Click
+    Private Sub btn_neu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_neu.Click
         If My.Settings.showmglass Or My.Settings.strgglass Then
             If My.Settings.showrect Then
                 Me.Location = New Point(5000, 5000)
@@ -777,7 +777,7 @@ Public Class snipptool
     ''' <summary>
     ''' Beginnt jede Bearbeitung: merkt sich den Startpunkt in Bildpixeln für MouseMove und MouseUp
     ''' </summary>
-    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pb_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' Nothing starts outside edit mode or while a date corner is awaited.
         If Not pnl_2.Visible Or posdate Then Exit Sub
         ' The click is turned into image pixels as in MouseMove and MouseUp.
@@ -815,7 +815,7 @@ Public Class snipptool
         End If
     End Sub
 
-    Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseUp
+    Private Sub pb_1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseUp
         Dim donotunwork As Boolean = True
         Dim hit As Point = e.Location
 
@@ -879,7 +879,7 @@ Public Class snipptool
                             SetClipboard(pb_1.Image)
                             donotunwork = False
 
-                            PictureBox1_MouseMove(sender, e)
+                            pb_1_MouseMove(sender, e)
                         End If
 
                     Case pixelate, cut
@@ -979,7 +979,7 @@ Public Class snipptool
 
     End Sub
 
-    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseMove
+    Private Sub pb_1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseMove
         ' There is no drawing feedback outside edit mode or while a date corner is awaited.
         If Not pnl_2.Visible Or posdate Then Exit Sub
         Dim edgr As Graphics = Graphics.FromImage(pb_1.Image)
@@ -1258,7 +1258,7 @@ Public Class snipptool
         End Select
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
+    Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
         ' With notask, the save button saves straight to the numbered auto file.
         save(IIf(My.Settings.notask, 2, 1))
     End Sub
@@ -1268,7 +1268,7 @@ Public Class snipptool
 
 #Region "* * * E-Mail senden * * * "
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_hp.LinkClicked
+    Private Sub lbl_hp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_hp.LinkClicked
         Try
             System.Diagnostics.Process.Start("http://www.autor-homepage.example")
         Catch ex As Exception
@@ -1276,14 +1276,14 @@ Public Class snipptool
         End Try
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_about.Click
+    Private Sub btn_about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_about.Click
         About.Show()
     End Sub
 
 #End Region
 
 #Region "* * * Drucken * * * "
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles print_document.PrintPage
+    Private Sub print_document_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles print_document.PrintPage
         Dim pagebmp As System.Drawing.Graphics = e.Graphics
 
         Dim pw, ph As Single
@@ -1386,7 +1386,7 @@ Public Class snipptool
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_print.Click
+    Private Sub btn_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_print.Click
         If drucken.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' PrintPage advances these counters, so they are reset before each print job.
             printsite = 1
@@ -1395,12 +1395,12 @@ Public Class snipptool
         End If
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_help.LinkClicked
+    Private Sub lbl_help_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_help.LinkClicked
         Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
     End Sub
 
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
+    Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
         Dim edgr As Graphics = Graphics.FromImage(pb_1.Image)
         ' firstpic is painted over all edits and the result is recorded like any other step.
         edgr.DrawImage(firstpic, 0, 0)
@@ -1452,7 +1452,7 @@ Public Class snipptool
         'Überprüfung nach Stempel!!! erster aufruf des Radierens bekommt rubber=false!!!
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_undo.Click
+    Private Sub btn_undo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_undo.Click
         saverestore(False)
     End Sub
 
@@ -1577,7 +1577,7 @@ Public Class snipptool
     End Sub
 #End Region
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_pixelate.Click, rb_pixelate.CheckedChanged
+    Private Sub rb_pixelate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_pixelate.Click, rb_pixelate.CheckedChanged
         If rb_pixelate.Checked Then _
              unkenntlich.Show()
         pixelate = rb_pixelate.Checked

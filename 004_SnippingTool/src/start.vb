@@ -20,7 +20,7 @@ Public Class start
     Public Sub startstoptimer()
         TimerShowStart.Enabled = Not TimerShowStart.Enabled
     End Sub
-    Private Sub SplashScreen1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub start_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each cmd As String In Environment.GetCommandLineArgs
             ' Only the last character of each argument counts. "r" or "f" ends the scan and clears
             ' any earlier "h".
@@ -127,7 +127,7 @@ Public Class start
             pb_online.Image = If(onl, My.Resources.online, My.Resources.offline) : startstoptimer()
         End Try
     End Sub
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowStart.Tick
+    Private Sub TimerShowStart_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowStart.Tick
         If runned Then Exit Sub
         Dim ra As New Random() : Dim interval As Integer = 250
         ' A short busy delay of about 15 to 20 discarded Random calls.
