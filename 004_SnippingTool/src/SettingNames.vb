@@ -114,7 +114,7 @@ Module SettingNames
                                     ' positioning code below is never reached with Nothing for an
                                     ' invisible import.
                                     Dim lbl_setting As New Label
-                                    If visible Then lbl_setting = CType(ImportExport.pnl_1.Controls.Item("lbl_" & curname), Label)
+                                    If visible Then lbl_setting = ImportExport.pnl_1.Controls.Item("lbl_" & curname)
                                     If proptyp.Equals(GetType(String)) Then
                                         My.Settings.Item(curname) = .Item("value")
                                         If visible Then
@@ -137,7 +137,7 @@ Module SettingNames
                                         ' The value is converted before the result label is added, so
                                         ' a value that is no number adds no label. The label's text is
                                         ' filled in later.
-                                        Dim tmp As Integer = CType(.Item("value"), Integer)
+                                        Dim tmp As Integer = .Item("value")
                                         Dim lbl As New Label
                                         If visible Then
                                             lbl.Name = "add_" & curname
@@ -152,7 +152,7 @@ Module SettingNames
                                                     ' This maps the index to its choice name. For
                                                     ' datepos 0 it is element 1, "oben links", and for
                                                     ' fileformat 3 it is element 3, "TIFF".
-                                                    If visible Then lbl.Text = CType(limits(curname)((tmp + 1) - limits(curname)(0)), String)
+                                                    If visible Then lbl.Text = limits(curname)((tmp + 1) - limits(curname)(0))
                                                 Else
                                                     s = False
                                                     If visible Then lbl.Text = "außerhalb der Index-Begrenzungen"
@@ -161,7 +161,7 @@ Module SettingNames
                                                 'Number
                                                 If tmp >= limits(curname)(0) And tmp <= limits(curname)(1) Then
                                                     My.Settings.Item(curname) = tmp
-                                                    If visible Then lbl.Text = CType(tmp, String)
+                                                    If visible Then lbl.Text = tmp
                                                 Else
                                                     s = False
                                                     If visible Then lbl.Text = "außerhalb der Begrenzungen"
@@ -181,7 +181,7 @@ Module SettingNames
                                         Try
                                             ' A named or otherwise known colour string is tried
                                             ' first, and a comma list is tried only if that fails.
-                                            tmp = CType(tmpconv.ConvertFromString(.Item("value")), Color)
+                                            tmp = tmpconv.ConvertFromString(.Item("value"))
                                         Catch
                                             Try
                                                 ' Three parts are read as R,G,B and four as A,R,G,B.
@@ -223,7 +223,7 @@ Module SettingNames
                                         ' anything is stored.
                                         Try
                                             Dim tmpconv As New FontConverter
-                                            Dim tmp As Font = CType(tmpconv.ConvertFromString(.Item("value")), Font)
+                                            Dim tmp As Font = tmpconv.ConvertFromString(.Item("value"))
                                             My.Settings.Item(curname) = tmp
                                             If visible Then 'Label mit dem Schriftbild
                                                 Dim lbl As New Label
@@ -259,7 +259,7 @@ Module SettingNames
                                         End If
                                         ' The row turns light green on success and light red on
                                         ' failure, both with alpha 180.
-                                        lbl_setting.BackColor = CType(IIf(s, Color.FromArgb(180, 200, 255, 200), Color.FromArgb(180, 255, 200, 200)), Color)
+                                        lbl_setting.BackColor = IIf(s, Color.FromArgb(180, 200, 255, 200), Color.FromArgb(180, 255, 200, 200))
                                     End If
                                 End If
                             End If
