@@ -42,13 +42,13 @@ Public Class erweitert
   End Sub
   Function istzahl(ByVal str As String) As Boolean
 
-        Dim argh As Boolean = True
+        Dim allDigits As Boolean = True
         For Each c As Char In str
             If Not Char.IsDigit(c) Then
-                argh = False
+                allDigits = False
             End If
         Next c
-        Return argh
+        Return allDigits
 
     End Function
   Private Sub txt_TextChanged(ByVal sender As TextBox, ByVal e As EventArgs) Handles txt_sekunde.TextChanged, txt_stunde.TextChanged, txt_minute.TextChanged
@@ -215,7 +215,7 @@ Public Class erweitert
     nud_w.Maximum = nud_x.Maximum - nud_x.Value
     nud_h.Maximum = nud_y.Maximum - nud_y.Value
   End Sub
-  Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles rb_bereich.CheckedChanged
+  Private Sub rb_bereich_CheckedChanged(sender As Object, e As EventArgs) Handles rb_bereich.CheckedChanged
     Dim c As Boolean = rb_bereich.Checked
     btn_assistent.Enabled = c
     nud_y.Enabled = c
@@ -227,7 +227,7 @@ Public Class erweitert
   Private Sub erweitert_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
     Dim pnt As System.Drawing.Graphics = e.Graphics
     ' Draws the separator line to the left of GroupBox1.
-    pnt.DrawLine(Pens.Black, CInt(GroupBox1.Location.X - 10), CInt(0), CInt(GroupBox1.Location.X - 10), CInt(Me.Height))
+    pnt.DrawLine(Pens.Black, GroupBox1.Location.X - 10, 0, GroupBox1.Location.X - 10, Me.Height)
   End Sub
 
   Private Sub txt_folder_Click(sender As System.Object, e As System.EventArgs) Handles txt_folder.Click
@@ -236,14 +236,14 @@ Public Class erweitert
     txt_folder.SelectionStart = txt_folder.Text.Length
   End Sub
 
-  Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles rb_speichern.CheckedChanged
+  Private Sub rb_speichern_CheckedChanged(sender As Object, e As EventArgs) Handles rb_speichern.CheckedChanged
     Dim c As Boolean = rb_speichern.Checked
     txt_folder.Enabled = c
     txt_filename.Enabled = c
     cb_endung.Enabled = c
   End Sub
 
-  Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_hide.Click
+  Private Sub btn_hide_Click(sender As Object, e As EventArgs) Handles btn_hide.Click
     Me.Hide()
   End Sub
 

@@ -5,12 +5,12 @@
 Module SettingNames
     Public nm As New Generic.Dictionary(Of String, String())
     'Name, Name and description in german
-    Public ii As New Generic.Dictionary(Of String, Object())
+    Public limits As New Generic.Dictionary(Of String, Object())
     'Name, minimum/index, maximum/indexname, ...
 
     Public Sub setSettingNames()
         ' Both tables are filled only once, because a second Add of the same key would throw.
-        If nm.Count > 0 Or ii.Count > 0 Then Exit Sub
+        If nm.Count > 0 Or limits.Count > 0 Then Exit Sub
         ' Only keys present in nm are imported, so every key must also be a name in My.Settings.
         With nm
             .Add("pencol", {"Stiftfarbe", "Farbe des Zeichenstiftes"})
@@ -59,7 +59,7 @@ Module SettingNames
         End With
         ' Element 0 is the minimum or first index. If element 1 is a String, the rest is a list of
         ' choices, otherwise element 1 is the inclusive maximum.
-        With ii
+        With limits
             .Add("penthi", {1, 200})
             .Add("transp", {0, 100})
             .Add("waittime", {0, 1000})
@@ -91,7 +91,6 @@ Module SettingNames
         Dim curname As String = ""
         Dim s As Boolean = True
         Try
-            Dim i As Integer = 0
             Dim xmlr As New Xml.XmlTextReader(New IO.StringReader(xmlcont))
             With xmlr
                 ' Without a resolver the reader does not fetch external DTDs or entities named in
@@ -115,7 +114,7 @@ Module SettingNames
                                     ' positioning code below is never reached with Nothing for an
                                     ' invisible import.
                                     Dim lbl_setting As New Label
-                                    If visible Then lbl_setting = CType(ImportExport.pnl_1.Controls.Item("lbl_" & curname), Label)
+                                    If visible Then lbl_setting = ImportExport.pnl_1.Controls.Item("lbl_" & curname)
                                     If proptyp.Equals(GetType(String)) Then
                                         My.Settings.Item(curname) = .Item("value")
                                         If visible Then
@@ -138,31 +137,31 @@ Module SettingNames
                                         ' The value is converted before the result label is added, so
                                         ' a value that is no number adds no label. The label's text is
                                         ' filled in later.
-                                        Dim tmp As Integer = CType(.Item("value"), Integer)
+                                        Dim tmp As Integer = .Item("value")
                                         Dim lbl As New Label
                                         If visible Then
                                             lbl.Name = "add_" & curname
                                             ImportExport.pnl_1.Controls.Add(lbl)
                                         End If
-                                        If ii.ContainsKey(curname) Then
+                                        If limits.ContainsKey(curname) Then
                                             'is it number or string?
-                                            If ii(curname)(1).GetType().Equals(GetType(String)) Then
+                                            If limits(curname)(1).GetType().Equals(GetType(String)) Then
                                                 'String
-                                                If tmp >= ii(curname)(0) And tmp <= (ii(curname).Length - 2) + ii(curname)(0) Then
+                                                If tmp >= limits(curname)(0) And tmp <= (limits(curname).Length - 2) + limits(curname)(0) Then
                                                     My.Settings.Item(curname) = tmp
                                                     ' This maps the index to its choice name. For
                                                     ' datepos 0 it is element 1, "oben links", and for
                                                     ' fileformat 3 it is element 3, "TIFF".
-                                                    If visible Then lbl.Text = CType(ii(curname)((tmp + 1) - ii(curname)(0)), String)
+                                                    If visible Then lbl.Text = limits(curname)((tmp + 1) - limits(curname)(0))
                                                 Else
                                                     s = False
                                                     If visible Then lbl.Text = "außerhalb der Index-Begrenzungen"
                                                 End If
                                             Else
                                                 'Number
-                                                If tmp >= ii(curname)(0) And tmp <= ii(curname)(1) Then
+                                                If tmp >= limits(curname)(0) And tmp <= limits(curname)(1) Then
                                                     My.Settings.Item(curname) = tmp
-                                                    If visible Then lbl.Text = CType(tmp, String)
+                                                    If visible Then lbl.Text = tmp
                                                 Else
                                                     s = False
                                                     If visible Then lbl.Text = "außerhalb der Begrenzungen"
@@ -170,7 +169,7 @@ Module SettingNames
                                             End If
 
                                         Else
-                                            ' An Integer setting without an ii entry is stored
+                                            ' An Integer setting without a limits entry is stored
                                             ' without a range check, and its result label stays
                                             ' empty.
                                             My.Settings.Item(curname) = .Item("value")
@@ -182,7 +181,7 @@ Module SettingNames
                                         Try
                                             ' A named or otherwise known colour string is tried
                                             ' first, and a comma list is tried only if that fails.
-                                            tmp = CType(tmpconv.ConvertFromString(.Item("value")), Color)
+                                            tmp = tmpconv.ConvertFromString(.Item("value"))
                                         Catch
                                             Try
                                                 ' Three parts are read as R,G,B and four as A,R,G,B.
@@ -224,7 +223,7 @@ Module SettingNames
                                         ' anything is stored.
                                         Try
                                             Dim tmpconv As New FontConverter
-                                            Dim tmp As Font = CType(tmpconv.ConvertFromString(.Item("value")), Font)
+                                            Dim tmp As Font = tmpconv.ConvertFromString(.Item("value"))
                                             My.Settings.Item(curname) = tmp
                                             If visible Then 'Label mit dem Schriftbild
                                                 Dim lbl As New Label
@@ -260,7 +259,7 @@ Module SettingNames
                                         End If
                                         ' The row turns light green on success and light red on
                                         ' failure, both with alpha 180.
-                                        lbl_setting.BackColor = CType(IIf(s, Color.FromArgb(180, 200, 255, 200), Color.FromArgb(180, 255, 200, 200)), Color)
+                                        lbl_setting.BackColor = IIf(s, Color.FromArgb(180, 200, 255, 200), Color.FromArgb(180, 255, 200, 200))
                                     End If
                                 End If
                             End If

@@ -129,7 +129,7 @@ Public Class snipptool
 
     Public Sub New()
         InitializeComponent()
-        AddHandler pb_1.MouseDown, AddressOf PictureBox1_MouseDown
+        AddHandler pb_1.MouseDown, AddressOf pb_1_MouseDown
         ' No line is started yet; the arrow head starts at the size Farbewählen shows as 4.
         linestart = New Point(1000000, 1000000)
         arrsize = 2
@@ -490,7 +490,7 @@ Public Class snipptool
         If My.Settings.showdt And notonlysize Then
             dpos = My.Settings.datepos
             ' datepos 0 to 3 names a corner as in setdatetime. A value of 4 or more asks the
-            ' user to click, and posdate routes that click to PictureBox1_MouseUp.
+            ' user to click, and posdate routes that click to pb_1_MouseUp.
             If My.Settings.datepos < 4 Then
                 setdatetime(dpos)
             Else
@@ -760,7 +760,7 @@ Public Class snipptool
 
 #Region "* * * Level 1: Dialoge * * * "
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_neu.Click
+    Private Sub btn_neu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_neu.Click
         If My.Settings.showmglass Or My.Settings.strgglass Then
             If My.Settings.showrect Then
                 Me.Location = New Point(5000, 5000)
@@ -777,7 +777,7 @@ Public Class snipptool
     ''' <summary>
     ''' Beginnt jede Bearbeitung: merkt sich den Startpunkt in Bildpixeln für MouseMove und MouseUp
     ''' </summary>
-    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pb_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' Nothing starts outside edit mode or while a date corner is awaited.
         If Not pnl_2.Visible Or posdate Then Exit Sub
         ' The click is turned into image pixels as in MouseMove and MouseUp.
@@ -815,7 +815,7 @@ Public Class snipptool
         End If
     End Sub
 
-    Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseUp
+    Private Sub pb_1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseUp
         Dim donotunwork As Boolean = True
         Dim hit As Point = e.Location
 
@@ -879,7 +879,7 @@ Public Class snipptool
                             SetClipboard(pb_1.Image)
                             donotunwork = False
 
-                            PictureBox1_MouseMove(sender, e)
+                            pb_1_MouseMove(sender, e)
                         End If
 
                     Case pixelate, cut
@@ -979,7 +979,7 @@ Public Class snipptool
 
     End Sub
 
-    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseMove
+    Private Sub pb_1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb_1.MouseMove
         ' There is no drawing feedback outside edit mode or while a date corner is awaited.
         If Not pnl_2.Visible Or posdate Then Exit Sub
         Dim edgr As Graphics = Graphics.FromImage(pb_1.Image)
@@ -1258,7 +1258,7 @@ Public Class snipptool
         End Select
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
+    Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
         ' With notask, the save button saves straight to the numbered auto file.
         save(IIf(My.Settings.notask, 2, 1))
     End Sub
@@ -1268,7 +1268,7 @@ Public Class snipptool
 
 #Region "* * * E-Mail senden * * * "
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_hp.LinkClicked
+    Private Sub lbl_hp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_hp.LinkClicked
         Try
             System.Diagnostics.Process.Start("http://www.autor-homepage.example")
         Catch ex As Exception
@@ -1276,14 +1276,14 @@ Public Class snipptool
         End Try
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_about.Click
+    Private Sub btn_about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_about.Click
         About.Show()
     End Sub
 
 #End Region
 
 #Region "* * * Drucken * * * "
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles print_document.PrintPage
+    Private Sub print_document_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles print_document.PrintPage
         Dim pagebmp As System.Drawing.Graphics = e.Graphics
 
         Dim pw, ph As Single
@@ -1386,7 +1386,7 @@ Public Class snipptool
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_print.Click
+    Private Sub btn_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_print.Click
         If drucken.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' PrintPage advances these counters, so they are reset before each print job.
             printsite = 1
@@ -1395,12 +1395,12 @@ Public Class snipptool
         End If
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_help.LinkClicked
+    Private Sub lbl_help_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_help.LinkClicked
         Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
     End Sub
 
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
+    Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
         Dim edgr As Graphics = Graphics.FromImage(pb_1.Image)
         ' firstpic is painted over all edits and the result is recorded like any other step.
         edgr.DrawImage(firstpic, 0, 0)
@@ -1452,7 +1452,7 @@ Public Class snipptool
         'Überprüfung nach Stempel!!! erster aufruf des Radierens bekommt rubber=false!!!
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_undo.Click
+    Private Sub btn_undo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_undo.Click
         saverestore(False)
     End Sub
 
@@ -1577,7 +1577,7 @@ Public Class snipptool
     End Sub
 #End Region
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_pixelate.Click, rb_pixelate.CheckedChanged
+    Private Sub rb_pixelate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_pixelate.Click, rb_pixelate.CheckedChanged
         If rb_pixelate.Checked Then _
              unkenntlich.Show()
         pixelate = rb_pixelate.Checked
@@ -1694,45 +1694,45 @@ Public Class snipptool
         transform(w, h, True, hres, vres)
     End Sub
 
-    Sub transform(ByVal arg1 As Object, ByVal arg2 As Object, ByVal all As Boolean, Optional ByVal hres As Integer = Nothing, Optional ByVal vres As Integer = Nothing)
+    Sub transform(ByVal widthOrTarget As Object, ByVal heightOrSource As Object, ByVal all As Boolean, Optional ByVal hres As Integer = Nothing, Optional ByVal vres As Integer = Nothing)
         ' A 1x1 bitmap is the placeholder clearback leaves for an empty undo step. Only real
         ' steps are scaled or cropped; placeholders are recreated as 1x1.
         Dim laststepex As Boolean = Not laststep.Width = 1
         Dim beforestepex As Boolean = Not beforestep.Width = 1
         '100% Größe des Bildes
-        Dim w As Integer = If(all, arg1, arg1.Width)
-        Dim h As Integer = If(all, arg2, arg1.Height)
+        Dim w As Integer = If(all, widthOrTarget, widthOrTarget.Width)
+        Dim h As Integer = If(all, heightOrSource, widthOrTarget.Height)
 
         Dim newsize As New Bitmap(w, h)
         Dim prevnewsize As New Bitmap(w, h)
         Dim firstpicsize As New Bitmap(w, h)
-        Dim bpn As New Bitmap(w, h)
+        Dim newimg As New Bitmap(w, h)
 
         If Not (hres = Nothing) And Not (vres = Nothing) Then
             newsize.SetResolution(hres, vres)
             prevnewsize.SetResolution(hres, vres)
             firstpicsize.SetResolution(hres, vres)
-            bpn.SetResolution(hres, vres)
+            newimg.SetResolution(hres, vres)
         End If
         'DrawImage
 
-        Dim laser As Graphics = Graphics.FromImage(newsize)
-        Dim leaser As Graphics = Graphics.FromImage(prevnewsize)
-        Dim firlr As Graphics = Graphics.FromImage(firstpicsize)
-        Dim pasb As Graphics = Graphics.FromImage(bpn)
+        Dim lastgr As Graphics = Graphics.FromImage(newsize)
+        Dim beforegr As Graphics = Graphics.FromImage(prevnewsize)
+        Dim firstgr As Graphics = Graphics.FromImage(firstpicsize)
+        Dim imagegr As Graphics = Graphics.FromImage(newimg)
 
         If all Then
-            If laststepex Then laser.DrawImage(laststep, 0, 0, arg1, arg2)
-            If beforestepex Then leaser.DrawImage(beforestep, 0, 0, arg1, arg2)
-            firlr.DrawImage(firstpic, 0, 0, arg1, arg2)
-            pasb.DrawImage(pb_1.Image, 0, 0, arg1, arg2)
+            If laststepex Then lastgr.DrawImage(laststep, 0, 0, widthOrTarget, heightOrSource)
+            If beforestepex Then beforegr.DrawImage(beforestep, 0, 0, widthOrTarget, heightOrSource)
+            firstgr.DrawImage(firstpic, 0, 0, widthOrTarget, heightOrSource)
+            imagegr.DrawImage(pb_1.Image, 0, 0, widthOrTarget, heightOrSource)
         Else
-            If laststepex Then laser.DrawImage(laststep, arg1, arg2, GraphicsUnit.Pixel)
-            If beforestepex Then leaser.DrawImage(beforestep, arg1, arg2, GraphicsUnit.Pixel)
-            firlr.DrawImage(firstpic, arg1, arg2, GraphicsUnit.Pixel)
-            pasb.DrawImage(pb_1.Image, arg1, arg2, GraphicsUnit.Pixel)
+            If laststepex Then lastgr.DrawImage(laststep, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
+            If beforestepex Then beforegr.DrawImage(beforestep, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
+            firstgr.DrawImage(firstpic, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
+            imagegr.DrawImage(pb_1.Image, widthOrTarget, heightOrSource, GraphicsUnit.Pixel)
         End If
-        laser.Dispose() : leaser.Dispose() : firlr.Dispose() : pasb.Dispose()
+        lastgr.Dispose() : beforegr.Dispose() : firstgr.Dispose() : imagegr.Dispose()
         laststep.Dispose() : beforestep.Dispose() : firstpic.Dispose()
         laststep = If(laststepex, New Bitmap(newsize), New Bitmap(1, 1))
         beforestep = If(beforestepex, New Bitmap(prevnewsize), New Bitmap(1, 1))
@@ -1749,10 +1749,10 @@ Public Class snipptool
         End If
         ' The previews repaint tempImg, so it takes the new size too.
         If Not IsNothing(tempImg) Then tempImg.Dispose()
-        tempImg = New Bitmap(bpn)
+        tempImg = New Bitmap(newimg)
         ' With notonlysize False, newImage does not call clearback, so the firstpic and undo
         ' steps built above are kept.
-        newImage(bpn, True, False)
+        newImage(newimg, True, False)
         ' The form stays in edit mode after the change.
         chk_edit.Checked = True
     End Sub
